@@ -1,0 +1,49 @@
+Partial Class frmCattleGroupsMultiTabSpread
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents fpsvCattleGroups As FarPoint.Win.Spread.SheetView
+    Friend WithEvents fpsCattleGroups As FarPoint.Win.Spread.FpSpread
+    Friend WithEvents btnOpenEnvironment As System.Windows.Forms.Button
+    Friend WithEvents btnOpenEconomics As System.Windows.Forms.Button
+    Friend WithEvents btnOpenCattleGroup As System.Windows.Forms.Button
+    Friend WithEvents lblEnvironmentCombo As System.Windows.Forms.Label
+    Friend WithEvents comboEnvironment As System.Windows.Forms.ComboBox
+    Friend WithEvents lblEconomicsCombo As System.Windows.Forms.Label
+    Friend WithEvents comboEconomics As System.Windows.Forms.ComboBox
+    Friend WithEvents lblCattleGroupCombo As System.Windows.Forms.Label
+    Friend WithEvents comboCattleGroup As System.Windows.Forms.ComboBox
+    Friend WithEvents TSPeriods As System.Windows.Forms.ToolStrip
+    Friend WithEvents TSSBDeletePeriod As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents TSBCreatePeriod As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TSSBRenamePeriod As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TSSBCopyPeriod As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TSSBCutPeriod As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TSBPastePeriod As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents CheckBoxCascadeUpdatePeriods As System.Windows.Forms.CheckBox
+    Friend WithEvents TSGroups As System.Windows.Forms.ToolStrip
+    Friend WithEvents TSBCreateGroup As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TSSBRenameGroup As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TSSBCopyGroup As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TSSBCutGroup As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TSBPasteGroup As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripSeparator11 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents TSSBDeleteGroup As System.Windows.Forms.ToolStripSplitButton
+    Friend WithEvents cboEnvironment As System.Windows.Forms.ComboBox
+    Friend WithEvents btnRunProjections As System.Windows.Forms.Button
+    Friend WithEvents fpsvFeedUse As FarPoint.Win.Spread.SheetView
+    Friend WithEvents fpsvProfitSummary As FarPoint.Win.Spread.SheetView
+    Friend WithEvents fpsvProfitProjection As FarPoint.Win.Spread.SheetView
+    Friend WithEvents fpsvPeriodCosts As FarPoint.Win.Spread.SheetView
+    Friend WithEvents TSSBPrint As System.Windows.Forms.ToolStripSplitButton
+End Class

@@ -1,0 +1,51 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents RecipesToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SettingsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents UnitsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents EnglishToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents MetricToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ModelToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents NRCToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CNCPSToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents DeveloperToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents PeriodsTLPToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents EconomicsToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents SimulationDGVToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents TimerMain As Timer
+    Friend WithEvents TSSLabelMain As ToolStripStatusLabel
+    Friend WithEvents TSSLabelVersion As ToolStripStatusLabel
+    Friend WithEvents CattleGroupsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AboutToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents EconomicsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents EconomicToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents EnvironmentalToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents SimulationsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents DayStepsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents FeedlotToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents TemplatesToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents EconomicsToolStripMenuItem2 As ToolStripMenuItem
+    Friend WithEvents EnvironmentToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents CattleToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents FeedsToolStripMenuItem2 As ToolStripMenuItem
+    Friend WithEvents RecipesToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents SimulationsToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents SettingsToolStripMenuItem1 As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator9 As ToolStripSeparator
+    Friend WithEvents OpenFileDialog As OpenFileDialog
+    Friend WithEvents SaveFileDialog As SaveFileDialog
+    Friend WithEvents OpenFeedlotToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ModeToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents AccountingToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ProjectionToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents RecipesByGroupToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents UserIDToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents TestSettingsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents TestReportFeedsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents TestReportGroupFeedsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents TestReportGroupAndPeriodsToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ResetUserIDToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents mnuBtnViewUsersManual As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator10 As ToolStripSeparator
+End Class
