@@ -107,7 +107,7 @@
     ''' <summary>
     ''' Default property, so Me(x) reads the part at index x.
     ''' </summary>
-    Default Public ReadOnly Property Feeds(ByVal x As Integer) As Object
+    Default Public ReadOnly Property Item(ByVal x As Integer) As Object
         Get
 
             Return _Feeds(x)
@@ -117,7 +117,7 @@
     ''' <summary>
     ''' Searches direct parts only and returns Nothing when none matches.
     ''' </summary>
-    Default Public ReadOnly Property Feeds(ByVal FeedID As String) As Object
+    Default Public ReadOnly Property Item(ByVal FeedID As String) As Object
         Get
             If _Feeds.Count > 0 Then
                 For x As Integer = 0 To _Feeds.Count - 1
@@ -1278,7 +1278,7 @@
             If .Feeds.Count > 0 Then
                 For f As Integer = 0 To .Feeds.Count - 1
                     If TypeOf .Feeds(f) Is clsFeed Then
-                        _Feeds.Add(New clsFeed(.Feeds(f)))
+                        _Feeds.Add(New clsFeed(DirectCast(.Feeds(f), clsFeed)))
                     Else
                         ' Anything that is not a clsFeed goes to the composite copy constructor.
                         ' The overload is resolved at run time, since .Feeds(f) is Object.
@@ -1418,7 +1418,7 @@
             If TypeOf (Me.Feeds(f)) Is clsFeed Then
                 Dim obj As New clsFeed(DirectCast(Me.Feeds(f), clsFeed))
                 obj.CompositeID = ""
-                Fds.Add(New clsFeed(Me.Feeds(f)))
+                Fds.Add(New clsFeed(obj))
                 perDMs.Add(Comp_DMper * (Me.DMper(f) / 100))
             ElseIf TypeOf (Me.Feeds(f)) Is clsComposite Then
                 Dim obj As New clsComposite(DirectCast(Me.Feeds(f), clsComposite))
@@ -1441,7 +1441,7 @@
             If TypeOf (Me.Feeds(f)) Is clsFeed Then
                 Dim obj As New clsFeed(DirectCast(Me.Feeds(f), clsFeed))
                 obj.CompositeID = ""
-                Fds.Add(New clsFeed(Me.Feeds(f)))
+                Fds.Add(New clsFeed(obj))
                 perDMs.Add(Me.DMper(f))
             ElseIf TypeOf (Me.Feeds(f)) Is clsComposite Then
                 Dim obj As New clsComposite(DirectCast(Me.Feeds(f), clsComposite))
@@ -1452,7 +1452,7 @@
                 obj.DecomposeToSingletons(CompDMper, tmpFeeds, tmpPerDMs)
                 If tmpFeeds.Count > 0 Then
                     For x As Integer = 0 To tmpFeeds.Count - 1
-                        Fds.Add(New clsFeed(tmpFeeds(x)))
+                        Fds.Add(New clsFeed(DirectCast(tmpFeeds(x), clsFeed)))
                         ' Child shares are percents of the child, so they are scaled here by the
                         ' child's own share.
                         perDMs.Add(Me.DMper(f) * (tmpPerDMs(x) / 100))

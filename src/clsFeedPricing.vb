@@ -461,7 +461,8 @@ Public Class clsFeedPricing
             ' Calculate min and max of POverSDM:
             If PredOverSuppDepValuesDM(I) > POverSMaxDM Then
                 POverSMaxDM = PredOverSuppDepValuesDM(I)
-            ElseIf PredOverSuppDepValuesDM(I) < POverSMinDM Then
+            End If
+            If PredOverSuppDepValuesDM(I) < POverSMinDM Then
                 POverSMinDM = PredOverSuppDepValuesDM(I)
             End If
         Next I
@@ -496,7 +497,8 @@ Public Class clsFeedPricing
                 ' Calculate min and max of POverSDM:
                 If PredOverSuppDepValuesDM(I) > POverSMaxDM Then
                     POverSMaxDM = PredOverSuppDepValuesDM(I)
-                ElseIf PredOverSuppDepValuesDM(I) < POverSMinDM Then
+                End If
+                If PredOverSuppDepValuesDM(I) < POverSMinDM Then
                     POverSMinDM = PredOverSuppDepValuesDM(I)
                 End If
             Else

@@ -793,9 +793,9 @@ Public Class clsPeriods
         Dim MatchingVal As Single
         Dim TestVal As Single
 
-        Dim StartVal As Single = Env.Temp.Item(11)
-        Dim EndVal As Single = Env.Temp.Item(0)
-        Dim TestEndVal As Single = Env.Temp.Item(1)
+        Dim StartVal As Single = Env.Temp(11)
+        Dim EndVal As Single = Env.Temp(0)
+        Dim TestEndVal As Single = Env.Temp(1)
         Dim TotalVal As Single = EndVal - StartVal
         Dim MatchingVal2 As Single
 

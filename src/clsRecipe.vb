@@ -52,7 +52,7 @@ Public Class clsRecipe
     ''' <summary>
     ''' Replaces the item at x without touching its DM share or the other per-feed lists.
     ''' </summary>
-    Default Public Property Feeds(ByVal x As Integer) As Object
+    Default Public Property Item(ByVal x As Integer) As Object
         Get
             Return _Feeds.Item(x)
         End Get
@@ -63,7 +63,7 @@ Public Class clsRecipe
     ''' <summary>
     ''' Searches both plain feeds and composites by ID. Returns Nothing when none matches.
     ''' </summary>
-    Default Public ReadOnly Property Feeds(ByVal Fd_ID As String) As Object
+    Default Public ReadOnly Property Item(ByVal Fd_ID As String) As Object
         Get
             If _Feeds.Count > 0 Then
                 For X As Integer = 0 To _Feeds.Count - 1
@@ -1256,13 +1256,13 @@ End Property
         Dim dmRatio As Single
         Dim AFamt As Single
         'Me is a feed not a Composite
-        If TypeOf (Feeds(Fd_ID)) Is clsFeed Then
-            dmRatio = DirectCast(Feeds(Fd_ID), clsFeed).DM / 100.0F
+        If TypeOf (Me(Fd_ID)) Is clsFeed Then
+            dmRatio = DirectCast(Me(Fd_ID), clsFeed).DM / 100.0F
             AFamt = DMamt / dmRatio
-        ElseIf TypeOf (Feeds(Fd_ID)) Is clsComposite Then
+        ElseIf TypeOf (Me(Fd_ID)) Is clsComposite Then
             'me is a composite
             'convert amount
-            AFamt = DirectCast(Feeds(Fd_ID), clsComposite).Get_AF_Amt(DMamt)
+            AFamt = DirectCast(Me(Fd_ID), clsComposite).Get_AF_Amt(DMamt)
         End If
         Return AFamt
     End Function

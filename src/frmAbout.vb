@@ -108,10 +108,10 @@ Public Class frmAbout
 #End Region
 
     Private Sub lnkIxsaLix_Com_Click(sender As Object, e As EventArgs) Handles lnkIxsaLix_Com.Click
-        GoToIxsaLixDotCom()
+        GoToDranovikSystemsDotCom()
     End Sub
 
     Private Sub lnkIxsaLix_Com_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles lnkIxsaLix_Com.LinkClicked
-        GoToIxsaLixDotCom()
+        GoToDranovikSystemsDotCom()
     End Sub
 End Class

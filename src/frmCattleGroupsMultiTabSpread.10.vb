@@ -67,7 +67,7 @@ Partial Public Class frmCattleGroupsMultiTabSpread
     ''' </summary>
     Public Function CreateGroupFeedsComboCT(ProFeedIDs As List(Of String)) As ComboBoxCellType
         Dim ReturnValue As New ComboBoxCellType
-        Dim FeedNames(ProFeedIDs.Count) As String
+        Dim FeedNames(ProFeedIDs.Count - 1) As String
         Dim i As Integer = -1
 
         For Each FeedID As String In ProFeedIDs

@@ -5,7 +5,7 @@ Partial Public Class frmCattleGroupsMultiTabSpread
 
     Public Delegate Sub InvokeDelegate()
 
-    Private Sub TSBDaySteps_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub TSBDaySteps_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSBDaySteps.Click
         OpenDayStepsForm(False, False)
     End Sub
 

@@ -307,8 +307,8 @@ Partial Public Class frmCattleGroupsMultiTabSpread
         With fpsvCattleGroups
             .Cells(CattleGroupRowsStart, 0).CellType = btnExpandGroupsCT
             .Cells(ProjectionSwitchesRowsStart, 0).CellType = btnExpandProjectionSwitchesCT
-            ' In Accounting mode the projection settings expand button is locked, so those rows
-            ' cannot be toggled open from it.
+            ' In Accounting mode the projection settings expand button is locked, so those rows,
+            ' shown in that mode, cannot be collapsed from it.
             .Cells(ProjectionSwitchesRowsStart, 0).Locked = (My.Settings.ProgramMode = "Accounting")
         End With
 

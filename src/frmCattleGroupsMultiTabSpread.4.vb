@@ -389,7 +389,7 @@ Partial Public Class frmCattleGroupsMultiTabSpread
             Exit Sub
         Else
             Dim NewValue As Object = fpsvProfitProjection.Cells(ChangedRow, ChangedCol).Value
-            ConvertedValue = ConvertValue(TaggedText, CType(ConvType.ToSinglePrecision, ConvType), NewValue)
+            ConvertedValue = ConvertValue(TaggedText, 2, NewValue)
             ' The cell Tag names a property of ProfitProjections, which is set through late
             ' binding. A Tag that does not match a writable property makes CallByName throw, so
             ' Tags and property names must be kept in step.

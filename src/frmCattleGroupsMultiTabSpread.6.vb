@@ -493,7 +493,7 @@ Partial Public Class frmCattleGroupsMultiTabSpread
     End Sub
 
     Private Sub FillGroupsSplitButtonDropDown(sender As Object, e As EventArgs) _
-            Handles TSSBRenameGroup.DropDownOpening, TSSBDeleteGroup.DropDownOpening, TSSBCopyGroup.DropDownOpening, TSSBCutGroup.DropDownOpening
+            Handles TSSBRenameGroup.DropDownOpening, TSSBDeleteGroup.DropDownOpening, TSSBCopyGroup.DropDownOpening, TSSBCutGroup.DropDownOpening, TSSBDesiredOutWeight.DropDownOpening
         ' sender is late bound, so this one handler serves all four split buttons and rebuilds
         ' their lists each time they open.
         sender.DropDownItems.Clear()

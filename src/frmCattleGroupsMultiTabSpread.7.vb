@@ -41,7 +41,7 @@ Partial Public Class frmCattleGroupsMultiTabSpread
         CurrentCG = PastedCG
         CurrentCGName = PastedCG.GroupName
         CurrentPeriodsCount = PastedCG.Periods.Count
-        CurrentCGCol = 0
+        CurrentCGCol = CGColsStart
 
         PopulateCattleGroupCombo(comboCattleGroup, CurrentCG.GroupID)
 
@@ -204,11 +204,11 @@ Partial Public Class frmCattleGroupsMultiTabSpread
         End If
     End Sub
 
-    Private Sub TSSBDesiredOutWeight_ButtonClick(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub TSSBDesiredOutWeight_ButtonClick(ByVal sender As Object, ByVal e As EventArgs) Handles TSSBDesiredOutWeight.ButtonClick
         HandleAutoAdjustPeriodsForDesiredWeight(CurrentCG)
     End Sub
 
-    Private Sub TSSBDesiredOutWeight_DropDownItemClicked(sender As Object, e As ToolStripItemClickedEventArgs)
+    Private Sub TSSBDesiredOutWeight_DropDownItemClicked(sender As Object, e As ToolStripItemClickedEventArgs) Handles TSSBDesiredOutWeight.DropDownItemClicked
 
         Dim ClickedItemText = e.ClickedItem.Text
         Dim GroupName As String = ""

@@ -38,9 +38,8 @@ Partial Public Class frmCattleGroupsMultiTabSpread
         ListItemIndex = GetGroupIndexInList(GroupName, CattleGroups)
 
         Dim cgTemp As clsCattleGroup = CattleGroups(ListItemIndex)
-        ' This reads the ID of the group copied earlier, so it must be read before the next line
-        ' replaces CopiedCG. The delete call receives this ID, not cgTemp's.
-        Dim iGroupID As Long = CopiedCG.GroupID
+        ' The delete call receives the cut group's ID.
+        Dim iGroupID As Long = cgTemp.GroupID
         CopiedCG = cgTemp
         ' CurrentCG is saved here because the branches below overwrite it and then use TempCG as
         ' the new previous group.
@@ -292,11 +291,11 @@ Partial Public Class frmCattleGroupsMultiTabSpread
         ' and they default to visible for accounting because they are needed to change Accounting
         ' values to projected values for cost / animal/ day calculations if the period has not  begun yet.
         If My.Settings.ProgramMode = "Accounting" Then
-            ProjectionSwitchesExpanded = True
+            ProjectionSwitchesExpanded = False
             ExpandProjectionSwitches_ButtonClicked()
         Else
             If ProjectionSwitchesExpanded Then       ' It is visible so we need to hide it.
-                ProjectionSwitchesExpanded = False
+                ProjectionSwitchesExpanded = True
                 ExpandProjectionSwitches_ButtonClicked()
             Else
                 ProjectionSwitchesExpanded = True

@@ -112,7 +112,7 @@ Partial Public Class frmCattleGroupsMultiTabSpread
             .Cells(iRow, iCol).ColumnSpan = 8
             .Cells(iRow, iCol).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Center
             .Cells(iRow, iCol).CellType = GeneralTextCT
-            .Cells(iRow, iCol).Text = CStr(CurFeedlot("Name"))
+            .Cells(iRow, iCol).Text = CStr(CurFeedlot.FeedlotName)
 
             'GROUP SUMMARY
             iRow = iRow + 2
@@ -506,11 +506,11 @@ Partial Public Class frmCattleGroupsMultiTabSpread
                 iRow = iRow + 1
                 .Cells(iRow, iCol).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Center
                 .Cells(iRow, iCol).CellType = GeneralDecimal2CT
-                .Cells(iRow, iCol).Value = CurrentCG.Periods(iPeriod).PeriodFeedPerGainDannyAsFed
+                .Cells(iRow, iCol).Value = CurrentCG.Periods(iPeriod).PeriodFeedPerGainVelbenoAsFed
                 iRow = iRow + 1
                 .Cells(iRow, iCol).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Center
                 .Cells(iRow, iCol).CellType = GeneralDecimal2CT
-                .Cells(iRow, iCol).Value = CurrentCG.Periods(iPeriod).PeriodFeedPerGainGrpDannyDM
+                .Cells(iRow, iCol).Value = CurrentCG.Periods(iPeriod).PeriodFeedPerGainGrpVelbenoDM
             Next
 
             iRow = iProjTitleRow + 1

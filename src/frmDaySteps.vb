@@ -151,10 +151,10 @@ Public Class frmDaySteps
         If My.Settings.ProgramMode = "Accounting" Then
             'If Accounting Level, Construct Accounting Level DaySteps
             CurrentDayStepsAcct = New clsGroupDayStepsAcct(CurrentCG)
-            MaxColCount = CurrentDayStepsAcct.TtlDaysInPeriods()
+            MaxColCount = CurrentDayStepsAcct.TtlDaysInPeriods
         Else
             CurrentDayStepsProj = New clsGroupDayStepsProj(CurrentCG, 0)  'Construct new Projection object
-            MaxColCount = CurrentDayStepsProj.TtlDaysInPeriods()
+            MaxColCount = CurrentDayStepsProj.TtlDaysInPeriods
         End If
         ' One column per day step, then one for the "Final" column, plus one more. A group with
         ' 120 days in its periods gets 122 columns. SetupFpSpread and ReDrawForm set the same
@@ -977,11 +977,11 @@ Public Class frmDaySteps
             DTPDateSelector.MaxDate = DateTimePicker.MaximumDateTime
             If My.Settings.ProgramMode = "Accounting" Then
                 ' StepDate is read from index 1 through Count.
-                DTPDateSelector.MinDate = CurrentDayStepsAcct.StepDate.Item(1)
-                DTPDateSelector.MaxDate = CurrentDayStepsAcct.StepDate.Item(CurrentDayStepsAcct.Count)
+                DTPDateSelector.MinDate = CurrentDayStepsAcct.StepDate(1)
+                DTPDateSelector.MaxDate = CurrentDayStepsAcct.StepDate(CurrentDayStepsAcct.Count)
             Else
-                DTPDateSelector.MinDate = CurrentDayStepsProj.StepDate.Item(1)
-                DTPDateSelector.MaxDate = CurrentDayStepsProj.StepDate.Item(CurrentDayStepsProj.Count)
+                DTPDateSelector.MinDate = CurrentDayStepsProj.StepDate(1)
+                DTPDateSelector.MaxDate = CurrentDayStepsProj.StepDate(CurrentDayStepsProj.Count)
             End If
         Catch ex As Exception
             ' Any failure reading the step dates, for example a group with no steps, falls back to
@@ -1180,13 +1180,13 @@ Public Class frmDaySteps
 #Region " Screen Visibility and Refresh "
     ''' <summary>
     ''' Acts on a refresh level that other forms set while this one was inactive, then resets it to
-    ''' Nothing. For ReLoad, the active sheet and cell are saved before LoadForm and restored after.
+    ''' None. For ReLoad, the active sheet and cell are saved before LoadForm and restored after.
     ''' FormIsReLoading keeps the checkbox and combo handlers from reacting to the values LoadForm
     ''' sets.
     ''' </summary>
     Private Sub frmDaySteps_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Enter
         Select Case RefreshWht
-            Case RefreshWhat.Nothing
+            Case RefreshWhat.None
             Case RefreshWhat.ReDraw
                 ReDrawForm()
             Case RefreshWhat.ReLoad
@@ -1203,7 +1203,7 @@ Public Class frmDaySteps
             Case RefreshWhat.DataSet
             Case RefreshWhat.DataEnv
         End Select
-        RefreshWht = RefreshWhat.Nothing
+        RefreshWht = RefreshWhat.None
         Me.BringToFront()
     End Sub
     Private Sub frmDaySteps_Closed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Closed

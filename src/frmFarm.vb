@@ -459,7 +459,7 @@ Public Class frmFarm
             Exit Sub
         End If
 
-        QueryValueNew = ConvertValue(TagName, DataType.Type_String, QueryValueOld)
+        QueryValueNew = ConvertValue(TagName, 2, QueryValueOld)
         If IsNothing(QueryValueNew) Then
             Exit Sub
         End If

@@ -231,6 +231,4 @@ Partial Public Class frmFeedPricing
 
     End Sub
 
-    Public Property RefreshWht As Integer
-
 End Class

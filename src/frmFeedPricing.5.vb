@@ -191,7 +191,7 @@ Partial Public Class frmFeedPricing
                     c = c + 1
                     .Cells(r, c).HorizontalAlignment = CellHorizontalAlignment.Right
                     .Cells(r, c).CellPadding = FeedCellPadding
-                    .Cells(r, c).Value = DisplayPerTon(FeedPricing(i))
+                    .Cells(r, c).Value = DisplayPerTon(FeedPricing.SuppliedDepValuesAF(i))
                     .Cells(r, c).Locked = True
                     c = c + 1
                     .Cells(r, c).HorizontalAlignment = CellHorizontalAlignment.Right

@@ -43,7 +43,8 @@ Partial Public Class frmFeedPricing
 
 					tmpNewValue = fpsvFeeds.Cells(ChangedRow, ChangedCol).Value
 					'Convert the incoming cell value to the value that will be saved
-					tmpNewValueConverted = ConvertValue(ColTag, DataTypes.DBSString_Input, tmpNewValue)
+					tmpNewValueConverted = ConvertValue(ColTag, 2, tmpNewValue)
+					If ColTag = "Inputted_NEm" Or ColTag = "Inputted_NEg" Then tmpNewValueConverted = RetrieveEnergy(CSng(tmpNewValueConverted))
 
 					If ColTag = "FeedName" Then
 						' The "FeedName" column maps to the Name property, so it cannot use the

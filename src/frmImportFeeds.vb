@@ -459,6 +459,8 @@ Public Class frmImportFeeds
                 Catch ex As Exception
                     MsgBox("Error opening connection")
                 End Try
+                ' With no connection object (OleDb missing) the feedbank is listed as corrupted.
+                If IsNothing(CN) Then List_CorruptedFBs.Add(sTmp) : Continue For
                 'END DB
 
                 If Trim(txtSearchFor.Text) = "" Then

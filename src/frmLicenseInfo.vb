@@ -266,6 +266,8 @@ Public Class frmLicenseInfo
 
         Try
             System.Diagnostics.Process.Start(URI_JALNENEX_Portal)
+            ' A renewal made in the dashboard is picked up by the recheck in FormClosed.
+            PortalOpened = True
         Catch ex As Exception
             Msg = "Could not open link.  Please ensure that you have a valid internet connection, and try again."
             MsgBox(Msg, vbOKOnly + vbInformation, "Cannot Open JALNENEX Portal")

@@ -82,7 +82,7 @@ Public Class frmRecipes
 #Region "Code to Support RefreshWht Property"
     ''' <summary>
     ''' Other forms raise this to ask for a refresh. frmRecipes_Enter acts on it, then sets it back
-    ''' to NoRefresh.
+    ''' to None.
     ''' </summary>
     Public Property RefreshWht As Integer = 0
 #End Region
@@ -1396,13 +1396,13 @@ Public Class frmRecipes
 
 #Region "Form Shown to User"
     ''' <summary>
-    ''' RePop refreshes the DefinedBy combo and redraws. ReLoad reloads Recipes from the database,
+    ''' Selectors refreshes the DefinedBy combo and redraws. ReLoad reloads Recipes from the database,
     ''' which may change CurrentRecipe, then redraws.
     ''' </summary>
     Private Sub frmRecipes_Enter(sender As Object, e As EventArgs) Handles MyBase.Enter
         Select Case RefreshWht
-            Case RefreshWhat.NoRefresh  ' No refresh required, just use the information already on the screen.
-            Case RefreshWhat.RePop      ' refresh combo boxes, then just use the information already on the screen.
+            Case RefreshWhat.None       ' No refresh required, just use the information already on the screen.
+            Case RefreshWhat.Selectors  ' refresh combo boxes, then just use the information already on the screen.
                 PopulatingComboBox = True
                 Call PopulateRecipeDefinedByCombo(ComboDefinedBy, My.Settings.RecipeDefinedBy)
                 PopulatingComboBox = False
@@ -1411,7 +1411,7 @@ Public Class frmRecipes
                 Call LoadRecipes()
                 Call ReDrawForm()
         End Select
-        RefreshWht = RefreshWhat.NoRefresh
+        RefreshWht = RefreshWhat.None
         Me.BringToFront()
     End Sub
 #Region "Form Concluding Tasks"

@@ -15,7 +15,13 @@ Public Class frmRecipesImport
         ProFarmFileName = SelectFarmFile()
         CleanFarmFileName = GetCleanFarmName(ProFarmFileName)
         txtFarm.Text = CleanFarmFileName
-        RecipeNames = ProFarmDB_GetRecipes(ProFarmFileName)
+        ' A file that cannot be opened (or no OleDb at all) leaves the list empty with a message.
+        Try
+            RecipeNames = ProFarmDB_GetRecipes(ProFarmFileName)
+        Catch ex As Exception
+            RecipeNames = New List(Of String)
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, RM.GetString("Load Farm Error"))
+        End Try
         PopulateRecipesSelectorCLB(clbRecipes, RecipeNames)
     End Sub
 
@@ -69,8 +75,32 @@ Public Class frmRecipesImport
         SelectFarmFileAndSetupForm()
     End Sub
 
+    ''' <summary>
+    ''' Adds each checked recipe (every one when "ALL" is checked) to the open feedlot with
+    ''' DBAddRecipe. A name the feedlot already has is asked for again as Paste does; Cancel skips
+    ''' that recipe. The Recipes screens are then flagged to reload.
+    ''' </summary>
     Private Sub btnImportRecipes_Click(sender As Object, e As EventArgs) Handles btnImportRecipes.Click
-        MsgBox("This will import the Recipes.")
+        Dim R As clsRecipe
+        Dim Count As Integer = 0
+        Try
+            For n As Integer = 0 To RecipeNames.Count - 1
+                If Not (clbRecipes.GetItemChecked(0) Or clbRecipes.GetItemChecked(n + 1)) Then Continue For
+                R = FarmDB_Get_Recipe(RecipeNames(n))
+                Do While FillRecipes(0, R.Name, "GetOneRecipe").Count > 0
+                    R.Name = InputBox(RM.GetString("The Recipe name you entered already exists.") + vbNewLine + vbNewLine + RM.GetString("Please enter a new name for the Recipe"), RM.GetString("Enter New Recipe Name"), R.Name)
+                    If R.Name = "" Then Continue For
+                Loop
+                DBAddRecipe(R.Name, R.DateFormulated, R)
+                Count += 1
+            Next
+        Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, RM.GetString("Error Adding Recipe to Database"))
+        End Try
+        If Not IsNothing(FormRecipe) Then If RefreshWhat.ReLoad > FormRecipe.RefreshWht Then FormRecipe.RefreshWht = RefreshWhat.ReLoad
+        If Not IsNothing(FormSimulation) Then If RefreshWhat.ReLoad > FormSimulation.RefreshWht Then FormSimulation.RefreshWht = RefreshWhat.ReLoad
+        If Not IsNothing(FormCattleGroups) Then If RefreshWhat.ReLoad > FormCattleGroups.RefreshWht Then FormCattleGroups.RefreshWht = RefreshWhat.ReLoad
+        MsgBox(RM.GetString("Recipes imported") & ": " & Count, MsgBoxStyle.Information, RM.GetString("Import Recipes"))
     End Sub
 
     Private Sub btnClose_Click(sender As Object, e As EventArgs) Handles btnClose.Click

@@ -109,7 +109,7 @@ Partial Public Class frmRecipesbyGroup
             .Cells(GroupTotalsRowsStart + 4, CurCol).CellType = PurchaseInWeightCT
             ' PurchaseInWeight is held in base units and converted for display. This keeps it in
             ' step with the kgORlbs() label on the same row.
-            .Cells(GroupTotalsRowsStart + 4, CurCol).Value = ConvertValue("PurchaseInWeight", ConvTypes.FromBase, CurrCG.PurchaseInWeight)
+            .Cells(GroupTotalsRowsStart + 4, CurCol).Value = ConvertValue("PurchaseInWeight", 1, CurrCG.PurchaseInWeight)
             .Cells(GroupTotalsRowsStart + 4, CurCol).Tag = "PurchaseInWeight"
             .Cells(GroupTotalsRowsStart + 5, CurCol).Value = ""
             ' Rows 6 to 19 are whole-currency totals with right padding 36. Rows 20 to 24 are

@@ -67,7 +67,7 @@ Partial Public Class frmRecipesbyGroup
         End Try
     End Sub
 
-    Private Sub comboCattleGroup_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub comboCattleGroup_SelectedIndexChanged(sender As Object, e As EventArgs) Handles comboCattleGroup.SelectedIndexChanged
         ' Selection events fire while the form loads, closes, reloads, repopulates its selectors
         ' or renames a group. In those cases the handler does nothing.
         If Me.FormShown = False OrElse Me.FormIsClosing = True OrElse Me.FormIsReLoading = True OrElse Me.SelectorCombosBeingUpdated _
@@ -101,7 +101,7 @@ Partial Public Class frmRecipesbyGroup
         End Try
     End Sub
 
-    Private Sub comboEconomics_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub comboEconomics_SelectedIndexChanged(sender As Object, e As EventArgs) Handles comboEconomics.SelectedIndexChanged
         If Me.FormShown = False OrElse Me.FormIsClosing = True OrElse Me.FormIsReLoading = True OrElse Me.SelectorCombosBeingUpdated Then Exit Sub
         Try
             If IsNothing(comboEconomics.SelectedItem) Then Exit Sub
@@ -131,7 +131,7 @@ Partial Public Class frmRecipesbyGroup
         End Try
     End Sub
 
-    Private Sub cboEnvironment_SelectedIndexChanged(sender As Object, e As EventArgs)
+    Private Sub cboEnvironment_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboEnvironment.SelectedIndexChanged
         If Me.FormShown = False OrElse Me.FormIsClosing = True OrElse Me.FormIsReLoading = True OrElse Me.SelectorCombosBeingUpdated Then Exit Sub
         Try
             'Record Selection:
@@ -237,7 +237,7 @@ Partial Public Class frmRecipesbyGroup
         End Try
     End Sub
 
-    Private Sub btnOpenCattleGroup_Click(sender As Object, e As EventArgs)
+    Private Sub btnOpenCattleGroup_Click(sender As Object, e As EventArgs) Handles btnOpenCattleGroup.Click
         OpenCattleGroupsForm(False, False)
     End Sub
 
@@ -277,11 +277,11 @@ Partial Public Class frmRecipesbyGroup
         End If
     End Sub
 
-    Private Sub btnOpenEconomics_Click(sender As Object, e As EventArgs)
+    Private Sub btnOpenEconomics_Click(sender As Object, e As EventArgs) Handles btnOpenEconomics.Click
         OpenEconomicsForm(False, False)
     End Sub
 
-    Private Sub btnOpenEnvironment_Click(sender As Object, e As EventArgs)
+    Private Sub btnOpenEnvironment_Click(sender As Object, e As EventArgs) Handles btnOpenEnvironment.Click
         OpenEnvironmentForm(False, False)
     End Sub
 
@@ -292,15 +292,15 @@ Partial Public Class frmRecipesbyGroup
         End If
     End Sub
 
-    Private Sub comboCattleGroup_MouseDoubleClick(sender As Object, e As MouseEventArgs)
+    Private Sub comboCattleGroup_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles comboCattleGroup.MouseDoubleClick
         OpenCattleGroupsForm(False, False)
     End Sub
 
-    Private Sub comboEconomics_MouseDoubleClick(sender As Object, e As MouseEventArgs)
+    Private Sub comboEconomics_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles comboEconomics.MouseDoubleClick
         OpenEconomicsForm(False, False)
     End Sub
 
-    Private Sub comboEnvironment_MouseDoubleClick(sender As Object, e As MouseEventArgs)
+    Private Sub comboEnvironment_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles cboEnvironment.MouseDoubleClick
         OpenEnvironmentForm(False, False)
     End Sub
 
@@ -312,7 +312,7 @@ Partial Public Class frmRecipesbyGroup
         FormIsClosing = True
     End Sub
 
-    Private Sub TSSBDeletePeriod_DropDownItemClicked(sender As Object, e As ToolStripItemClickedEventArgs)
+    Private Sub TSSBDeletePeriod_DropDownItemClicked(sender As Object, e As ToolStripItemClickedEventArgs) Handles TSSBDeletePeriod.DropDownItemClicked
         ' The drop-down is hidden first so it does not stay open behind the message box.
         sender.DropDown.Hide()
         ' A group must always keep at least one period.
@@ -335,7 +335,7 @@ Partial Public Class frmRecipesbyGroup
         End If
     End Sub
 
-    Private Sub FillSplitButtonDropDown(sender As Object, e As EventArgs)
+    Private Sub FillSplitButtonDropDown(sender As Object, e As EventArgs) Handles TSSBDeletePeriod.DropDownOpening, TSSBRenamePeriod.DropDownOpening, TSSBCopyPeriod.DropDownOpening, TSSBCutPeriod.DropDownOpening
         ' The list is rebuilt each time from the current periods, so deleted or newly created
         ' names are reflected.
         sender.DropDownItems.Clear()
@@ -344,7 +344,7 @@ Partial Public Class frmRecipesbyGroup
         Next
     End Sub
 
-    Private Sub TSBCreatePeriod_Click(sender As Object, e As EventArgs)
+    Private Sub TSBCreatePeriod_Click(sender As Object, e As EventArgs) Handles TSBCreatePeriod.Click
         Dim NewPeriodName As String = "New Period"
         'Get name for new Period:
         NewPeriodName = InputBox(RM.GetString("Enter a name for the new Period."), RM.GetString("Enter New Period Name"), NewPeriodName)
@@ -413,7 +413,7 @@ Partial Public Class frmRecipesbyGroup
         End Try
     End Sub
 
-    Private Sub TSSBDeletePeriod_ButtonClick(sender As Object, e As EventArgs)
+    Private Sub TSSBDeletePeriod_ButtonClick(sender As Object, e As EventArgs) Handles TSSBDeletePeriod.ButtonClick
         If CurrentCG.Periods.Count <= 1 Then
             Dim Msg As String = RM.GetString("There must be at least one Period per Cattle Group, so you cannot delete the current Period.") & vbNewLine & vbNewLine & RM.GetString("Instead, either modify this Period, or create a new one before deleting this one.")
             MessageBox.Show(Msg, RM.GetString("Cannot Delete Last Period"), MessageBoxButtons.OK, MessageBoxIcon.Information)

@@ -3,7 +3,7 @@ Imports FarPoint.Win.Spread
 Partial Public Class frmRecipesbyGroup
     Inherits System.Windows.Forms.Form
 
-    Private Sub TSSBRenamePeriod_DropDownItemClicked(sender As Object, e As ToolStripItemClickedEventArgs)
+    Private Sub TSSBRenamePeriod_DropDownItemClicked(sender As Object, e As ToolStripItemClickedEventArgs) Handles TSSBRenamePeriod.DropDownItemClicked
         Dim ClickedPeriodName As String = e.ClickedItem.Text
         Dim ClickedPeriod As clsPeriods = CurrentCG.GetPeriod(ClickedPeriodName)
         Dim NewPeriodName As String = ClickedPeriod.PeriodName
@@ -32,7 +32,7 @@ Partial Public Class frmRecipesbyGroup
 
     End Sub
 
-    Private Sub TSSBRenamePeriod_ButtonClick(sender As Object, e As EventArgs)
+    Private Sub TSSBRenamePeriod_ButtonClick(sender As Object, e As EventArgs) Handles TSSBRenamePeriod.ButtonClick
         Dim ClickedColumn As Integer = fpsvSimulation.ActiveColumnIndex
         Dim ClickedRow As Integer = fpsvSimulation.ActiveRowIndex
 
@@ -63,7 +63,7 @@ Partial Public Class frmRecipesbyGroup
         End If
     End Sub
 
-    Private Sub TSSBCopyPeriod_ButtonClick(sender As Object, e As EventArgs)
+    Private Sub TSSBCopyPeriod_ButtonClick(sender As Object, e As EventArgs) Handles TSSBCopyPeriod.ButtonClick
         Dim ClickedColumn As Integer = fpsvSimulation.ActiveColumnIndex
         Dim ClickedRow As Integer = fpsvSimulation.ActiveRowIndex
 
@@ -81,13 +81,13 @@ Partial Public Class frmRecipesbyGroup
         End If
     End Sub
 
-    Private Sub TSSBCopyPeriod_DropDownItemClicked(sender As Object, e As ToolStripItemClickedEventArgs)
+    Private Sub TSSBCopyPeriod_DropDownItemClicked(sender As Object, e As ToolStripItemClickedEventArgs) Handles TSSBCopyPeriod.DropDownItemClicked
         Dim ClickedPeriodName As String = e.ClickedItem.Text
         CopiedPeriod = CurrentCG.GetPeriod(ClickedPeriodName)
         TSBPastePeriod.Enabled = True
     End Sub
 
-    Private Sub TSSBCutPeriod_DropDownItemClicked(sender As Object, e As ToolStripItemClickedEventArgs)
+    Private Sub TSSBCutPeriod_DropDownItemClicked(sender As Object, e As ToolStripItemClickedEventArgs) Handles TSSBCutPeriod.DropDownItemClicked
         'First we hide the DropDown.
         sender.DropDown.Hide()
 
@@ -112,7 +112,7 @@ Partial Public Class frmRecipesbyGroup
         End If
     End Sub
 
-    Private Sub TSSBCutPeriod_ButtonClick(sender As Object, e As EventArgs)
+    Private Sub TSSBCutPeriod_ButtonClick(sender As Object, e As EventArgs) Handles TSSBCutPeriod.ButtonClick
         'Verify that we can delete the period with the checks below first
         If CurrentCG.Periods.Count <= 1 Then
             Dim msg As String = RM.GetString("There must be at least one Period per Cattle Group, so you cannot delete the current Period.") & vbCrLf & vbCrLf & RM.GetString("Instead, either modify this Period, or create a new one before deleting this one.")
@@ -145,7 +145,7 @@ Partial Public Class frmRecipesbyGroup
     ''' CopiedPeriod is read without a check. This relies on TSBPastePeriod only being enabled after
     ''' a copy or cut has set it.
     ''' </summary>
-    Private Sub TSBPastePeriod_Click(sender As Object, e As EventArgs)
+    Private Sub TSBPastePeriod_Click(sender As Object, e As EventArgs) Handles TSBPastePeriod.Click
         'The clsPeriods Overloaded Constructor requires a name to work with. Therefore we give NewPeriodName first value the name from the copied period. That gives us 
         'a starting point for the check below.
         Dim NewPeriodName As String = CopiedPeriod.PeriodName
@@ -175,7 +175,7 @@ Partial Public Class frmRecipesbyGroup
 
     End Sub
 
-    Private Sub fpsSimulation_Change(sender As Object, e As ChangeEventArgs)
+    Private Sub fpsSimulation_Change(sender As Object, e As ChangeEventArgs) Handles fpsSimulation.Change
         'This method handles what happens when the user changes a Cell Value in the Spreadsheet.
         Dim ChangedCol As Integer = e.Column
         Dim ChangedRow As Integer = e.Row
@@ -253,7 +253,7 @@ Partial Public Class frmRecipesbyGroup
         Dim SetValue = CallByName(CurrentCG.Periods(ChangedCol - 1), ChangedDetail, CallType.Set, convertedvalue)
 
         'No change the database
-        DBEditPeriod(ChangedPeriodName, ChangedPeriodStartDate, ChangedDetail, convertedvalue, -1)
+        DBEditPeriod(ChangedPeriodName, ChangedPeriodStartDate, ChangedDetail, convertedvalue, ChangedPeriodID)
 
         'Do any related changes needed
         Select Case ChangedDetail

@@ -42,7 +42,7 @@ Partial Public Class frmRecipesbyGroup
         If IsNothing(GrpValueAsVar) Then
             Exit Sub
         End If
-        CGValue = ConvertValue(ColName, PropertyDataTypes.AsString, GrpValueAsVar)
+        CGValue = ConvertValue(ColName, 2, GrpValueAsVar)
         ' If ConvertValue returns Nothing, the edit stops before anything is written.
         If IsNothing(CGValue) Then
             Exit Sub
@@ -153,17 +153,17 @@ DoChange:
         fpsSimulation.ResumeLayout()
         Me.Cursor = Cursors.Default
     End Sub
-    Private Sub lblEnvironmentCombo_MouseDoubleClick(sender As Object, e As System.Windows.Forms.MouseEventArgs)
+    Private Sub lblEnvironmentCombo_MouseDoubleClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) Handles lblEnvironmentCombo.MouseDoubleClick
         OpenEnvironmentForm(False, False)
     End Sub
-    Private Sub lblEconomicsCombo_DoubleClick(sender As Object, e As System.EventArgs)
+    Private Sub lblEconomicsCombo_DoubleClick(sender As Object, e As System.EventArgs) Handles lblEconomicsCombo.DoubleClick
         OpenEconomicsForm(False, False)
     End Sub
 
-    Private Sub lblCattleGroupCombo_DoubleClick(sender As Object, e As System.EventArgs)
+    Private Sub lblCattleGroupCombo_DoubleClick(sender As Object, e As System.EventArgs) Handles lblCattleGroupCombo.DoubleClick
         OpenCattleGroupsForm(False, False)
     End Sub
-    Private Sub TSBDaySteps_Click(sender As Object, e As System.EventArgs)
+    Private Sub TSBDaySteps_Click(sender As Object, e As System.EventArgs) Handles TSBDaySteps.Click
         OpenDayStepsForm(False, False)
     End Sub
     Private Sub OpenDayStepsForm(ByVal AlwaysOpenNew As Boolean, ByVal ShowAsDialog As Boolean)
@@ -191,7 +191,7 @@ DoChange:
         End If
         Me.Cursor = Cursors.Default
     End Sub
-    Private Sub TSSBPrint_DropDownOpening(sender As Object, e As System.EventArgs)
+    Private Sub TSSBPrint_DropDownOpening(sender As Object, e As System.EventArgs) Handles TSSBPrint.DropDownOpening
         ' The list is rebuilt on every opening so it always matches the sheets that exist now.
         sender.DropDownItems.Clear()
 
@@ -201,11 +201,11 @@ DoChange:
         Next
     End Sub
 
-    Private Sub TSSBPrint_ButtonClick(sender As Object, e As System.EventArgs)
+    Private Sub TSSBPrint_ButtonClick(sender As Object, e As System.EventArgs) Handles TSSBPrint.ButtonClick
         HandlePrintSheet(fpsSimulation.ActiveSheet)
     End Sub
 
-    Private Sub TSSBPrint_DropDownItemClicked(sender As Object, e As System.Windows.Forms.ToolStripItemClickedEventArgs)
+    Private Sub TSSBPrint_DropDownItemClicked(sender As Object, e As System.Windows.Forms.ToolStripItemClickedEventArgs) Handles TSSBPrint.DropDownItemClicked
         Dim SheetName As String
         Dim Sheets As SheetViewCollection
         Dim ShtView As SheetView
@@ -271,7 +271,7 @@ DoChange:
     ''' Results are recalculated for the current program mode, then the sheet is redrawn to show
     ''' them.
     ''' </summary>
-    Private Sub btnRunProjections_Click(sender As Object, e As System.EventArgs)
+    Private Sub btnRunProjections_Click(sender As Object, e As System.EventArgs) Handles btnRunProjections.Click
         RunProjections()
         CurrentCG.ProgramMode = My.Settings.ProgramMode
         CurrentCG.PerformSummaryCalcs()
@@ -293,6 +293,7 @@ DoChange:
     Private Sub frmRecipesbyGroup_Closed(sender As Object, e As System.EventArgs) Handles Me.Closed
         ' Drops the shared reference so nothing keeps pointing at this closed form.
         FormSimulation = Nothing
+        If FormRecipesByGroup Is Me Then FormRecipesByGroup = Nothing
     End Sub
 
     Private Sub frmRecipesbyGroup_Resize(sender As Object, e As System.EventArgs) Handles Me.Resize
@@ -452,7 +453,7 @@ DoChange:
                 FormIsReLoading = False
                 fpsSimulation.ActiveSheet = fpsSimulation.Sheets(CurSheet)
                 fpsSimulation.Sheets(CurSheet).SetActiveCell(CurRow, CurCol)
-            Case RefreshWhat.Comboboxes
+            Case RefreshWhat.Selectors
                 'Load the CattleGroup combobox and set the selectedindex of the combo to the current group.
                 SelectorCombosBeingUpdated = True
                 InitializeComboBoxValues()

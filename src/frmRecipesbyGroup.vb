@@ -102,8 +102,9 @@ Partial Public Class frmRecipesbyGroup
     Private PeriodColsStart As Integer = 1
     Private PeriodColsEnd As Integer = 1
     ''' <summary>
-    ''' Recipe rows sit inside the expanded period block. They start at 34 (26 + 8) and end at 42
-    ''' when expanded, one row before the period block ends at 43.
+    ''' Starting values only. SetupFpSpread places the recipe rows between the period block and
+    ''' the conditions, outside the period block, so fpsSimulation_Change sends their edits to
+    ''' RecipeDataChanged; the period end and conditions rows move with them.
     ''' </summary>
     Private RecipeRowsStart As Integer = PeriodRowsStart + 8
     Private RecipeRowsShrunkEnd As Integer = RecipeRowsStart + 0

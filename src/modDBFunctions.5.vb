@@ -9,10 +9,6 @@ Imports FarPoint.Win.Spread
 
 Module modDBFunctions
 
-    ''' <summary>
-    ''' This single shared connection is used by every routine in this module.
-    ''' </summary>
-    Public SQLConn As SQLiteConnection
 
 #Region "'Feedlot' Methods"
 
@@ -33,7 +29,7 @@ Module modDBFunctions
         ' matching FeedlotName.
         If FeedlotID >= 0 Then Identifier = " WHERE FeedlotID =" & FeedlotID & ";"
         If FeedlotID < 0 Then
-            Identifier = " WHERE " & BaseIdentifier & SQLStr(FeedlotName) & "';"
+            Identifier = " WHERE " & BaseIdentifier & modDBFunctions.SQLStr(FeedlotName) & "';"
         End If
 
         ' An empty Variable or a Nothing newValue returns without changing anything and without a
@@ -41,7 +37,7 @@ Module modDBFunctions
         If Variable = "" Or IsNothing(newValue) Then Exit Sub
         Select Case Variable
             Case "FeedlotName", "ProgramVersion", "FeedlotType", "OwnerName", "ContactName", "Address", "Address2", "City", "State", "Zip", "Country", "Phone", "Phone2", "CellPhone", "Fax", "Email", "Comments", "Formulator"
-                Value = "'" & SQLStr(CStr(newValue)) & "'"
+                Value = "'" & modDBFunctions.SQLStr(CStr(newValue)) & "'"
             Case "FeedlotFileVersion"
                 Value = CInt(newValue).ToString
             Case "FeedlotID"
@@ -169,7 +165,7 @@ Module modDBFunctions
         'Handle situation where FeedName is blank - return an empty list
         If String.IsNullOrEmpty(FeedName) Then Return RecName
 
-        FeedNameVar = " WHERE (FeedName='" & SQLStr(FeedName) & "' AND Source='" & SQLStr(Source) & "' AND SourceID='" & SQLStr(SourceID) & "' AND Mill_ID='" & SQLStr(Mill_ID) & "') "
+        FeedNameVar = " WHERE (FeedName='" & modDBFunctions.SQLStr(FeedName) & "' AND Source='" & modDBFunctions.SQLStr(Source) & "' AND SourceID='" & modDBFunctions.SQLStr(SourceID) & "' AND Mill_ID='" & modDBFunctions.SQLStr(Mill_ID) & "') "
         'Handle situation where SortBy is blank
         If String.IsNullOrEmpty(SortBy) Then
             sortvar = ""
@@ -311,15 +307,15 @@ Module modDBFunctions
         OpenSQLConnectionWithPW("", "")
         ' Without a Recipe object only the name and dates are stored and no feeds are added.
         If IsNothing(Recipe) Then
-            sqlStr = "INSERT INTO Recipes ( RecipeName, DateFormulated, DateLastEdited ) VALUES ( '" & SQLStr(RecipeName) & "', '" & SQLDateStr(DateFormulated) & "', '" & nowStr & "' );"
+            sqlStr = "INSERT INTO Recipes ( RecipeName, DateFormulated, DateLastEdited ) VALUES ( '" & modDBFunctions.SQLStr(RecipeName) & "', '" & SQLDateStr(DateFormulated) & "', '" & nowStr & "' );"
         Else
             With Recipe
                 sqlStr = "INSERT INTO Recipes ( RecipeName, Formulator, DateFormulated, DateLastEdited, Notes, RecipeIndex ) VALUES ( '" &
-                         SQLStr(.Name) & "', '" &
-                         SQLStr(.Formulator) & "', '" &
+                         modDBFunctions.SQLStr(.Name) & "', '" &
+                         modDBFunctions.SQLStr(.Formulator) & "', '" &
                          SQLDateStr(.DateFormulated) & "', '" &
                          SQLDateStr(.DateLastEdited) & "', '" &
-                         SQLStr(.Notes) & "', " &
+                         modDBFunctions.SQLStr(.Notes) & "', " &
                          .RecipeIndex & " );"
 
             End With
@@ -359,14 +355,14 @@ Module modDBFunctions
     ''' </summary>
     Public Sub DBAddRecipeFeed(ByRef Recipe As clsRecipe, ByVal FeedIndex As Integer)
         Dim LastEditDate As String
-        Dim sqlStr As String
+        Dim sqlText As String
         Dim Feed As Object
         Dim cmd As SQLiteCommand
         Dim RecFeedID As Long
         LastEditDate = SQLDateTimeStr(Now)
         OpenSQLConnectionWithPW("", "")
         Feed = Recipe(FeedIndex)
-        sqlStr = "INSERT INTO RecipeFeeds ( RecipeID, FeedID, RecipeName, FeedName, Source, SourceID, Mill_ID, perDM, LastUpdateDate ) VALUES ( " &
+        sqlText = "INSERT INTO RecipeFeeds ( RecipeID, FeedID, RecipeName, FeedName, Source, SourceID, Mill_ID, perDM, LastUpdateDate ) VALUES ( " &
                  Recipe.RecipeID & ", " &
                  Feed.FeedID & ", '" &
                  SQLStr(Recipe.Name) & "', '" &
@@ -377,7 +373,7 @@ Module modDBFunctions
                  Recipe.perDM(FeedIndex).ToString(CultureInfo.InvariantCulture) & ", '" &
                  LastEditDate & "' );"
         Feed = Nothing
-        cmd = New SQLiteCommand(sqlStr, SQLConn)
+        cmd = New SQLiteCommand(sqlText, SQLConn)
         Try
             cmd.ExecuteNonQuery()
 
@@ -450,7 +446,7 @@ Module modDBFunctions
         Try
             ' date() drops the time of day, so two recipes with the same name formulated on the
             ' same day match; the first row returned wins.
-            sqlStr = "SELECT RecipeID FROM Recipes WHERE ( RecipeName='" & SQLStr(RecipeName) & "' AND date(DateFormulated)='" & SQLDateStr(DateFormulated) & "' );"
+            sqlStr = "SELECT RecipeID FROM Recipes WHERE ( RecipeName='" & modDBFunctions.SQLStr(RecipeName) & "' AND date(DateFormulated)='" & SQLDateStr(DateFormulated) & "' );"
             da = New SQLiteDataAdapter(sqlStr, SQLConn)
             da.Fill(dt)
             ' When no row matches, Rows(0) throws, and the caller receives -1 after the warning.

@@ -60,7 +60,7 @@ Partial Module modDBFunctions
         If LastEditedBy = "" Or Variable = "LastEditedBy" Or Variable = "EditedBy" Then
             EditStr = ""
         Else
-            EditStr = ", EditedBy='" & SQLStr(LastEditedBy) & "'"
+            EditStr = ", EditedBy='" & modDBFunctions.SQLStr(LastEditedBy) & "'"
         End If
 
         ' Both spellings are accepted so callers can pass either the property name or the column
@@ -89,7 +89,7 @@ Partial Module modDBFunctions
                 Case "FeedName", "Source", "SourceID", "Mill_ID", "JALNENEX_ID",
                      "FeedType", "Notes", "LastEditedBy", "EditedBy", "FeedDataSource"
 
-                    newStr = "'" & SQLStr(CStr(newValue)) & "'"
+                    newStr = "'" & modDBFunctions.SQLStr(CStr(newValue)) & "'"
                 Case "FeedID"
                     newStr = CLng(newValue).ToString
 
@@ -158,7 +158,7 @@ Partial Module modDBFunctions
     ''' </summary>
     Public Sub DBUpdateFeed(Feed As clsFeed, Optional FeedId As Long = -1)
 
-        Dim sqlstr, whereClause As String
+        Dim sqlText, whereClause As String
 
         OpenSQLConnectionWithPW("", "")
 
@@ -173,7 +173,7 @@ Partial Module modDBFunctions
                 whereClause = " WHERE ((FeedName='" & SQLStr(.Name) & "') AND (Source='" & SQLStr(.Source) & "') AND (SourceID='" & SQLStr(.SourceID) & "') AND (Mill_ID='" & SQLStr(.Mill_ID) & "')); "
             End If
 
-            sqlstr = "UPDATE FeedData Set FeedName='" & SQLStr(.Name) & "', " &
+            sqlText = "UPDATE FeedData Set FeedName='" & SQLStr(.Name) & "', " &
                     "Source='" & SQLStr(.Source) & "', " &
                     "SourceID='" & SQLStr(.SourceID) & "', " &
                     "Mill_ID='" & SQLStr(.Mill_ID) & "', " &
@@ -234,7 +234,7 @@ Partial Module modDBFunctions
         cmd.Transaction = oTrans
 
         Try
-            cmd.CommandText = sqlstr
+            cmd.CommandText = sqlText
             cmd.ExecuteNonQuery()
             oTrans.Commit()
         Catch ex As Exception

@@ -227,6 +227,8 @@ Partial Module modDBFunctions
     '  The following are updates to make when new variables are added to a table.
     Public Function DBUpdateFeedDataTable() As String
         Call OpenSQLConnectionWithPW("", "")
+        ' A FeedData already in the new layout has no LastEditedBy column and needs no update.
+        If CLng(New SQLiteCommand("SELECT COUNT(*) FROM pragma_table_info('FeedData') WHERE name = 'LastEditedBy';", SQLConn).ExecuteScalar()) = 0 Then Return "OK"
 
         Dim CreateStr As String
         Dim Command As SQLiteCommand

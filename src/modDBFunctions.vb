@@ -6,7 +6,7 @@ Partial Module modDBFunctions
     '*********************************************************************************************************
 
     'Database variables
-    Public Conn As New OleDb.OleDbConnection             'Connection object.
+    Public Conn As OleDb.OleDbConnection             'Connection object.
     ''' <summary>
     ''' One shared connection for the whole program; each database method opens it through the
     ''' Open... subs and leaves it open.
@@ -36,6 +36,7 @@ Partial Module modDBFunctions
         'Added revision history
         '*******************************************************************
         Dim CompareConn As String = DB_Provider & "Data Source=" & DBPath
+        If Conn Is Nothing Then Conn = New OleDb.OleDbConnection
         ' When the path is empty or unchanged, the connection is only reopened if closed; an open
         ' connection is left as it is.
         If DBPath = "" Or CompareConn = ConnStr Then        'No need to specify a filepath unless a new database is opened

@@ -16,6 +16,21 @@ Module modEnums
         Selectors
         ReDraw
         ReLoad
+        DataSet
+        DataEnv
+    End Enum
+
+    ''' <summary>
+    ''' Bit positions in My.Settings.Feeds_Edit_Dialog_Excluded_Sections, in the edit-feed dialog's section order.
+    ''' </summary>
+    Enum Feeds_Edit_Dialog_Excluded_Sections
+        General_Info = 0
+        Common_Edits = 1
+        MinVit = 2
+        FA = 3
+        Int_Dig = 4
+        Tabular = 5
+        Other = 6
     End Enum
 
     Enum DBGetWhichRows

@@ -614,6 +614,17 @@ Module modMisc
 
     End Function
 
+    ''' <summary>
+    ''' Splits Value into its bits: element i is True when bit i is set (32 elements).
+    ''' </summary>
+    Function Convert_Value_To_Bit_Positions(ByVal Value As Integer) As Boolean()
+        Dim Bits(31) As Boolean
+        For i As Integer = 0 To 31
+            Bits(i) = ((Value >> i) And 1) = 1
+        Next
+        Return Bits
+    End Function
+
     Public Function GetTranslatedItem(ByVal FarPointCellType As Object, ByVal EnglishItem As String) As String
 
         Try

@@ -176,10 +176,14 @@ ConnectionOK:
             ' Unlike the two values above, perDM has no fallback, so a null value here stops the
             ' load.
             perDM = CType(DR2("perDM"), Single)
-            R.perDM.Add(perDM)
+            ' The feed goes in as the open feedlot's own feed with this ID (with mill); a feed the
+            ' feedlot lacks is left out. RecipeFeedID -1 marks a feed not yet saved.
+            Dim Fd As clsFeed = FillFeeds(0, "", "", "", "", 0, "", "GetAllFeeds").Find(Function(F) F.IDWithMill = FeedID)
+            If Fd IsNot Nothing Then R.Add_Feed(Fd, perDM) : R.RecipeFeedID.Add(-1)
 
 
         Loop
+        DR2.Close()
 
         Return R
 

@@ -589,9 +589,9 @@ Module mod_Licensing
             hasLicenseInfo = True
         Else
             hasLicenseInfo = False
-            ' Without license data, the remaining days come from Evaluate_License_Data, and CInt
-            ' rounds the value.
-            License_Days_Remaining = CInt(Evaluate_License_Data())
+            ' Without license data, the remaining days come from Evaluate_License_Data. "LICENSE
+            ' EXPIRED", "SYSTEM CLOCK SET BACK" or any other non-number counts as no days left.
+            If Not Integer.TryParse(Evaluate_License_Data(), License_Days_Remaining) Then License_Days_Remaining = 0
         End If
 
         ' The renewal or activation dialog appears from 30 remaining days downward, including

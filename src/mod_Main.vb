@@ -44,10 +44,14 @@ Module mod_Main
         Try
             ' Each step has its own Try, so one failure does not stop later steps. The first Catch
             ' runs Log_Message as a filter; the second Catch runs only when Log_Message returns
-            ' False.
+            ' False. A failed licence check ends the program (after offering the reset of a corrupt
+            ' user settings file, which Check_License reads first).
             Check_License()
         Catch ex As Exception When Log_Message(ex)
         Catch ex As Exception
+            Check_Settings_Integrity()
+            MsgBox("The license check failed:  " & ex.Message, MsgBoxStyle.Critical, "License Error")
+            End
         End Try
 
         Try

@@ -264,9 +264,10 @@ Module mod_ProgramOperations
                 ' The flag is reset on each pass. Otherwise one rejected name would make every
                 ' later name fail too.
                 NewFarmNameIsGood = True
-                ' GetGoodFarmName returning "" is taken as Cancel.
+                ' GetGoodFarmName returning "" is taken as Cancel. A name that cleans to "" (only
+                ' spaces, or a bracket first) is refused the same way.
                 NewFarmName = GetGoodFarmName()
-                If NewFarmName = "" Then Exit Sub 'user clicked cancel, so go back
+                If GetCleanFarmName(NewFarmName) = "" Then Exit Sub 'user clicked cancel, so go back
                 FormMain.Refresh()
 
                 ' check that NewFarmName is not the name of an existing farm or a farm in the backup folders
@@ -275,7 +276,8 @@ Module mod_ProgramOperations
                 Dim CleanTestNewFarmName As String = GetCleanFarmName(NewFarmName)
                 Dim TestFarmNames() As String = Directory.GetFiles(Current_Farms_Folder_Path)
                 For Each TestFarmName As String In TestFarmNames
-                    TestNewFarmName = GetCleanFarmName(TestFarmName)
+                    ' Mono lists files with "/" before the name, and GetCleanFarmName splits at "\".
+                    TestNewFarmName = GetCleanFarmName(TestFarmName.Replace("/", "\"))
 
                     ' Both names are cleaned and trimmed, so date-time stamps and stray spaces
                     ' cannot hide a clash with an existing file.
@@ -291,7 +293,7 @@ Module mod_ProgramOperations
                 ' The backup folders are checked only if no current file already matched.
                 If NewFarmNameIsGood = True Then
                     For Each BackupFarmName As String In BackupFarmNames
-                        If GetFolderName(BackupFarmName) = CleanTestNewFarmName Then
+                        If GetFolderName(BackupFarmName.Replace("/", "\")) = CleanTestNewFarmName Then
                             NewFarmNameIsGood = False
                             Exit For
                         End If
@@ -380,6 +382,9 @@ Module mod_ProgramOperations
                 My.Settings.Item("JALNENEX_FeedlotConnectionString") = SQLConnStr
                 My.Settings.Save()
             End If
+            ' The new file is read in as Load_Farm does, so CurFeedlot, Economics, Recipes and the
+            ' other lists are its own and not those of the feedlot open before.
+            DBLoadEntireFeedlot(currentFarm)
 
         End If
 
@@ -751,10 +756,13 @@ Module mod_ProgramOperations
                 currentFarm = currentFarmMinusPath
                 Exit Sub
             End If
+            ' Mono's dialog and the command line give "/" paths, but the name functions below split
+            ' at "\". The paths compared with it below are turned the same way.
+            currentFarm = currentFarm.Replace("/", "\")
 
             ' Picking the open file is refused. Going on would copy and then delete the file the
             ' connection is using.
-            If currentFarm = currentFarmMinusPath Then
+            If currentFarm = currentFarmMinusPath.Replace("/", "\") Then
                 CleanPresentFarm = GetCleanFarmName(currentFarm)
                 msg = "'" & CleanPresentFarm & "' " & RM.GetString("is already open.") & "  " &
                       RM.GetString("Please select another Feedlot file and try again.")
@@ -795,7 +803,7 @@ Module mod_ProgramOperations
             ' Copy this file to backup folders and then current folder files:
             ' Note, the backup folder is simply a record of feedlot files before loading.
 
-            If currentFarm <> CurFileAndPathWithDateTime Then
+            If currentFarm <> CurFileAndPathWithDateTime.Replace("/", "\") Then
                 ' Overwrite is on, so loading the same stamped file again replaces its earlier
                 ' backup. When the source already is that backup path, nothing is copied and the
                 ' flag stops the delete below.

@@ -1,0 +1,49 @@
+''' <summary>
+''' The add, edit and delete path of the Economic Templates screen, run through the program's own
+''' database routines on a copy of the empty-feedlot template.
+''' </summary>
+Public Class EconomicsTests
+
+    <Fact>
+    Public Sub AddEditAndDeleteAnEconomicTemplate()
+        Dim Template As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Empty Feedlot.jalnenex_gc")
+        Dim DBFile As String = Path.Combine(Path.GetTempPath(), "EconomicsTest " & Guid.NewGuid().ToString("N") & ".jalnenex_gc")
+        File.Copy(Template, DBFile)
+        Try
+            ' The log folder of the installed program may not exist here.
+            VerboseLogging = False
+            ' The same call Load_Farm makes to open a feedlot file.
+            OpenSQLConnectionWithPW(DBFile, SQLDBPassword)
+            Assert.Equal(System.Data.ConnectionState.Open, SQLConn.State)
+
+            ' Add a copy of a template, as the Copy button does. DBAddEconomics fills in EconID.
+            Dim Econ As New clsEconomics(New clsEconomics("Test Prices", #1/15/2024#), "Test Copy")
+            DBAddEconomics(Econ.EconName, Econ.EconDate, Econ)
+            Assert.True(Econ.EconID > 0)
+
+            ' Edit a per-weight price, the notes and the name, as the grid, notes box and Rename do.
+            DBEditEconomics(Econ.EconName, Econ.EconDate, "PurchasePrice", 2.25!, Econ.EconID)
+            DBEditEconomics(Econ.EconName, Econ.EconDate, "Notes", "Steers' prices", Econ.EconID)
+            DBEditEconomics(Econ.EconName, Econ.EconDate, "EconName", "Renamed", Econ.EconID)
+
+            Dim Stored As clsEconomics = FillEconomics(0L, "", CStr(DefaultDate), DBGetWhichRows.AllRows).Single(Function(x) x.EconID = Econ.EconID)
+            Assert.Equal("Renamed", Stored.EconName)
+            Assert.Equal(#1/15/2024#, Stored.EconDate.Date)
+            Assert.Equal(2.25!, Stored.PurchasePrice)
+            Assert.Equal("Steers' prices", Stored.Notes)
+
+            DBDeleteEconomics(Stored.EconName, Stored.EconDate, Stored.EconID)
+            Assert.DoesNotContain(FillEconomics(0L, "", CStr(DefaultDate), DBGetWhichRows.AllRows), Function(x) x.EconID = Econ.EconID)
+        Finally
+            SQLConn.Close()
+            SQLConnStr = ""
+            GC.Collect()
+            GC.WaitForPendingFinalizers()
+            Try
+                File.Delete(DBFile)
+            Catch ex As Exception
+            End Try
+        End Try
+    End Sub
+
+End Class

@@ -1,0 +1,35 @@
+''' <summary>
+''' The Feed Pricing regression (clsFeedPricing) against a fit of the same numbers worked out
+''' independently, in exact rational arithmetic on the same single-precision inputs.
+''' </summary>
+Public Class FeedPricingTests
+
+    <Fact>
+    Public Sub RegressionOfDMPriceOnCPAndNDFMatchesIndependentFit()
+        ' As-fed price, DM, CP, NDF for seven grains. The fourth is left out of the analysis.
+        Dim Data As Single(,) = {{210, 88, 9.0, 10.0}, {245, 89, 10.5, 12.0}, {190, 87, 8.5, 9.0}, {400, 90, 11.0, 11.0},
+                                 {300, 90, 14.0, 20.0}, {260, 91, 12.0, 15.5}, {230, 86, 9.8, 18.0}}
+        Dim Fds As New List(Of clsFeed)
+        For i As Integer = 0 To 6
+            Dim Fd As New clsFeed("Grain " & i, "TESTER", CStr(i), "TESTMILL")
+            Fd.FeedType = "Grain"
+            Fd.WorkingPrice = Data(i, 0) : Fd.DM = Data(i, 1) : Fd.CP = Data(i, 2) : Fd.NDF = Data(i, 3)
+            Fds.Add(Fd)
+        Next
+        Dim Selected As Boolean() = {True, True, True, False, True, True, True}
+
+        ' Built as btnAnalyzeFeeds_Click builds it (frmFeedPricing.7.vb:330).
+        Dim FP As New clsFeedPricing(Fds, "WorkingPrice_DM", New List(Of String) From {"CP", "NDF"}, Selected)
+
+        Assert.False(FP.RegressionFailed)
+        Assert.Equal(6, FP.Observations)
+        Assert.Equal(79.3023402724733, FP.Parameters(0), 6)      ' intercept
+        Assert.Equal(14.941036727194573, FP.Parameters(1), 6)    ' per unit of CP
+        Assert.Equal(2.2455073842115687, FP.Parameters(2), 6)    ' per unit of NDF
+        Assert.Equal(0.9647126125451709, FP.RSquared, 9)
+        ' The fifth feed, after the one left out: predicted and actual as-fed prices.
+        Assert.Equal(300.04830192368587, FP.PredictedDepValuesAF(4), 6)
+        Assert.Equal(300.0, FP.SuppliedDepValuesAF(4), 4)
+    End Sub
+
+End Class

@@ -1,0 +1,50 @@
+''' <summary>
+''' The add, edit and delete path of the Feeds screen, run through the program's own database
+''' routines on a copy of the empty-feedlot template.
+''' </summary>
+Public Class FeedsTests
+
+    <Fact>
+    Public Sub AddEditRenameAndDeleteAFeed()
+        Dim Template As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Empty Feedlot.jalnenex_gc")
+        Dim DBFile As String = Path.Combine(Path.GetTempPath(), "FeedsTest " & Guid.NewGuid().ToString("N") & ".jalnenex_gc")
+        File.Copy(Template, DBFile)
+        Try
+            ' The same call Load_Farm makes to open a feedlot file.
+            OpenSQLConnectionWithPW(DBFile, SQLDBPassword)
+            Assert.Equal(System.Data.ConnectionState.Open, SQLConn.State)
+
+            ' Add: DBAddFeed fills in the new FeedID.
+            Dim Fd As New clsFeed("Test Corn", "TESTER", "00001", GetProMill_ID())
+            DBAddFeed(Fd)
+            Assert.True(Fd.FeedID > 0)
+
+            ' Edit a value, then rename, as a grid edit does.
+            DBEditFeed(Fd, "WorkingPrice", 150.5!, "TESTER", False)
+            Fd.Name = "Test Barley"
+            DBEditFeed(Fd, "FeedName", Fd.Name, "TESTER", False)
+            DBUpdateProFeedIDInRecipeFeeds(Fd)
+
+            Dim Stored As clsFeed = FillFeeds(0, "", "", "", "", 0, "", "GetAllFeeds", DBSortOrder.NameAscending).Single(Function(f) f.FeedID = Fd.FeedID)
+            Assert.Equal("Test Barley", Stored.Name)
+            Assert.Equal(150.5!, Stored.WorkingPrice)
+            Assert.Equal("TESTER", Stored.LastEditedBy)
+
+            ' Delete: allowed because no recipe uses the feed.
+            Assert.Empty(DBGetRecipesContainingFeed("RecipeName", Fd.FeedID))
+            DBDeleteFeedFromRecipeFeeds(Fd.FeedID)
+            DBDeleteFeed(Fd.FeedID)
+            Assert.DoesNotContain(FillFeeds(0, "", "", "", "", 0, "", "GetAllFeeds", DBSortOrder.NameAscending), Function(f) f.FeedID = Fd.FeedID)
+        Finally
+            SQLConn.Close()
+            SQLConnStr = ""
+            GC.Collect()
+            GC.WaitForPendingFinalizers()
+            Try
+                File.Delete(DBFile)
+            Catch ex As Exception
+            End Try
+        End Try
+    End Sub
+
+End Class

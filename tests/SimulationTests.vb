@@ -1,0 +1,73 @@
+''' <summary>
+''' The recipe-percentage edit of a period on the Simulation screen, run the way RecipeDataChanged
+''' runs it for a recipe defined by DM, on a copy of the empty-feedlot template.
+''' </summary>
+Public Class SimulationTests
+
+    <Fact>
+    Public Sub EditingAPeriodsRecipePercentageIsStored()
+        Dim Template As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Empty Feedlot.jalnenex_gc")
+        Dim DBFile As String = Path.Combine(Path.GetTempPath(), "SimulationTest " & Guid.NewGuid().ToString("N") & ".jalnenex_gc")
+        File.Copy(Template, DBFile)
+        Try
+            ' The log folder of the installed program may not exist here.
+            VerboseLogging = False
+            ' The same call Load_Farm makes to open a feedlot file, after Load_Farm's close.
+            SQLConn.Close()
+            OpenSQLConnectionWithPW(DBFile, SQLDBPassword)
+            Assert.Equal(System.Data.ConnectionState.Open, SQLConn.State)
+
+            ' Two feeds and a 60/40 DM recipe. The recipe rows are written directly; the period's
+            ' recipe is then read as the program reads it.
+            Dim Corn As New clsFeed("Test Corn", "TESTER", "00001", GetProMill_ID()) With {.DM = 88}
+            Dim Silage As New clsFeed("Test Silage", "TESTER", "00002", GetProMill_ID()) With {.DM = 35}
+            DBAddFeed(Corn)
+            DBAddFeed(Silage)
+            Dim RecipeID As Long = CLng(RunSQL("INSERT INTO Recipes (RecipeName, DateFormulated, DateLastEdited) VALUES (@Name, '2024-01-01', '2024-01-01'); SELECT last_insert_rowid();", "Test Ration"))
+            For Each Fd In {New With {.Feed = Corn, .perDM = 60.0!}, New With {.Feed = Silage, .perDM = 40.0!}}
+                RunSQL("INSERT INTO RecipeFeeds (RecipeID, FeedID, RecipeName, FeedName, Source, SourceID, Mill_ID, perDM) VALUES (@RecipeID, @FeedID, @RecipeName, @FeedName, @Source, @SourceID, @Mill_ID, @perDM);",
+                       RecipeID, Fd.Feed.FeedID, "Test Ration", Fd.Feed.Name, Fd.Feed.Source, Fd.Feed.SourceID, Fd.Feed.Mill_ID, Fd.perDM)
+            Next
+            Dim Period As New clsPeriods("Period 1", #1/1/2024#) With {.PeriodRecipeName = "Test Ration"}
+            Period.PeriodRecipe = FillRecipes(RecipeID, "", "GetOneRecipe").Single()
+
+            ' The edit: the silage row of the period's column set to 50 % of DM.
+            Period.PeriodRecipe.perDM(Silage.ID) = 50
+            Period.PeriodRecipe.ReDefine_perAF_from_perDM(100)
+            DBEditRecipeperDM(Period.PeriodRecipe.RecipeID, Period.PeriodRecipe.RecipeFeedID(Silage.ID), 50)
+
+            ' Read back as LoadCattleGroup does after the edit: the new share is stored, the other is
+            ' kept and the as-fed shares follow from the stored feeds.
+            Dim Stored As clsRecipe = FillRecipes(RecipeID, "", "GetOneRecipe").Single()
+            Assert.Equal(50.0!, Stored.perDM(Silage.ID))
+            Assert.Equal(60.0!, Stored.perDM(Corn.ID))
+            Assert.Equal(Period.PeriodRecipe.perAsFed(Silage.ID), Stored.perAsFed(Silage.ID), 3)
+            ' 50 / 0.35 of silage against 60 / 0.88 of corn: about 67.7 % of the as-fed weight.
+            Assert.Equal(67.7, Stored.perAsFed(Silage.ID), 1)
+        Finally
+            SQLConn.Close()
+            SQLConnStr = ""
+            GC.Collect()
+            GC.WaitForPendingFinalizers()
+            Try
+                File.Delete(DBFile)
+            Catch ex As Exception
+            End Try
+        End Try
+    End Sub
+
+    ''' <summary>
+    ''' Runs SQL on the open feedlot with Values bound in order to its @ parameters.
+    ''' </summary>
+    Private Shared Function RunSQL(SQL As String, ParamArray Values() As Object) As Object
+        Using Cmd = SQLConn.CreateCommand()
+            Cmd.CommandText = SQL
+            Dim Names = System.Text.RegularExpressions.Regex.Matches(SQL, "@\w+")
+            For i As Integer = 0 To Values.Length - 1
+                Cmd.Parameters.AddWithValue(Names(i).Value, Values(i))
+            Next
+            Return Cmd.ExecuteScalar()
+        End Using
+    End Function
+
+End Class
