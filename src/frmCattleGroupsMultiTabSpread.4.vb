@@ -40,7 +40,6 @@ Partial Public Class frmCattleGroupsMultiTabSpread
             ' weight and head count, since there is no previous period to chain from.
             If CurrentCG.Periods.Count <= 0 Then
                 NewPeriod = New clsPeriods(NewPeriodName, Today)
-                CurrentCG.Periods.Add(NewPeriod)
                 NewPeriod.PeriodID = CType(-1, Int64)
                 NewPeriod.GroupID = CurrentCG.GroupID
                 NewPeriod.GroupName = CurrentCG.GroupName

@@ -106,6 +106,7 @@ Public Class frmDaySteps
         SetupFormText()
         SetupToolTips()
         LoadCattleGroups()
+        If FormIsClosing Then FormMain.TSSLabelMain.BackColor = cStatusBackColor : FormMain.TSSLabelMain.Text = "" : Exit Sub
         GenerateDaySteps()
         InitializeComboBoxValues()
         SetupFpSpread()
@@ -137,7 +138,7 @@ Public Class frmDaySteps
         Else
             If My.Settings.CattleGroupsCount = 0 Then
                 MsgBox(RM.GetString("There are no Cattle Groups defined.  Please define a Cattle Group before opening this form."), MsgBoxStyle.OkOnly, RM.GetString("No Cattle Groups Defined"))
-                Me.Close()
+                FormIsClosing = True
                 Exit Sub
             End If
         End If
@@ -675,6 +676,7 @@ Public Class frmDaySteps
     Private Sub frmDaySteps_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         ' Most handlers check FormShown, so values set during loading do not start rebuilds.
         FormShown = True
+        If FormIsClosing Then Me.Close()
     End Sub
     Private Sub frmDaySteps_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         ' Lets handlers skip their work once closing has started.
@@ -907,7 +909,7 @@ Public Class frmDaySteps
 #End Region
 #Region " Setup Selectors "
     Private Sub NUDDayStepSelector_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles NUDDayStepSelector.Validating
-        HandleNUDDayStepSelectorChanged()
+        If Not FormIsClosing Then HandleNUDDayStepSelectorChanged()
     End Sub
     Private Sub HandleNUDDayStepSelectorChanged()
         'See if it is a valid step.
@@ -942,7 +944,7 @@ Public Class frmDaySteps
     End Sub
 
     Private Sub NUDSetDecimalPlaces_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles NUDSetDecimalPlaces.Validating
-        HandleNUDSetDecimalPlacesChanged()
+        If Not FormIsClosing Then HandleNUDSetDecimalPlacesChanged()
     End Sub
     Private Sub HandleNUDSetDecimalPlacesChanged()
         If NUDSetDecimalPlaces.Value < 1 Or NUDSetDecimalPlaces.Value > 5 Then
@@ -1098,7 +1100,7 @@ Public Class frmDaySteps
         End Try
     End Sub
     Private Sub NUDManualDMIEnvAdj_Validating(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles NUDManualDMIEnvAdj.Validating
-        HandleManualDMIEnvAdjChanged()
+        If Not FormIsClosing Then HandleManualDMIEnvAdjChanged()
     End Sub
     Private Sub NUDManualDMIEnvAdj_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles NUDManualDMIEnvAdj.KeyPress
         If e.KeyChar = Microsoft.VisualBasic.ChrW(13) Then

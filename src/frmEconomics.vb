@@ -373,14 +373,14 @@ Public Class frmEconomics
     End Function
 
     Private Sub TSBCreateEconomics_Click(sender As Object, e As EventArgs) Handles TSBCreateEconomics.Click
-        ' Toolstrip clicks do not take the focus, so the notes box gets no Leave. Save them first.
-        SaveNotes()
         Dim NewName As String = GetNewEconName(RM.GetString("Please enter a name for the new Economic Template"), RM.GetString("New Economic Template"))
         If NewName = "" Then Exit Sub
         AddEconomics(New clsEconomics(NewName, Today))
     End Sub
 
     Private Sub TSBCopyEconomics_Click(sender As Object, e As EventArgs) Handles TSBCopyEconomics.Click
+        ' Toolstrip clicks do not take the focus, so the notes box gets no Leave. The notes are
+        ' saved first, so the copy carries them.
         SaveNotes()
         Dim NewName As String = GetNewEconName(RM.GetString("Please enter a name for the copy of the Economic Template"), CurEconomics.EconName)
         If NewName = "" Then Exit Sub
@@ -393,6 +393,8 @@ Public Class frmEconomics
     ''' Saves a new template, reloads the list and shows the new one.
     ''' </summary>
     Private Sub AddEconomics(ByVal NewEcon As clsEconomics)
+        ' Saved before the reload replaces the template objects.
+        SaveNotes()
         DBAddEconomics(NewEcon.EconName, NewEcon.EconDate, NewEcon)
         Dim Econ As clsEconomics = LoadEconomics(NewEcon.EconID)
         PopulateEconomicsCombo()

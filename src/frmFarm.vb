@@ -533,7 +533,7 @@ Public Class frmFarm
         FormFeedlot = Nothing
     End Sub
 #End Region
-    Private Sub frmFarm_Enter(sender As Object, e As EventArgs) Handles MyBase.Enter
+    Private Sub frmFarm_Enter(sender As Object, e As EventArgs) Handles MyBase.Enter, MyBase.GotFocus
         Me.BringToFront()
     End Sub
 

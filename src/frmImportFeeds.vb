@@ -170,6 +170,8 @@ Public Class frmImportFeeds
         lblSearchFor.ForeColor = Color.Black
         lblSearchIn.ForeColor = Color.Black
         lblSelectedFeeds.ForeColor = Color.Black
+        lblAvailableFeeds.ForeColor = Color.Black
+        clbFeedLocations.ForeColor = SystemColors.WindowText
 
         Set_Up_Available_Feeds()
         Format_Selected_Feeds_Spread()
@@ -706,7 +708,9 @@ Public Class frmImportFeeds
             MsgBox(repMSG, vbInformation, RM.GetString("Corrupted Feedbank(s) Excluded"))
 
             ' Runs backwards so that RemoveAt does not shift items that are still to be compared.
-            ' Removed feedbanks are not offered again while this form is open.
+            ' Removed feedbanks are not offered again while this form is open. Removing the selected
+            ' item can raise SelectedIndexChanged, which must not start another search meanwhile.
+            Dim WasSettingUp As Boolean = SettingUp : SettingUp = True
             For i = 0 To List_CorruptedFBs.Count - 1
                 For v As Integer = clbFeedLocations.Items.Count - 1 To 0 Step -1
                     If clbFeedLocations.Items(v).ToString = List_CorruptedFBs(i) Then
@@ -714,6 +718,7 @@ Public Class frmImportFeeds
                     End If
                 Next
             Next
+            SettingUp = WasSettingUp
         End If
 
         'Update the form items for the current number of available feeds.

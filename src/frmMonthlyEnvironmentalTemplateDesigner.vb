@@ -149,6 +149,8 @@ Public Class frmMonthlyEnvironmentalTemplateDesigner
                 .Cells(6, m).Value = DisplaySmDepth(MET.MudDepth(m))
                 .Cells(7, m).Value = GetTranslatedItem(comboCoatCondCT, MET.CoatCond(m))
                 .Cells(8, m).Value = DisplaySmDepth(MET.HairDepth(m))
+                ' Wide enough for the coat condition text.
+                .SetColumnWidth(m, Math.Max(70, CInt(.Columns(m).GetPreferredWidth())))
             Next
             SetRowHeights(fpsvEnvTemplate, 0, .RowCount - 1, My.Settings.RowHeightMultiplier)
         End With
@@ -316,7 +318,7 @@ Public Class frmMonthlyEnvironmentalTemplateDesigner
     End Sub
 #End Region
 
-    Private Sub frmMonthlyEnvironmentalTemplateDesigner_Enter(sender As Object, e As EventArgs) Handles MyBase.Enter
+    Private Sub frmMonthlyEnvironmentalTemplateDesigner_Enter(sender As Object, e As EventArgs) Handles MyBase.Enter, MyBase.GotFocus
         Me.BringToFront()
     End Sub
 

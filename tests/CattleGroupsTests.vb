@@ -94,6 +94,7 @@ Public Class CattleGroupsTests
             Assert.Equal(150L, Stored.NumAnimalsPurchased)
         Finally
             SQLConn.Close()
+            SQLConnStr = ""
             File.Delete(DbFile)
         End Try
     End Sub

@@ -35,6 +35,8 @@ Public Class FeedlotFileTests
             DBAddRecipe(Recipe.Name, Recipe.DateFormulated, Recipe)
             SQLConn.Close()
             currentFarm = ""
+            ' A later start: the copy Load_Farm makes gets a new time stamp, not this file's name.
+            Threading.Thread.Sleep(1100)
 
             ' File › Open after a restart, with the path as Mono's dialog gives it: a backup is
             ' kept and a new copy opened.

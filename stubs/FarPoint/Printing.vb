@@ -124,6 +124,14 @@ Namespace FarPoint.Win.Spread
 
         Public Sub PrintPage(sender As Object, e As PrintPageEventArgs)
             Dim g = e.Graphics
+            ' Points scaled by 0.72 are the same hundredths of an inch; on a printer (not a
+            ' preview) Mono draws text too large and clipped away in Display units. Mono's
+            ' preview page stays upright for Landscape, so the landscape page is turned onto it.
+            If Not DirectCast(sender, PrintDocument).PrintController.IsPreview Then
+                g.PageUnit = GraphicsUnit.Point : g.ScaleTransform(0.72F, 0.72F)
+            ElseIf e.PageSettings.Landscape AndAlso e.PageBounds.Width < e.PageBounds.Height Then
+                g.TranslateTransform(e.PageBounds.Width, 0) : g.RotateTransform(90)
+            End If
             Dim area = e.MarginBounds
             Dim headH = DrawHeaderFooter(g, info.Header, area, True, True)
             Dim footH = DrawHeaderFooter(g, info.Footer, area, False, True)
