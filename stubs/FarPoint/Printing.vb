@@ -124,10 +124,11 @@ Namespace FarPoint.Win.Spread
 
         Public Sub PrintPage(sender As Object, e As PrintPageEventArgs)
             Dim g = e.Graphics
-            ' Points scaled by 0.72 are the same hundredths of an inch; on a printer (not a
-            ' preview) Mono draws text too large and clipped away in Display units. Mono's
-            ' preview page stays upright for Landscape, so the landscape page is turned onto it.
-            If Not DirectCast(sender, PrintDocument).PrintController.IsPreview Then
+            ' On a printer (not a preview) Mono draws text 100/72 too large and out of place in
+            ' Display units; points scaled by 0.72 keep the hundredths of an inch and bring the
+            ' text back to size. Mono's preview page stays upright for Landscape, so the
+            ' landscape page is turned onto it.
+            If Type.GetType("Mono.Runtime") IsNot Nothing AndAlso Not DirectCast(sender, PrintDocument).PrintController.IsPreview Then
                 g.PageUnit = GraphicsUnit.Point : g.ScaleTransform(0.72F, 0.72F)
             ElseIf e.PageSettings.Landscape AndAlso e.PageBounds.Width < e.PageBounds.Height Then
                 g.TranslateTransform(e.PageBounds.Width, 0) : g.RotateTransform(90)
