@@ -501,15 +501,15 @@ Public Class clsProfitProjections
                 End If
             Next PDPeriod
             For i = 0 To purch_prices
-                ' The arrays hold $/cwt values, and the cattle group is given 100 times that
-                ' value. For example, 150 becomes 15000.
-                _CattleGroup.PurchasePrice = 100 * PurchPrices(i)
+                ' The arrays hold prices in the cattle group's own units, so they are given as
+                ' they are.
+                _CattleGroup.PurchasePrice = PurchPrices(i)
                 ' This is set once per (ingredient, purchase) pair before the sale loop, because
                 ' it depends on the purchase and ingredient prices but not on the sale price. It
                 ' is stored as BrkEvenSalePrice(k, i).
                 BrkEvenSalePrice(k, i) = _CattleGroup.CalcBreakevenAvgSalesPrice
                 For j = 0 To sale_prices
-                    _CattleGroup.SaleChoicePrice = 100 * SalePrices(j)
+                    _CattleGroup.SaleChoicePrice = SalePrices(j)
                     ' Stored as Profits(ingredient index, purchase index, sale index).
                     Profits(k, i, j) = _CattleGroup.CalcNetIncomePerHeadSold
                 Next j
@@ -518,7 +518,7 @@ Public Class clsProfitProjections
             ' while this runs. Results are stored as BrkEvenPurchPrice(ingredient index, sale
             ' index).
             For j = 0 To sale_prices
-                _CattleGroup.SaleChoicePrice = 100 * SalePrices(j)
+                _CattleGroup.SaleChoicePrice = SalePrices(j)
                 BrkEvenPurchPrice(k, j) = _CattleGroup.CalcBreakevenPurchPrice
             Next j
 

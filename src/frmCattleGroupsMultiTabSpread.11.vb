@@ -12,8 +12,8 @@ Partial Public Class frmCattleGroupsMultiTabSpread
     Private Sub OpenDayStepsForm(ByVal AlwaysOpenNew As Boolean, ByVal ShowAsDialog As Boolean)
         Cursor = Cursors.WaitCursor
         Dim f As Boolean = OpenFormOfSpecifiedType("frmDaySteps", False, False)
-        ' SelectedIndex is -1 when no group is selected.
-        FormDaySteps.SetCurrentCattleGroup(comboCattleGroup.SelectedIndex)
+        ' Selected by GroupID, since this form's list order can differ from Day Steps' own list.
+        FormDaySteps.comboCattleGroup.SelectedValue = CurrentCG.GroupID
         Cursor = Cursors.Default
     End Sub
 

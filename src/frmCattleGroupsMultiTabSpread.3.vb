@@ -285,6 +285,9 @@ Partial Public Class frmCattleGroupsMultiTabSpread
             For Each CCG As clsCattleGroup In CattleGroups
 
                 CCG.ProgramMode = tmpProgramMode
+                ' Brings the periods' mode and the summed totals of every group, not only the
+                ' current one, in line with the mode before they are shown.
+                CCG.PerformSummaryCalcs()
 
                 Col = Col + 1
                 ' The row resets for every group, so each column repeats the same 35-row layout
