@@ -6,7 +6,7 @@ Public Class clsGroupDayStepsAcct
 
     ''' <summary>
     ''' Arrays declared with this bound have 451 elements, indexes 0 to 450. The constructors keep
-    ''' them only when the day count equals this value.
+    ''' them only when the upper bound they need equals this value.
     ''' </summary>
     Const DEFMAXNUMDAYS As Integer = 450
 
@@ -65,9 +65,9 @@ Public Class clsGroupDayStepsAcct
 
         ' Redim arrays
         Dim intUB As Integer = Me.TtlDaysInPeriods + 1
-        ' ReDim discards the declared arrays. When the count equals DEFMAXNUMDAYS, the declared
+        ' ReDim discards the declared arrays. When intUB equals DEFMAXNUMDAYS, the declared
         ' arrays with upper bound 450 stay.
-        If Not TtlDaysInPeriods = DEFMAXNUMDAYS Then
+        If Not TtlDaysInPeriods = DEFMAXNUMDAYS - 1 Then
             ReDim StepDate(intUB)
             ReDim PeriodID(intUB)
             ReDim PeriodName(intUB)
@@ -101,7 +101,7 @@ Public Class clsGroupDayStepsAcct
         ' Rows written are 0, one per period day, and the closing row. The upper bound must be at
         ' least the sum of PeriodDays plus 1.
         Dim intUB As Integer = TtlDaysInPeriods + 2
-        If Not TtlDaysInPeriods = DEFMAXNUMDAYS Then
+        If Not TtlDaysInPeriods = DEFMAXNUMDAYS - 2 Then
             ReDim StepDate(intUB)
             ReDim PeriodID(intUB)
             ReDim PeriodName(intUB)

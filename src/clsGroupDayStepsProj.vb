@@ -124,9 +124,9 @@ Public Class clsGroupDayStepsProj
         'the initial values are in StepDate(1), etc) plus 1 additional element for when the forumulas
         'try to add the next days value to the next row and the final row's next day doesn't exist.
 
-        If TtlDaysInPeriods <> DEFMAXNUMDAYS Then
-            ' At exactly DEFMAXNUMDAYS no ReDim happens, and the arrays keep their declared upper
-            ' bound of 450.
+        If TtlDaysInPeriods <> DEFMAXNUMDAYS - 2 Then
+            ' When tmpCount equals DEFMAXNUMDAYS no ReDim happens, and the arrays keep their
+            ' declared upper bound of 450.
             ReDim StepDate(tmpCount)
             ReDim PeriodID(tmpCount)
             ReDim PeriodName(tmpCount)
@@ -182,7 +182,7 @@ Public Class clsGroupDayStepsProj
         'the initial values are in GroupDayStepsProj.StepDate(0), etc) plus 1 additional 
         'element for when the forumulas try to add the next days value to the next row
         'and the final row's next day doesn't exist.
-        If TtlDaysInPeriods <> DEFMAXNUMDAYS Then
+        If TtlDaysInPeriods <> DEFMAXNUMDAYS - 2 Then
             'this check makes this program a bit faster (avoids an unneeded redim)
             ReDim StepDate(tmpCount)
             ReDim PeriodID(tmpCount)

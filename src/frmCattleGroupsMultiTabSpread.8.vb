@@ -359,7 +359,7 @@ Partial Public Class frmCattleGroupsMultiTabSpread
 
     End Sub
 
-    Private Sub frmCattleGroups_Enter(sender As Object, e As System.EventArgs) Handles Me.Enter
+    Private Sub frmCattleGroups_Enter(sender As Object, e As System.EventArgs) Handles Me.Enter, Me.Activated
         Dim TempSheetIndex As Integer
         Dim TempRowIndex As Integer
         Dim TempColIndex As Integer

@@ -1186,7 +1186,7 @@ Public Class frmDaySteps
     ''' FormIsReLoading keeps the checkbox and combo handlers from reacting to the values LoadForm
     ''' sets.
     ''' </summary>
-    Private Sub frmDaySteps_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Enter
+    Private Sub frmDaySteps_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Enter, Me.Activated
         Select Case RefreshWht
             Case RefreshWhat.None
             Case RefreshWhat.ReDraw

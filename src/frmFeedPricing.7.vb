@@ -145,7 +145,7 @@ Partial Public Class frmFeedPricing
 
     End Sub
 
-    Private Sub frmFeedPricing_Enter(sender As Object, e As EventArgs) Handles MyBase.Enter
+    Private Sub frmFeedPricing_Enter(sender As Object, e As EventArgs) Handles MyBase.Enter, MyBase.Activated
         Dim RW As RefreshWhat
 
         ' 0 means nothing is pending, 2 means redraw and 3 means reload then redraw. Resetting to

@@ -88,7 +88,7 @@ Public Class frmFeeds
         End If
     End Sub
 
-    Private Sub frmFeeds_Enter(sender As Object, e As EventArgs) Handles MyBase.Enter, MyBase.GotFocus
+    Private Sub frmFeeds_Enter(sender As Object, e As EventArgs) Handles MyBase.Enter, MyBase.GotFocus, MyBase.Activated
         Select Case RefreshWht
             Case RefreshWhat.ReLoad
                 LoadFeeds()

@@ -1399,7 +1399,7 @@ Public Class frmRecipes
     ''' Selectors refreshes the DefinedBy combo and redraws. ReLoad reloads Recipes from the database,
     ''' which may change CurrentRecipe, then redraws.
     ''' </summary>
-    Private Sub frmRecipes_Enter(sender As Object, e As EventArgs) Handles MyBase.Enter, MyBase.GotFocus
+    Private Sub frmRecipes_Enter(sender As Object, e As EventArgs) Handles MyBase.Enter, MyBase.GotFocus, MyBase.Activated
         Select Case RefreshWht
             Case RefreshWhat.None       ' No refresh required, just use the information already on the screen.
             Case RefreshWhat.Selectors  ' refresh combo boxes, then just use the information already on the screen.

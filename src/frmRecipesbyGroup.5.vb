@@ -429,7 +429,7 @@ DoChange:
     ''' <summary>
     ''' Acts once on whatever refresh another form requested, then clears the request.
     ''' </summary>
-    Private Sub frmRecipesbyGroup_Enter(sender As Object, e As System.EventArgs) Handles Me.Enter
+    Private Sub frmRecipesbyGroup_Enter(sender As Object, e As System.EventArgs) Handles Me.Enter, Me.Activated
         'This is here instead of in form activated because this gets triggered when a messagebox closes and the form is re-activated.
         'If the very last value that was entered into a cell in this form as editmode was started and then exited caused the messagebox to come up (outside data], then
         'when the user clicks 'ok', the form is brought back to the front.

@@ -36,7 +36,7 @@ Partial Module modMain
                     Else
                         ' Only focuses the existing window. It is not recreated or reset, so it
                         ' keeps whatever state it had.
-                        FormFeedlot.Focus()
+                        FormFeedlot.Activate()
                     End If
 
                 Case Is = "frmEconomics"
@@ -46,7 +46,7 @@ Partial Module modMain
                         FormEconomics.MdiParent = FormMain
                         FormEconomics.Show()
                     Else
-                        FormEconomics.Focus()
+                        FormEconomics.Activate()
                     End If
 
                 Case Is = "frmMonthlyEnv"
@@ -56,7 +56,7 @@ Partial Module modMain
                         FormMonthlyEnv.MdiParent = FormMain
                         FormMonthlyEnv.Show()
                     Else
-                        FormMonthlyEnv.Focus()
+                        FormMonthlyEnv.Activate()
                     End If
 
                 Case Is = "frmFeeds"
@@ -66,7 +66,7 @@ Partial Module modMain
                         FormFeeds.MdiParent = FormMain
                         FormFeeds.Show()
                     Else
-                        FormFeeds.Focus()
+                        FormFeeds.Activate()
                     End If
 
                 Case Is = "frmEditFeed"
@@ -83,7 +83,7 @@ Partial Module modMain
                             FormEditFeed.Show()
                         End If
                     Else
-                        FormEditFeed.Focus()
+                        FormEditFeed.Activate()
                     End If
 
                 Case Is = "frmRecipe"
@@ -93,7 +93,7 @@ Partial Module modMain
                         FormRecipe.MdiParent = FormMain
                         FormRecipe.Show()
                     Else
-                        FormRecipe.Focus()
+                        FormRecipe.Activate()
                     End If
 
                 Case Is = "frmCattleGroups"
@@ -103,7 +103,7 @@ Partial Module modMain
                         FormCattleGroups.MdiParent = FormMain
                         FormCattleGroups.Show()
                     Else
-                        FormCattleGroups.Focus()
+                        FormCattleGroups.Activate()
                     End If
 
                 Case Is = "frmSimulation"
@@ -113,7 +113,7 @@ Partial Module modMain
                         FormSimulation.MdiParent = FormMain
                         FormSimulation.Show()
                     Else
-                        FormSimulation.Focus()
+                        FormSimulation.Activate()
                     End If
 
                 Case Is = "frmRecipesByGroup"
@@ -123,7 +123,7 @@ Partial Module modMain
                         FormRecipesByGroup.MdiParent = FormMain
                         FormRecipesByGroup.Show()
                     Else
-                        FormRecipesByGroup.Focus()
+                        FormRecipesByGroup.Activate()
                     End If
 
                 Case Is = "frmDaySteps"
@@ -139,7 +139,7 @@ Partial Module modMain
                             FormDaySteps.Show()
                         End If
                     Else
-                        FormDaySteps.Focus()
+                        FormDaySteps.Activate()
                     End If
 
                 Case Is = "frmSettingsAndPrefs"
@@ -149,7 +149,7 @@ Partial Module modMain
                         FormSettings.MdiParent = FormMain
                         FormSettings.Show()
                     Else
-                        FormSettings.Focus()
+                        FormSettings.Activate()
                     End If
 
                 Case Is = "Splash"
@@ -161,7 +161,7 @@ Partial Module modMain
                         Splash.MdiParent = FormMain
                         Splash.Show()
                     Else
-                        Splash.Focus()
+                        Splash.Activate()
                     End If
 
                 Case Is = "frmAbout"
@@ -171,7 +171,7 @@ Partial Module modMain
                         FormAbout.MdiParent = FormMain
                         FormAbout.Show()
                     Else
-                        FormAbout.Focus()
+                        FormAbout.Activate()
                     End If
 
                 Case Is = "frmImportFeeds"
@@ -181,7 +181,7 @@ Partial Module modMain
                         FormImportFeeds.MdiParent = FormMain
                         FormImportFeeds.Show()
                     Else
-                        FormImportFeeds.Focus()
+                        FormImportFeeds.Activate()
                     End If
 
                 Case Is = "frmFeedPricing"
@@ -191,7 +191,7 @@ Partial Module modMain
                         FormFeedPricing.MdiParent = FormMain
                         FormFeedPricing.Show()
                     Else
-                        FormFeedPricing.Focus()
+                        FormFeedPricing.Activate()
                     End If
 
                 Case Is = "frmRecipesImport"
@@ -201,7 +201,7 @@ Partial Module modMain
                         FormRecipesImport.MdiParent = FormMain
                         FormRecipesImport.Show()
                     Else
-                        FormRecipesImport.Focus()
+                        FormRecipesImport.Activate()
                     End If
 
                 ' An unknown name shows no message and only returns False. The caller is

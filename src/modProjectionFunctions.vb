@@ -1119,9 +1119,6 @@ Module modProjectionFunctions
                     CG.CalcAgeAtDesiredWeight = AgeInDays
                     CG.CalcPeriodIndexOfDesiredWeight = PeriodIndex
                     CG.CalcDateOfDesiredWeight = DateAdd(DateInterval.Day, Day, CG.GroupArrivalDate)
-                    ' This ends the whole run, so periods after the one where the sale weight is
-                    ' reached keep their previous start date, head count and in-weight.
-                    Exit Sub
                 End If
             Next
         Next

@@ -1,8 +1,9 @@
 Imports FarPoint.Win.Spread
 
 ''' <summary>
-''' The period chaining of the group calculation, the head-count cascades, and the Cattle Groups
-''' screen writing a sheet edit back to the group and the feedlot file.
+''' The period chaining of the group calculation, the head-count cascades, the profit projections
+''' and day steps built from a group, and the Cattle Groups screen writing a sheet edit back to the
+''' group and the feedlot file.
 ''' </summary>
 Public Class CattleGroupsTests
 
@@ -58,6 +59,25 @@ Public Class CattleGroupsTests
     End Sub
 
     <Fact>
+    Public Sub TargetReachedInAnEarlierPeriodStillChainsTheLaterOnes()
+        Dim CG As clsCattleGroup = TwoPeriodGroup()
+        ' 300 at 1.5 a day reaches 360 on day 40, inside the first period.
+        CG.SaleOutWeight = 360
+
+        CalculateAcctOrProj(CG)
+
+        ' What Target Weight reads to decide that the second period is the excess one.
+        Assert.Equal(0, CG.CalcPeriodIndexOfDesiredWeight)
+        Assert.Equal(40, CG.CalcTtlDaysToDesiredWeight)
+        Assert.Equal(#3/1/2024#.AddDays(40), CG.CalcDateOfDesiredWeight)
+        ' Until it is removed, the second period still follows on from the first, so the group's
+        ' sale weight and totals are built from real figures.
+        Assert.Equal(CG.Periods(0).PeriodOutWeight, CG.Periods(1).PeriodInWeight)
+        Assert.Equal(CG.Periods(0).PeriodEndDate.AddDays(1), CG.Periods(1).PeriodStartDate)
+        Assert.Equal(98L, CG.Periods(1).PeriodStartNumAnimals)
+    End Sub
+
+    <Fact>
     Public Sub HeadCountCascadesIntoTheLaterPeriods()
         Dim CG As clsCattleGroup = TwoPeriodGroup()
 
@@ -67,6 +87,74 @@ Public Class CattleGroupsTests
 
         CG.CascadeUpdatePeriodDeathLossPerc("P1", 5)
         Assert.Equal(190L, CG.Periods(1).PeriodStartNumAnimals)
+    End Sub
+
+    ''' <summary>
+    ''' The centre cell of the Profit Projections grid, with the group's own prices as the medians,
+    ''' is the group's own result; a dearer key ingredient lowers it, and the group is left as it was.
+    ''' </summary>
+    <Fact>
+    Public Sub ProfitProjectionsCentreCellIsTheGroupsOwnResult()
+        Dim CG As clsCattleGroup = TwoPeriodGroup()
+        Dim Corn As New clsFeed("Test Corn", "TESTER", "00001", "TESTMILL") With {.DM = 88, .WorkingPrice = 250}
+        ' Filled as FillRecipes fills a recipe read from the feedlot file.
+        Dim Ration As New clsRecipe("Finisher", "")
+        Ration.Feeds.Add(Corn) : Ration.PrevL1NEmDiscConc.Add(0) : Ration.RecipeFeedID.Add(1)
+        Ration.perDM = New List(Of Single) From {100}
+        Ration.ReDefine_perAF_from_perDM(0)
+        For Each P As clsPeriods In CG.Periods
+            P.PeriodRecipe = Ration
+            P.PeriodRecipeName = Ration.Name
+        Next
+        CG.Periods(0).PeriodInputtedDMI = 8
+        CG.Periods(1).PeriodInputtedDMI = 10
+        CG.PurchaseInShrink = 4 : CG.SaleOutShrink = 2
+        CG.PurchasePrice = 350 : CG.SaleChoicePrice = 300 : CG.SalePercentChoice = 100
+        CG.YardageFee = 0.5 : CG.InterestOnAnimals = 8 : CG.InterestOnFeed = 6 : CG.SalesFee = 10
+        CalculateAcctOrProj(CG)
+        CG.PerformSummaryCalcs()
+
+        ' Set up as ReCalcProfitProjections sets it up; each price range has 5 steps, centre 2.
+        Dim PP As New clsProfitProjections(CG, "", #1/1/1900#)
+        PP.KeyIngred = Corn
+        PP.KeyIngredPriceMedian = 250 : PP.KeyIngredPriceInc = 20
+        PP.PurchPriceMedian = 350 : PP.PurchPriceInc = 10
+        PP.SalePriceMedian = 300 : PP.SalePriceInc = 10
+        PP.RunProjections()
+
+        Assert.Equal(CG.CalcNetIncomePerHeadSold, PP.Profits(2, 2, 2), 0.05)
+        Assert.Equal(CG.CalcBreakevenAvgSalesPrice, PP.BrkEvenSalePrice(2, 2), 0.01)
+        Assert.Equal(CG.CalcBreakevenPurchPrice, PP.BrkEvenPurchPrice(2, 2), 0.01)
+        Assert.True(PP.Profits(3, 2, 2) < PP.Profits(2, 2, 2))
+        Assert.Equal(250.0F, DirectCast(CG.Periods(1).PeriodRecipe(Corn.ID), clsFeed).WorkingPrice)
+        Assert.Equal(350.0F, CG.PurchasePrice)
+    End Sub
+
+    ''' <summary>
+    ''' The Day Steps of the group in Accounting mode, as the Day Steps screen builds them: one row per
+    ''' day from arrival (row 1), then a closing row with the weight and intake after the last day.
+    ''' </summary>
+    <Fact>
+    Public Sub DayStepsFollowTheGroupDayByDay()
+        Dim CG As clsCattleGroup = TwoPeriodGroup()
+        CG.Periods(0).PeriodInputtedDMI = 8
+        CG.Periods(1).PeriodInputtedDMI = 10
+        CalculateAcctOrProj(CG)
+
+        Dim Steps As New clsGroupDayStepsAcct(CG)
+
+        Assert.Equal(150, Steps.Count)
+        ' Day 61 is the first day of the second period.
+        Assert.Equal("P2", Steps.PeriodName(61))
+        Assert.Equal(CG.Periods(1).PeriodStartDate, Steps.StepDate(61))
+        Assert.Equal(CG.Periods(1).PeriodInWeight, Steps.BodyWeight(61), 0.01)
+        Assert.Equal(CG.CalcLastPeriodOutWeight, Steps.BodyWeight(151), 0.01)
+        Assert.Equal(8 * 60 + 10 * 90, Steps.TotalDMFed(151), 0.01)
+
+        ' A group of 450 days, the length the arrays are declared with.
+        CG.Periods(1).PeriodDays = 390
+        Dim FullLength As New clsGroupDayStepsAcct(CG)
+        Assert.Equal(CG.CalcLastPeriodOutWeight, FullLength.BodyWeight(FullLength.Count + 1), 0.01)
     End Sub
 
     <Fact>

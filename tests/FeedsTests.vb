@@ -47,4 +47,38 @@ Public Class FeedsTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub AFeedARecipeUsesIsFoundBeforeItIsDeleted()
+        Dim DBFile As String = Path.Combine(Path.GetTempPath(), "FeedsTest " & Guid.NewGuid().ToString("N") & ".jalnenex_gc")
+        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Empty Feedlot.jalnenex_gc"), DBFile)
+        Try
+            OpenSQLConnectionWithPW(DBFile, SQLDBPassword)
+            Dim Corn As New clsFeed("Test Corn", "TESTER", "00001", GetProMill_ID())
+            Dim Hay As New clsFeed("Test Hay", "TESTER", "00002", GetProMill_ID())
+            DBAddFeed(Corn)
+            DBAddFeed(Hay)
+
+            ' A recipe made as the Recipes screen's Create makes it, and the corn added to it as
+            ' that screen's AddFeeds adds a feed.
+            Dim Ration As New clsRecipe("Finisher", "TESTER")
+            DBAddRecipe(Ration.Name, Ration.DateFormulated, Ration)
+            Ration.Feeds.Add(Corn) : Ration.perDM.Add(0) : Ration.perAsFed.Add(0) : Ration.RecipeFeedID.Add(-1) : Ration.PrevL1NEmDiscConc.Add(0)
+            DBAddRecipeFeed(Ration, 0)
+
+            ' The check Delete makes first: the corn is held by the recipe, so it is refused; the
+            ' hay is in no recipe.
+            Assert.Equal({"Finisher"}, DBGetRecipesContainingFeed("RecipeName", Corn.FeedID))
+            Assert.Empty(DBGetRecipesContainingFeed("RecipeName", Hay.FeedID))
+        Finally
+            SQLConn.Close()
+            SQLConnStr = ""
+            GC.Collect()
+            GC.WaitForPendingFinalizers()
+            Try
+                File.Delete(DBFile)
+            Catch ex As Exception
+            End Try
+        End Try
+    End Sub
+
 End Class
