@@ -120,9 +120,10 @@ Partial Public Class frmCattleGroupsMultiTabSpread
         ' the number of head and the arrival date.
 
         Try
-            ' First throws if Recipes is empty or Nothing. Any exception here is reported as "no
+            ' First throws if Recipes is Nothing or holds no recipe saved in the database (the Recipes
+            ' screen's unsaved placeholder has no RecipeID). Any exception here is reported as "no
             ' valid Recipe", and no group is created.
-            newRecipe = Recipes.First
+            newRecipe = Recipes.First(Function(r) r.RecipeID > 0)
         Catch ex As Exception
             Dim msg As MsgBoxResult = MsgBox(RM.GetString("No valid Recipe exists in the database.") & vbCrLf & _
                                 vbCrLf & RM.GetString("You must create a Recipe before creating a Cattle Group"), _

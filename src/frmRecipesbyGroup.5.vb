@@ -175,7 +175,7 @@ DoChange:
                 FormDaySteps.ShowDialog()
             Else
                 FormDaySteps.Show()
-                FormDaySteps.Focus()
+                FormDaySteps.Activate()
             End If
             FormDaySteps.SetCurrentCattleGroup(comboCattleGroup.SelectedIndex)
         Else
@@ -185,7 +185,7 @@ DoChange:
                 FormDaySteps.ShowDialog()
             Else
                 FormDaySteps.Show()
-                FormDaySteps.Focus()
+                FormDaySteps.Activate()
             End If
             FormDaySteps.SetCurrentCattleGroup(comboCattleGroup.SelectedIndex)
         End If

@@ -59,7 +59,8 @@ Partial Public Class frmRecipesbyGroup
     ''' <summary>
     ''' Reads the current group (My.Settings) afresh from the database, by ID or else by name and
     ''' arrival date, puts it in its place in CattleGroups and runs the summary calculations.
-    ''' Projections are left to the callers.
+    ''' Projections are left to the callers. The Cattle Groups screen then holds a group no longer
+    ''' in CattleGroups, so it is asked to reload.
     ''' </summary>
     Private Sub LoadCattleGroup()
         Dim Found As List(Of clsCattleGroup) = FillCattleGroups(My.Settings.CurrentCattleGroupID, "", DefaultDate)
@@ -68,6 +69,7 @@ Partial Public Class frmRecipesbyGroup
         CurrentCG = Found.First
         Dim Index As Integer = CattleGroups.FindIndex(Function(x) x.GroupID = CurrentCG.GroupID)
         If Index >= 0 Then CattleGroups(Index) = CurrentCG
+        If Not IsNothing(FormCattleGroups) Then If RefreshWhat.ReLoad > FormCattleGroups.RefreshWht Then FormCattleGroups.RefreshWht = RefreshWhat.ReLoad
         CurrentCG.ProgramMode = My.Settings.ProgramMode
         CurrentCG.PerformSummaryCalcs()
     End Sub

@@ -854,6 +854,9 @@ Module mod_ProgramOperations
                 End Try
             Next
             Loading_Farm = False
+            ' A screen brought forward while the others closed may have reloaded and so reopened
+            ' the old connection, whose connection string cannot be changed while it is open.
+            SQLConn.Close()
 
             Dim OpenConnectionOK As Boolean = False
             Try
