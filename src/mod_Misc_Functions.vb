@@ -66,7 +66,7 @@ Module mod_Misc_Functions
 
         ' Replace removes the extension wherever it occurs in the string, not only at the end.
         TempString = FullFarmName.Replace(MainFileExtension, "")
-        TempArray = TempString.Split("\")
+        TempArray = TempString.Split("\"c, "/"c)
         TempString = TempArray(TempArray.Length - 1)
 
         'Rip off the space and the date/time.
@@ -82,7 +82,7 @@ Module mod_Misc_Functions
     ''' </summary>
     Public Function GetCleanFarmName_w_DateTime(ByVal FullFarmName As String) As String
         Dim TempString As String = ""
-        Dim TempArray() As String = FullFarmName.Split("\")
+        Dim TempArray() As String = FullFarmName.Split("\"c, "/"c)
 
         TempString = TempArray(TempArray.Length - 1)
 
@@ -121,7 +121,7 @@ Module mod_Misc_Functions
         Dim TempString As String = ""
         Dim TempArray() As String
 
-        TempArray = DirectoryPath.Split("\")
+        TempArray = DirectoryPath.Split("\"c, "/"c)
         ' A path ending in "\" yields "" because the last segment is empty.
         TempString = TempArray(TempArray.Length - 1)
         TempString = Trim(TempString)

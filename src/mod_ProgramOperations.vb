@@ -276,8 +276,7 @@ Module mod_ProgramOperations
                 Dim CleanTestNewFarmName As String = GetCleanFarmName(NewFarmName)
                 Dim TestFarmNames() As String = Directory.GetFiles(Current_Farms_Folder_Path)
                 For Each TestFarmName As String In TestFarmNames
-                    ' Mono lists files with "/" before the name, and GetCleanFarmName splits at "\".
-                    TestNewFarmName = GetCleanFarmName(TestFarmName.Replace("/", "\"))
+                    TestNewFarmName = GetCleanFarmName(TestFarmName)
 
                     ' Both names are cleaned and trimmed, so date-time stamps and stray spaces
                     ' cannot hide a clash with an existing file.
@@ -293,7 +292,7 @@ Module mod_ProgramOperations
                 ' The backup folders are checked only if no current file already matched.
                 If NewFarmNameIsGood = True Then
                     For Each BackupFarmName As String In BackupFarmNames
-                        If GetFolderName(BackupFarmName.Replace("/", "\")) = CleanTestNewFarmName Then
+                        If GetFolderName(BackupFarmName) = CleanTestNewFarmName Then
                             NewFarmNameIsGood = False
                             Exit For
                         End If
@@ -756,8 +755,8 @@ Module mod_ProgramOperations
                 currentFarm = currentFarmMinusPath
                 Exit Sub
             End If
-            ' Mono's dialog and the command line give "/" paths, but the name functions below split
-            ' at "\". The paths compared with it below are turned the same way.
+            ' Mono's dialog and the command line give "/" paths, but the paths built below use "\".
+            ' The paths compared with it below are turned the same way.
             currentFarm = currentFarm.Replace("/", "\")
 
             ' Picking the open file is refused. Going on would copy and then delete the file the
