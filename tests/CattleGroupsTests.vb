@@ -8,6 +8,8 @@ Imports FarPoint.Win.Spread
 Public Class CattleGroupsTests
 
     Public Sub New()
+        ' The log folder of the installed program may not exist here.
+        VerboseLogging = False
         If RM Is Nothing Then RM = New clsResMgr("AMTSdotCattle", Path.GetTempPath())
     End Sub
 
