@@ -2,8 +2,9 @@ Imports FarPoint.Win.Spread
 
 ''' <summary>
 ''' The period chaining of the group calculation, the head-count cascades, the profit projections
-''' and day steps built from a group, and the Cattle Groups screen writing a sheet edit back to the
-''' group and the feedlot file.
+''' and day steps built from a group, and the Cattle Groups screen: a sheet edit written back to the
+''' group and the feedlot file, the figures of its Feed Use, Profit Summary and Period Costs sheets,
+''' and the group rerun when the mode is switched.
 ''' </summary>
 Public Class CattleGroupsTests
 
@@ -157,6 +158,120 @@ Public Class CattleGroupsTests
         CG.Periods(1).PeriodDays = 390
         Dim FullLength As New clsGroupDayStepsAcct(CG)
         Assert.Equal(CG.CalcLastPeriodOutWeight, FullLength.BodyWeight(FullLength.Count + 1), 0.01)
+    End Sub
+
+    ''' <summary>
+    ''' Runs Check on the Cattle Groups screen, opened in Accounting mode as the program opens it, on
+    ''' the two-period group fed a ration of corn alone (88 % DM, 250 a ton as fed) at 8 of dry
+    ''' matter a day in the first period and 10 in the second, stored in a test feedlot.
+    ''' </summary>
+    Private Shared Sub OnTheScreenOfAFedGroup(Check As Action(Of frmCattleGroupsMultiTabSpread))
+        Dim Settings = Global.JALNENEX.Feedlot.My.Settings
+        Dim OldMode As String = Settings.ProgramMode
+        Dim Screen As frmCattleGroupsMultiTabSpread = Nothing
+        Using DB As New TestFeedlot()
+            Try
+                Settings.ProgramMode = "Accounting"
+                DBAddFeedlot("Test Feedlot", Today, New clsFarm("Test Feedlot", Today))
+                Dim Corn As New clsFeed("Test Corn", "TESTER", "00001", GetProMill_ID()) With {
+                    .DM = 88, .WorkingPrice = 250, .Inputted_NEm = 2.2, .Inputted_NEg = 1.5}
+                DBAddFeed(Corn)
+                Dim Ration As New clsRecipe("Finisher", "")
+                Ration.Feeds.Add(Corn) : Ration.PrevL1NEmDiscConc.Add(0) : Ration.RecipeFeedID.Add(0)
+                Ration.perDM = New List(Of Single) From {100}
+                DBAddRecipe(Ration.Name, Ration.DateFormulated, Ration)
+                Dim CG As clsCattleGroup = TwoPeriodGroup()
+                For Each P As clsPeriods In CG.Periods
+                    P.PeriodRecipeName = Ration.Name
+                Next
+                CG.Periods(0).PeriodInputtedDMI = 8
+                CG.Periods(1).PeriodInputtedDMI = 10
+                CalculateAcctOrProj(CG)
+                DBAddCattleGroup(CG.GroupName, CG.GroupArrivalDate, CG)
+
+                ' Load_Farm's load, then the window opened as OpenFormOfSpecifiedType opens it.
+                DBLoadEntireFeedlot(DB.DBFile)
+                FormMain = New frmMain()
+                Screen = New frmCattleGroupsMultiTabSpread()
+                FormCattleGroups = Screen
+                Screen.Show()
+                Check(Screen)
+            Finally
+                Screen?.Dispose()
+                FormCattleGroups = Nothing
+                FormMain?.Dispose()
+                FormMain = Nothing
+                ' The screen saves the settings, the mode with them.
+                Settings.ProgramMode = OldMode
+                Settings.Save()
+            End Try
+        End Using
+    End Sub
+
+    Private Shared Function RowLabelled(Sheet As SheetView, Label As String) As Integer
+        Return Enumerable.Range(0, Sheet.RowCount).Last(Function(r) Trim(CStr(Sheet.Cells(r, 0).Value)) = Label)
+    End Function
+
+    ''' <summary>
+    ''' The corn's row of the Feed Use sheet: its as-fed use is the dry matter the group ate (100
+    ''' head for 60 days at 8, then 98 head for 90 days at 10) over the corn's 88 % DM, shown per head
+    ''' sold and per group.
+    ''' </summary>
+    <Fact>
+    Public Sub FeedUseSheetShowsEachFeedsAsFedUse()
+        OnTheScreenOfAFedGroup(
+            Sub(Screen)
+                Dim Sheet As SheetView = Screen.fpsvFeedUse
+                Dim Row As Integer = RowLabelled(Sheet, "Test Corn")
+                Dim AsFed As Single = (100 * 60 * 8 + 98 * 90 * 10) / 0.88F
+                Assert.Equal(DisplayWeight(AsFed / 98), CSng(Sheet.Cells(Row, 3).Value), 0.01)
+                Assert.Equal(DisplayTon(AsFed / 1000), CSng(Sheet.Cells(Row, 6).Value), 0.001)
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' The group's feed cost, the corn it ate at 250 a ton as fed: the Total Feed Cost of the Profit
+    ''' Summary sheet, and on the Period Costs sheet each period's feed cost per group and their
+    ''' total.
+    ''' </summary>
+    <Fact>
+    Public Sub ProfitSummaryAndPeriodCostsShowTheGroupsFeedCost()
+        OnTheScreenOfAFedGroup(
+            Sub(Screen)
+                Dim Cost1 As Single = 100 * 60 * 8 / 0.88F * 0.25F, Cost2 As Single = 98 * 90 * 10 / 0.88F * 0.25F
+                Dim Summary As SheetView = Screen.fpsvProfitSummary
+                Assert.Equal(Cost1 + Cost2, CSng(Summary.Cells(RowLabelled(Summary, "Total Feed Cost"), 1).Value), 0.01)
+                ' The last Feed Cost row is the one per group.
+                Dim Costs As SheetView = Screen.fpsvPeriodCosts
+                Dim Row As Integer = RowLabelled(Costs, "Feed Cost")
+                Assert.Equal(Cost1, CSng(Costs.Cells(Row, 1).Value), 0.01)
+                Assert.Equal(Cost2, CSng(Costs.Cells(Row, 2).Value), 0.01)
+                Assert.Equal(Cost1 + Cost2, CSng(Costs.Cells(Row, 3).Value), 0.01)
+            End Sub)
+    End Sub
+
+    ''' <summary>
+    ''' Mode › Projection with the screen open: the group is rerun on the projected gains, shown in
+    ''' the Projected ADG row the switch brings up, and the second period now starts from the weight
+    ''' those give, no longer from the inputted 1.5 a day.
+    ''' </summary>
+    <Fact>
+    Public Sub ModeSwitchRerunsTheOpenGroupOnTheOtherBasis()
+        OnTheScreenOfAFedGroup(
+            Sub(Screen)
+                Dim Sheet As SheetView = Screen.fpsvCattleGroups
+                Dim InWeight As Row = Sheet.Rows.First(Function(r) CStr(r.Tag) = "PeriodInWeight")
+                Dim ProjectedADG As Row = Sheet.Rows.First(Function(r) CStr(r.Tag) = "PeriodProjectedADG")
+                Assert.Equal(DisplayWeight(300 + 1.5F * 60), CSng(Sheet.Cells(InWeight.Index, 2).Value), 0.01)
+
+                Global.JALNENEX.Feedlot.My.Settings.ProgramMode = "Projection"
+                ReProjectOpenForms()
+
+                Assert.True(ProjectedADG.Visible)
+                Dim ADG As Single = CSng(Sheet.Cells(ProjectedADG.Index, 1).Value)
+                Assert.NotEqual(DisplayWeight(1.5F), ADG, 2)
+                Assert.Equal(DisplayWeight(300) + 60 * ADG, CSng(Sheet.Cells(InWeight.Index, 2).Value), 0.01)
+            End Sub)
     End Sub
 
     <Fact>
