@@ -1250,11 +1250,10 @@ Public Class frmRecipes
         If FormShown And Not FormIsClosing And Not PopulatingComboBox And Not ResettingComboRecipe Then
             Try
                 Dim RetVal = ChkForIncompleteRecipe()
-                ' The user chose to stay, so the combo returns to the index saved in settings.
-                ' That index must match the displayed recipe.
+                ' The user chose to stay, so the combo returns to the recipe on screen.
                 If RetVal = vbYes Then
                     ResettingComboRecipe = True
-                    ComboRecipe.SelectedIndex = My.Settings.CurrentRecipeSelectedIndex
+                    ComboRecipe.SelectedIndex = Recipes.IndexOf(CurrentRecipe)
                     ResettingComboRecipe = False
                     Exit Sub
                 End If
