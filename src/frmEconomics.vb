@@ -359,13 +359,14 @@ Public Class frmEconomics
 
 #Region "Create, Copy, Rename and Delete Templates"
     ''' <summary>
-    ''' Asks for a template name until it is not empty and not already used. Returns "" when the
-    ''' user cancels or enters nothing, which callers take as no change. Names must be unique
-    ''' because DBAddEconomics finds a new template's ID by name and date.
+    ''' Asks for a template name until it is not empty and not already used by a template other
+    ''' than Renamed. Returns "" when the user cancels or enters nothing, which callers take as no
+    ''' change. Names must be unique because DBAddEconomics finds a new template's ID by name and
+    ''' date.
     ''' </summary>
-    Private Function GetNewEconName(ByVal Prompt As String, ByVal DefaultName As String) As String
+    Private Function GetNewEconName(ByVal Prompt As String, ByVal DefaultName As String, Optional ByVal Renamed As clsEconomics = Nothing) As String
         Dim NewName As String = Trim(InputBox(Prompt, RM.GetString("Enter Economic Template Name"), DefaultName))
-        Do While NewName <> "" AndAlso Economics.Exists(Function(x) x.EconName = NewName)
+        Do While NewName <> "" AndAlso Economics.Exists(Function(x) x IsNot Renamed AndAlso x.EconName = NewName)
             NewName = Trim(InputBox(RM.GetString("The Economic Template name you entered already exists.") & vbNewLine & vbNewLine & Prompt,
                                     RM.GetString("Enter Economic Template Name"), NewName))
         Loop
@@ -404,7 +405,7 @@ Public Class frmEconomics
 
     Private Sub TSBRenameEconomics_Click(sender As Object, e As EventArgs) Handles TSBRenameEconomics.Click
         SaveNotes()
-        Dim NewName As String = GetNewEconName(RM.GetString("Please enter a new name for the Economic Template"), CurEconomics.EconName)
+        Dim NewName As String = GetNewEconName(RM.GetString("Please enter a new name for the Economic Template"), CurEconomics.EconName, CurEconomics)
         If NewName = "" Then Exit Sub
         With CurEconomics
             DBEditEconomics(.EconName, .EconDate, "EconName", NewName, .EconID)

@@ -46,4 +46,29 @@ Public Class EconomicsTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' Rename on the Economic Templates screen: another template's name is asked for again, the
+    ''' template's own name is taken.
+    ''' </summary>
+    <Fact>
+    Public Sub RenameRefusesAnotherTemplatesNameButTakesItsOwn()
+        Using DB As New TestFeedlot()
+            Dim Spring As New clsEconomics("Spring Prices", #3/1/2024#)
+            DBAddEconomics(Spring.EconName, Spring.EconDate, Spring)
+            DBAddEconomics("Fall Prices", #9/1/2024#, New clsEconomics("Fall Prices", #9/1/2024#))
+            currentFarm = DB.DBFile
+            Try
+                RecipesTests.OnScreen(Of frmEconomics)(
+                    Sub(Settings) Settings.CurrentEconomicsID = CInt(Spring.EconID),
+                    Sub(Screen)
+                        Dim Prompts = RecipesTests.Answering(Sub() Screen.TSBRenameEconomics.PerformClick(), "Fall Prices", "Spring Prices")
+                        Assert.Equal(2, Prompts.Count)
+                        Assert.Equal({"Fall Prices", "Spring Prices"}, FillEconomics(0L, "", CStr(DefaultDate), DBGetWhichRows.AllRows).Select(Function(x) x.EconName).OrderBy(Function(n) n))
+                    End Sub)
+            Finally
+                currentFarm = ""
+            End Try
+        End Using
+    End Sub
+
 End Class
