@@ -2,9 +2,8 @@ Imports System.Configuration
 Imports System.Windows.Forms
 
 ''' <summary>
-''' The Recipes screen, opened as the main menu opens it, on a feedlot file the test makes: feeds
-''' added and a %DM edit, the refused deletion of a recipe a period uses, and the recipe selector
-''' after "stay on this recipe".
+''' The Recipes screen on a feedlot file the test makes: feeds added and a %DM edit, the refused
+''' deletion of a recipe a period uses, and the recipe selector after "stay on this recipe".
 ''' </summary>
 Public Class RecipesTests
 
