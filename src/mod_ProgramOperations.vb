@@ -354,6 +354,7 @@ Module mod_ProgramOperations
                 ' currentFarm is set only after the connection opens. On failure the exception
                 ' leaves its previous value.
                 currentFarm = NewFarmFolderPathAndName
+                curFarmName = NewFarmName
 
             End If
 
@@ -742,17 +743,17 @@ Module mod_ProgramOperations
                     .InitialDirectory = Current_Farms_Folder_Path
                     .Filter = ProgramNameMedium & " " & RM.GetString("Files") & "|*" & MainFileExtension
                     .FileName = "" 'keep form from defaulting to the present feedlot. Confusing. It the user opens the window to select a feedlot, then the present one could be overridden with the exact same name.
-                    If .ShowDialog() = DialogResult.Cancel Then Exit Sub
-                    currentFarm = .FileName
+                    If .ShowDialog() <> DialogResult.Cancel Then currentFarm = .FileName
                 End With
             Else
                 currentFarm = FarmToLoad
             End If
 
-            ' An empty selection restores the previous path and returns with the open feedlot
-            ' untouched.
+            ' A cancel or an empty selection restores the previous path and returns with the open
+            ' feedlot untouched; with none open, the menus are set for no feedlot.
             If currentFarm = "" Then
                 currentFarm = currentFarmMinusPath
+                If currentFarm = "" Then ResetMenusToNoFarm()
                 Exit Sub
             End If
             ' Mono's dialog and the command line give "/" paths, but the paths built below use "\".
