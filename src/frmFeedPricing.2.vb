@@ -93,6 +93,8 @@ Partial Public Class frmFeedPricing
         Dim FeedIndex As Integer
         Try
             Feeds = modMain.FillFeeds(0, "", "", "", "", 0, "", "GetAllFeeds", DBSortOrder.NameAscending)        ' This is global because it is used to print the subreports.
+            ' A new feed list drops the analysis made for the old one (indexed by position in it).
+            FeedPricing = Nothing
             If Feeds.Count > 0 Then
                 CurrentFeeds = New List(Of clsFeed)
                 For Each tmpFeed As clsFeed In Feeds

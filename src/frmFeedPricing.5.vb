@@ -359,6 +359,8 @@ Partial Public Class frmFeedPricing
             TempBoolList.RemoveAt(FeedNum)
             ReDim SelectedFeeds(0 To CurrentFeeds.Count - 1)
             SelectedFeeds = TempBoolList.ToArray
+            ' The analysis is indexed by position in the old list, so it is dropped with it.
+            FeedPricing = Nothing
 
             ReDrawForm()
 

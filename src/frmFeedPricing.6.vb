@@ -562,9 +562,8 @@ Partial Public Class frmFeedPricing
 
 			CurrentFeed.Notes = txtNotes.Text
 			CurrentFeeds.Item(CurrentRow).Notes = txtNotes.Text
-			' Single quotes are doubled only in the value sent to DBEditFeed. The Feed objects
-			' keep the text as typed.
-			Dim DBTextBoxValue As Object = txtNotes.Text.Replace("'", "''")
+			' The text goes to DBEditFeed as typed; DBEditFeed doubles the quotes itself.
+			Dim DBTextBoxValue As Object = txtNotes.Text
 
 			'Make changes in the db
 			DBEditFeed(CurrentFeed, ColumnName, DBTextBoxValue, My.Settings.UserID, False)

@@ -32,4 +32,97 @@ Public Class FeedPricingTests
         Assert.Equal(300.0, FP.SuppliedDepValuesAF(4), 4)
     End Sub
 
+    ''' <summary>
+    ''' Five Energy feeds in the file, CP the nutrient, and the screen opened on them as Tools ›
+    ''' Feed Pricing Analysis opens it.
+    ''' </summary>
+    Private Shared Function OpenScreenOnFiveFeeds() As frmFeedPricing
+        FormMain = New frmMain()
+        ProgramSettings.frmFeedPricingSelectedFeedTypes = New Specialized.StringCollection From {"Energy"}
+        ProgramSettings.frmFeedPricingSelectedNutrients = New Specialized.StringCollection From {"CP"}
+        For i As Integer = 0 To 4
+            Dim Fd As New clsFeed("Grain " & i, "TESTER", CStr(i), GetProMill_ID())
+            Fd.FeedType = "Energy" : Fd.DM = 88 : Fd.CP = 8 + i : Fd.WorkingPrice = 200 + 20 * i + 7 * (i Mod 2)
+            DBAddFeed(Fd)
+        Next
+        Dim Screen As New frmFeedPricing()
+        Screen.Show()
+        Return Screen
+    End Function
+
+    <Fact>
+    Public Sub RemovingAFeedDropsTheAnalysisAndAReloadAfterANewOneShowsNoOldFigures()
+        Dim Saved = SaveSettings()
+        Try
+            Using DB As New TestFeedlot(), Screen As frmFeedPricing = OpenScreenOnFiveFeeds()
+                Dim Predicted As Integer = Screen.fpsvFeeds.Columns.Cast(Of FarPoint.Win.Spread.Column)().First(Function(c) CStr(c.Tag) = "PredictedValue").Index
+                Screen.btnAnalyzeFeeds.PerformClick()
+                Assert.Equal("5", Screen.txtObservations.Text)
+
+                ' X on the second row: the fit of five feeds is not shown for the four left.
+                RunPrivate(Screen, "HandleRemoveFeed", 1)
+                Assert.Equal(4, Screen.fpsvFeeds.RowCount)
+                Assert.Equal("", Screen.txtRSquared.Text)
+                Assert.All(Enumerable.Range(0, 4), Sub(r) Assert.Null(Screen.fpsvFeeds.Cells(r, Predicted).Value))
+
+                ' Analyze the four, then a feed edited elsewhere makes the screen reload all five.
+                Screen.btnAnalyzeFeeds.PerformClick()
+                Assert.Equal("4", Screen.txtObservations.Text)
+                Screen.RefreshWht = RefreshWhat.ReLoad
+                RunPrivate(Screen, "frmFeedPricing_Enter", Screen, EventArgs.Empty)
+                Assert.Equal(5, Screen.fpsvFeeds.RowCount)
+                Assert.Equal("", Screen.txtObservations.Text)
+                Assert.All(Enumerable.Range(0, 5), Sub(r) Assert.Null(Screen.fpsvFeeds.Cells(r, Predicted).Value))
+            End Using
+        Finally
+            RestoreGlobals(Saved)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub NotesWithAnApostropheAreStoredAsTyped()
+        Dim Saved = SaveSettings()
+        Try
+            Using DB As New TestFeedlot(), Screen As frmFeedPricing = OpenScreenOnFiveFeeds()
+                Screen.txtNotes.Text = "O'Neil's corn"
+                Screen.txtNotes.Modified = True
+                RunPrivate(Screen, "txtNotes_Leave", Screen.txtNotes, EventArgs.Empty)
+                Assert.Contains(FillFeeds(0, "", "", "", "", 0, "", "GetAllFeeds", DBSortOrder.NameAscending), Function(f) f.Notes = "O'Neil's corn")
+            End Using
+        Finally
+            RestoreGlobals(Saved)
+        End Try
+    End Sub
+
 End Class
+
+''' <summary>
+''' What the screen tests share: a screen's private handler run as its event runs it, and the
+''' program's settings (which screens save) and main form put back afterwards.
+''' </summary>
+Friend Module ScreenTestCalls
+
+    Friend ReadOnly Property ProgramSettings As Global.JALNENEX.Feedlot.My.MySettings
+        Get
+            Return Global.JALNENEX.Feedlot.My.Settings
+        End Get
+    End Property
+
+    Friend Function RunPrivate(Screen As Object, Name As String, ParamArray Args() As Object) As Object
+        Return Screen.GetType().GetMethod(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Screen, Args)
+    End Function
+
+    Friend Function SaveSettings() As Dictionary(Of String, Object)
+        Return ProgramSettings.Properties.Cast(Of Configuration.SettingsProperty)().ToDictionary(Function(p) p.Name, Function(p) ProgramSettings(p.Name))
+    End Function
+
+    Friend Sub RestoreGlobals(Saved As Dictionary(Of String, Object))
+        FormMain?.Dispose()
+        FormMain = Nothing
+        For Each Setting In Saved
+            If Not Equals(ProgramSettings(Setting.Key), Setting.Value) Then ProgramSettings(Setting.Key) = Setting.Value
+        Next
+        ProgramSettings.Save()
+    End Sub
+
+End Module
