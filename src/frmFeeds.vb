@@ -132,7 +132,9 @@ Public Class frmFeeds
 
     Private Sub comboFeedTypes_SelectedIndexChanged(sender As Object, e As EventArgs) Handles comboFeedTypes.SelectedIndexChanged
         If PopulatingComboBox Then Exit Sub
-        FilterFeeds()
+        ' Read from the file: other screens replace the shared Feeds, and this screen's edits
+        ' are made to its own feed objects.
+        LoadFeeds()
         ReDrawForm()
     End Sub
 #End Region

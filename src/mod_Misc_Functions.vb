@@ -241,9 +241,9 @@ Module mod_Misc_Functions
             End If
             TempList.Add(item)
 
-            ' Display names drop the folder and the .jalnenex_feedbank extension, and follow the
-            ' order GetFiles returns.
-            Display_Name = item.Replace(Feedbanks_Folder_Path & "\", "")
+            ' Display names drop the folder (split at "\" and "/") and the .jalnenex_feedbank
+            ' extension, and follow the order GetFiles returns.
+            Display_Name = GetCleanFarmName_w_DateTime(item)
             Display_Name = Display_Name.Replace(".jalnenex_feedbank", "")
 
             FBs_List.Add(Display_Name)

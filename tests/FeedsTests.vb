@@ -81,4 +81,55 @@ Public Class FeedsTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub TheTypeFilterShowsWhatTheFileHoldsAfterRecipesReloadsTheSharedFeeds()
+        Dim Saved = SaveSettings(), OldFeedlot As clsFarm = CurFeedlot
+        Try
+            Using DB As New TestFeedlot()
+                FormMain = New frmMain()
+                CurFeedlot = New clsFarm("North Pens", Today)
+                SetupCellTypes()
+                Dim Corn As New clsFeed("Test Corn", "TESTER", "00001", GetProMill_ID())
+                Corn.FeedType = "Energy"
+                DBAddFeed(Corn)
+                Using Screen As New frmFeeds()
+                    Screen.Show()
+                    ' Recipes' Add Feeds to Recipe reloads the shared list, then the type is changed here.
+                    Feeds = FillFeeds(0, "", "", "", "", 0, "", "GetAllFeeds", DBSortOrder.NameAscending)
+                    Dim TypeCol As Integer = Screen.fpsvFeeds.Columns.Cast(Of FarPoint.Win.Spread.Column)().First(Function(c) CStr(c.Tag) = "FeedType").Index
+                    Screen.fpsvFeeds.Cells(0, TypeCol).Value = "Plant Protein"
+                    RunPrivate(Screen, "FeedDataChanged", 0, TypeCol)
+
+                    Screen.comboFeedTypes.SelectedItem = "Plant Protein"
+                    Assert.Equal(1, Screen.fpsvFeeds.RowCount)
+                    Assert.Equal("Test Corn", Screen.fpsvFeeds.Cells(0, TypeCol - 1).Value)
+                End Using
+            End Using
+        Finally
+            CurFeedlot = OldFeedlot
+            RestoreGlobals(Saved)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub FeedbankNamesLeaveOutTheFolderAndTheNeutralMessagesReadAsText()
+        Dim OldFolder As String = Feedbanks_Folder_Path, OldResMgr = ResMgr
+        Dim Folder As String = Path.Combine(Path.GetTempPath(), "Feedbanks " & Guid.NewGuid().ToString("N"))
+        Try
+            ' The folder as mod_Main builds it, with "\"; Mono lists the files with "/".
+            Directory.CreateDirectory(Folder)
+            File.WriteAllText(Path.Combine(Folder, "North Hay.jalnenex_feedbank"), "")
+            Feedbanks_Folder_Path = Path.GetDirectoryName(Folder) & "\" & Path.GetFileName(Folder)
+            Assert.Equal({"North Hay"}, Get_Feedbanks_List())
+
+            ' The strings file beside the program, read as SetRegionalData reads it.
+            Dim Strings As New clsResMgr("AMTSdotCattle", Resources_Folder_Path)
+            Assert.StartsWith("It has been removed", Strings.GetString("RemoveFeedbank_Msg"))
+        Finally
+            Feedbanks_Folder_Path = OldFolder
+            ResMgr = OldResMgr
+            Directory.Delete(Folder, True)
+        End Try
+    End Sub
+
 End Class
