@@ -68,6 +68,7 @@ Partial Public Class frmSettingsAndPrefs
 
         Me.txtCurrencyUnits.Text = My.Settings.CurrencyUnits
         Me.txtMinorCurrencyUnits.Text = My.Settings.MinorCurrencyUnits
+        Me.chkShowCurrencySymbolInCell.Checked = My.Settings.ShowCurrencyUnitsInCell
         Format_Decimal_Formats()
         Me.chkShowDMJalnenex.Checked = My.Settings.Show_Recipes_Amt_DM
         Me.chkShowAFJalnenex.Checked = My.Settings.Show_Recipes_Amt_AF
@@ -244,7 +245,7 @@ Partial Public Class frmSettingsAndPrefs
     Private Sub btnSetUserID_Click(sender As Object, e As EventArgs) Handles btnSetUserID.Click
         Dim HoldUserID As String = My.Settings.UserID
         SetUserID("")
-        Me.txtUserID.Text = UserID
+        Me.txtUserID.Text = My.Settings.UserID
         ' Errors from updating the main form's visibilities are ignored, so the click handler
         ' still completes.
         Try

@@ -384,7 +384,7 @@ Partial Module modMain
 	''' Wraps the unit in brackets for labels, e.g. a setting of "$" gives "($)".
 	''' </summary>
 	Public CurrencyUnits As String = "(" & My.Settings.CurrencyUnits & ")"
-	Public ShowCurrencySymbolInCell As Boolean = False
+	Public ShowCurrencySymbolInCell As Boolean = My.Settings.ShowCurrencyUnitsInCell
 	Public FeedPasswords As List(Of String)
 	Public VerboseLogging As Boolean = True
 
