@@ -17,9 +17,9 @@ Partial Module mod_RegionalSettingsCode
 
     Dim resource_files = FileIO.FileSystem.GetFiles(Resources_Folder_Path, FileIO.SearchOption.SearchTopLevelOnly, "*.resources")
     For Each resource_file In resource_files
-      ' The folder prefix is stripped so the bare file names match the cases in Get_Language_Name.
-      ' Files not listed there give "" and are skipped.
-      language_file_names.Add(resource_file.Replace(Resources_Folder_Path & "\", ""))
+      ' The folder prefix is stripped (split at "\" and "/") so the bare file names match the cases
+      ' in Get_Language_Name. Files not listed there give "" and are skipped.
+      language_file_names.Add(GetCleanFarmName_w_DateTime(resource_file))
     Next
 
     If language_file_names.Count > 0 Then

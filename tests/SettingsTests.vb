@@ -82,6 +82,10 @@ Public Class SettingsTests
         End Try
     End Sub
 
+    ''' <summary>
+    ''' The saved currency symbol in cells applies after a restart and ticks its box on the Settings
+    ''' screen, whose language list offers the shipped strings file.
+    ''' </summary>
     <Fact>
     Public Sub SavedCurrencySymbolInCellAppliesAtStartAndTicksTheBox()
         Dim OldSetting As Boolean = Settings.ShowCurrencyUnitsInCell
@@ -101,6 +105,8 @@ Public Class SettingsTests
 
             Using Screen As New frmSettingsAndPrefs()
                 Assert.True(Screen.chkShowCurrencySymbolInCell.Checked)
+                ' The shipped neutral strings file is offered as English.
+                Assert.Equal({"English"}, Screen.cboLanguage.Items.Cast(Of String)())
             End Using
         Finally
             Settings.ShowCurrencyUnitsInCell = OldSetting
