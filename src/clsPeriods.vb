@@ -692,8 +692,9 @@ Public Class clsPeriods
         If newName = "" Then newName = ExistingPeriod.PeriodName
 
         With ExistingPeriod
-            ' The copy carries the same PeriodID and group link as the source.
-            _PeriodID = .PeriodID
+            ' The copy carries the source's group link, but is a new period: it has no PeriodID
+            ' until DBAddPeriod stores it, so saving the group cannot write it over the source's row.
+            _PeriodID = -1
             _GroupID = .GroupID
             _GroupName = .GroupName
             _GroupArrivalDate = .GroupArrivalDate

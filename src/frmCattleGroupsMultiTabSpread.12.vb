@@ -175,6 +175,9 @@ Partial Public Class frmCattleGroupsMultiTabSpread
             CurrentCG.PerformSummaryCalcs()
             SetRelatedFormsRefreshStatus()
             ReDrawForm()
+        Else
+            ' Refused: the selector goes back to the template the group keeps.
+            PopulateEconomicsCombo(comboEconomics, CurrentCG.EconID)
         End If
     End Sub
 

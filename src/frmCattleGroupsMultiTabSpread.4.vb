@@ -239,8 +239,9 @@ Partial Public Class frmCattleGroupsMultiTabSpread
             MessageBox.Show(msg, RM.GetString("Cannot Delete Last Period"), MessageBoxButtons.OK, MessageBoxIcon.Information)
         Else
             ' The period is captured before DeletePeriod removes it from the group, so Paste can
-            ' rebuild it afterwards.
+            ' rebuild it afterwards. It leaves the file too, as a cut group does.
             CopiedPeriod = CurrentCG.GetPeriod(e.ClickedItem.Text)
+            DBDeletePeriod(CopiedPeriod.PeriodName, CurrentCG, CopiedPeriod)
             CurrentCG.DeletePeriod(e.ClickedItem.Text)
             TSBPastePeriod.Enabled = True
             CalculateAcctOrProj(CurrentCG)
@@ -265,6 +266,7 @@ Partial Public Class frmCattleGroupsMultiTabSpread
             ActiveCol >= PeriodColsStart And ActiveCol <= PeriodColsEnd Then
                 PeriodName = fpsvCattleGroups.Cells(PeriodRowsStart, ActiveCol).Text
                 CopiedPeriod = CurrentCG.GetPeriod(PeriodName)
+                DBDeletePeriod(PeriodName, CurrentCG, CopiedPeriod)
                 CurrentCG.DeletePeriod(PeriodName)
                 TSBPastePeriod.Enabled = True
                 CalculateAcctOrProj(CurrentCG)
@@ -296,8 +298,11 @@ Partial Public Class frmCattleGroupsMultiTabSpread
             End If
         End While
         ' A new clsPeriods is built from the copied one, so the same copy can be pasted more than
-        ' once.
+        ' once. It belongs to the group it is pasted into, which saving the group writes to it.
         NewPeriod = New clsPeriods(CopiedPeriod, NewPeriodName)
+        NewPeriod.GroupID = CurrentCG.GroupID
+        NewPeriod.GroupName = CurrentCG.GroupName
+        NewPeriod.GroupArrivalDate = CurrentCG.GroupArrivalDate
         CurrentCG.Periods.Add(NewPeriod)
         CalculateAcctOrProj(CurrentCG)
         Call ReDrawForm()
