@@ -129,12 +129,12 @@ Partial Public Class frmCattleGroupsMultiTabSpread
 
     ''' <summary>
     ''' Called by the Simulation screen right after it shows this form, before Shown has set
-    ''' FormShown, so the group is switched here and not by the combo handler.
+    ''' FormShown, so the group is switched here and not by the combo handler. The group is given
+    ''' by GroupID, since the Simulation's list order can differ from this form's.
     ''' </summary>
-    Public Sub SetCurrentCattleGroup(ByVal SelectedIndex As Integer)
-        If SelectedIndex < 0 OrElse SelectedIndex >= comboCattleGroup.Items.Count Then Exit Sub
+    Public Sub SetCurrentCattleGroup(ByVal GroupID As Long)
         SelectorCombosBeingUpdated = True
-        comboCattleGroup.SelectedIndex = SelectedIndex
+        comboCattleGroup.SelectedValue = GroupID
         SelectorCombosBeingUpdated = False
         ChangeCurrentCattleGroup()
     End Sub

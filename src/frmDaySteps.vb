@@ -749,11 +749,12 @@ Public Class frmDaySteps
         End If
     End Sub
     ''' <summary>
-    ''' Setting SelectedIndex raises SelectedIndexChanged, which switches the group only after the
-    ''' form has been shown.
+    ''' Setting SelectedValue raises SelectedIndexChanged, which switches the group only after the
+    ''' form has been shown. The group is given by GroupID, since the caller's list order can
+    ''' differ from this form's.
     ''' </summary>
-    Public Sub SetCurrentCattleGroup(ByVal SelectedIndex As Integer)
-        comboCattleGroup.SelectedIndex = SelectedIndex
+    Public Sub SetCurrentCattleGroup(ByVal GroupID As Long)
+        comboCattleGroup.SelectedValue = GroupID
     End Sub
     Private Sub PopulateCattleGroupCombo(ByRef GroupCombo As System.Windows.Forms.ComboBox, Optional ByVal SelectedValue As Long = -1)
         If IsNothing(CattleGroups) Then Exit Sub
@@ -1234,7 +1235,7 @@ Public Class frmDaySteps
         ' The file goes to Misc_Folder_Path, named from the group name, the localized "Day Steps"
         ' and a month-day-year stamp with hour, minute and second. Those three are zero-padded to
         ' two digits; month and day are not.
-        DayStepsExportFilePath = Misc_Folder_Path & "\" & CurCattleGroup.GroupName & " - " & RM.GetString("Day Steps") & " (" & Now.Month & "-" & Now.Day & "-" & Now.Year & " " & Format(Now.Hour, "00") & Format(Now.Minute, "00") & Format(Now.Second, "00") & ")" & ".csv"
+        DayStepsExportFilePath = Misc_Folder_Path & "\" & CurrentCG.GroupName & " - " & RM.GetString("Day Steps") & " (" & Now.Month & "-" & Now.Day & "-" & Now.Year & " " & Format(Now.Hour, "00") & Format(Now.Minute, "00") & Format(Now.Second, "00") & ")" & ".csv"
         Dim msg As String = RM.GetString("The Day Steps will be exported to a CSV file named") & ":" & vbCrLf & vbCrLf & DayStepsExportFilePath & vbCrLf & vbCrLf & RM.GetString("Do you want to continue?")
         Dim cap As String = RM.GetString("Export Day Steps") & "?"
         Dim btn As MessageBoxButtons = MessageBoxButtons.YesNo

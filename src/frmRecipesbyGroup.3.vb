@@ -254,7 +254,7 @@ Partial Public Class frmRecipesbyGroup
             End If
             ' ShowDialog blocks, so in dialog mode the group is selected only after that form
             ' closes.
-            FormCattleGroups.SetCurrentCattleGroup(comboCattleGroup.SelectedIndex)
+            FormCattleGroups.SetCurrentCattleGroup(CurrentCG.GroupID)
             FormCattleGroups.BringToFront()
         Else
             Me.Cursor = Cursors.WaitCursor
@@ -265,7 +265,7 @@ Partial Public Class frmRecipesbyGroup
             Else
                 FormCattleGroups.Show()
             End If
-            FormCattleGroups.SetCurrentCattleGroup(comboCattleGroup.SelectedIndex)
+            FormCattleGroups.SetCurrentCattleGroup(CurrentCG.GroupID)
             Me.Cursor = Cursors.Default
         End If
     End Sub

@@ -169,7 +169,7 @@ DoChange:
     Private Sub OpenDayStepsForm(ByVal AlwaysOpenNew As Boolean, ByVal ShowAsDialog As Boolean)
         Me.Cursor = Cursors.WaitCursor
         ' An already open Day Steps form is reused unless a new one is requested. Both paths then
-        ' select the same group index as this form's combo.
+        ' select this form's group by its GroupID.
         If Application.OpenForms.OfType(Of frmDaySteps).Any And AlwaysOpenNew = False Then
             If ShowAsDialog = True Then
                 FormDaySteps.ShowDialog()
@@ -177,7 +177,7 @@ DoChange:
                 FormDaySteps.Show()
                 FormDaySteps.Activate()
             End If
-            FormDaySteps.SetCurrentCattleGroup(comboCattleGroup.SelectedIndex)
+            FormDaySteps.SetCurrentCattleGroup(CurrentCG.GroupID)
         Else
             FormDaySteps = New frmDaySteps
             FormDaySteps.MdiParent = FormMain
@@ -187,7 +187,7 @@ DoChange:
                 FormDaySteps.Show()
                 FormDaySteps.Activate()
             End If
-            FormDaySteps.SetCurrentCattleGroup(comboCattleGroup.SelectedIndex)
+            FormDaySteps.SetCurrentCattleGroup(CurrentCG.GroupID)
         End If
         Me.Cursor = Cursors.Default
     End Sub

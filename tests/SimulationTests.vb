@@ -1,6 +1,7 @@
 ''' <summary>
 ''' The recipe-percentage edit of a period on the Simulation screen, run the way RecipeDataChanged
-''' runs it for a recipe defined by DM, on a copy of the empty-feedlot template.
+''' runs it for a recipe defined by DM, on a copy of the empty-feedlot template; and the screens
+''' the Simulation opens on its group.
 ''' </summary>
 Public Class SimulationTests
 
@@ -54,6 +55,37 @@ Public Class SimulationTests
             Catch ex As Exception
             End Try
         End Try
+    End Sub
+
+    ''' <summary>
+    ''' The Simulation's Cattle Group button and its Day Steps button open those screens on the
+    ''' group the Simulation shows, though their lists are in another order: an arrival date
+    ''' changed on Cattle Groups reorders the groups for the screens opened after it.
+    ''' </summary>
+    <Fact>
+    Public Sub CattleGroupsAndDayStepsOpenOnTheSimulationsGroup()
+        Using F As New ScreenFeedlot(), Groups As New frmCattleGroupsMultiTabSpread(), Steps As New frmDaySteps(), Simulation As New frmRecipesbyGroup()
+            ' Kept as OpenFormOfSpecifiedType keeps the open screens; closing them clears these.
+            FormCattleGroups = Groups
+            FormDaySteps = Steps
+            F.Show(Groups)
+            F.Show(Steps)
+            Dim Sheet As FarPoint.Win.Spread.SheetView = Groups.fpsvCattleGroups
+            Dim RowOf = Function(Tag As String) Sheet.Rows.First(Function(r) CStr(r.Tag) = Tag).Index
+            Dim AutumnCol As Integer = Enumerable.Range(0, Sheet.ColumnCount).First(Function(c) Sheet.Cells(RowOf("GroupName"), c).Text = "Autumn")
+            Groups.CheckBoxCascadeUpdatePeriods.Checked = True
+            Sheet.Cells(RowOf("GroupArrivalDate"), AutumnCol).Value = #1/6/2025#
+            Quietly(Sub() Groups.CattleGroupsDataChanged(RowOf("GroupArrivalDate"), AutumnCol))
+            F.Show(Simulation)
+            Quietly(Sub() Simulation.comboCattleGroup.SelectedValue = F.Spring.GroupID)
+            Assert.Equal(1, Simulation.comboCattleGroup.SelectedIndex)
+
+            Quietly(AddressOf Simulation.btnOpenCattleGroup.PerformClick)
+            Quietly(AddressOf Simulation.TSBDaySteps.PerformClick)
+
+            Assert.Equal("Spring", Groups.comboCattleGroup.SelectedItem.GroupName)
+            Assert.Equal("Spring", Steps.comboCattleGroup.SelectedItem.GroupName)
+        End Using
     End Sub
 
     ''' <summary>
