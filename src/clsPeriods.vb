@@ -693,7 +693,7 @@ Public Class clsPeriods
 
         With ExistingPeriod
             ' The copy carries the source's group link, but is a new period: it has no PeriodID
-            ' until DBAddPeriod stores it, so saving the group cannot write it over the source's row.
+            ' until DBAddPeriod stores it, so saving the group cannot write it over the source.
             _PeriodID = -1
             _GroupID = .GroupID
             _GroupName = .GroupName

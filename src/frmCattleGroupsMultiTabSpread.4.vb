@@ -298,7 +298,7 @@ Partial Public Class frmCattleGroupsMultiTabSpread
             End If
         End While
         ' A new clsPeriods is built from the copied one, so the same copy can be pasted more than
-        ' once. It belongs to the group it is pasted into, which saving the group writes to it.
+        ' once. It belongs to the group it is pasted into, whose keys saving the group writes.
         NewPeriod = New clsPeriods(CopiedPeriod, NewPeriodName)
         NewPeriod.GroupID = CurrentCG.GroupID
         NewPeriod.GroupName = CurrentCG.GroupName

@@ -22,6 +22,10 @@ Public Class PeriodsTests
         Return CattleGroups.Single(Function(g) g.GroupID = Screen.comboCattleGroup.SelectedValue)
     End Function
 
+    ''' <summary>
+    ''' Create Period, answered with a name: the new period follows on from the last one and takes
+    ''' the environmental template's conditions.
+    ''' </summary>
     <Fact>
     Public Sub CreatePeriodChainsFromThePeriodBefore()
         Using F As New ScreenFeedlot(), Screen As New frmCattleGroupsMultiTabSpread()
