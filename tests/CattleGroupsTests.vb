@@ -166,12 +166,10 @@ Public Class CattleGroupsTests
     ''' matter a day in the first period and 10 in the second, stored in a test feedlot.
     ''' </summary>
     Private Shared Sub OnTheScreenOfAFedGroup(Check As Action(Of frmCattleGroupsMultiTabSpread))
-        Dim Settings = Global.JALNENEX.Feedlot.My.Settings
-        Dim OldMode As String = Settings.ProgramMode
         Dim Screen As frmCattleGroupsMultiTabSpread = Nothing
-        Using DB As New TestFeedlot()
+        Using DB As New TestFeedlot(), Kept As New KeptSettings()
             Try
-                Settings.ProgramMode = "Accounting"
+                ProgramSettings.ProgramMode = "Accounting"
                 DBAddFeedlot("Test Feedlot", Today, New clsFarm("Test Feedlot", Today))
                 Dim Corn As New clsFeed("Test Corn", "TESTER", "00001", GetProMill_ID()) With {
                     .DM = 88, .WorkingPrice = 250, .Inputted_NEm = 2.2, .Inputted_NEg = 1.5}
@@ -199,11 +197,6 @@ Public Class CattleGroupsTests
             Finally
                 Screen?.Dispose()
                 FormCattleGroups = Nothing
-                FormMain?.Dispose()
-                FormMain = Nothing
-                ' The screen saves the settings, the mode with them.
-                Settings.ProgramMode = OldMode
-                Settings.Save()
             End Try
         End Using
     End Sub
@@ -276,11 +269,7 @@ Public Class CattleGroupsTests
 
     <Fact>
     Public Sub SheetEditIsWrittenBackToTheGroupAndTheFeedlotFile()
-        Dim DbFile As String = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".jalnenex_gc")
-        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Empty Feedlot.jalnenex_gc"), DbFile)
-        SQLConn.Close()
-        OpenSQLConnectionWithPW(DbFile, "")
-        Try
+        Using DB As New TestFeedlot()
             Dim CG As clsCattleGroup = TwoPeriodGroup()
             DBAddCattleGroup(CG.GroupName, CG.GroupArrivalDate, CG)
             CattleGroups = New List(Of clsCattleGroup) From {CG}
@@ -297,11 +286,7 @@ Public Class CattleGroupsTests
             Assert.Equal(150L, CG.Periods(0).PeriodStartNumAnimals)
             Dim Stored As clsCattleGroup = FillCattleGroups(0, "", DefaultDate, True).Single(Function(g) g.GroupID = CG.GroupID)
             Assert.Equal(150L, Stored.NumAnimalsPurchased)
-        Finally
-            SQLConn.Close()
-            SQLConnStr = ""
-            File.Delete(DbFile)
-        End Try
+        End Using
     End Sub
 
 End Class

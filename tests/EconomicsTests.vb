@@ -6,14 +6,7 @@ Public Class EconomicsTests
 
     <Fact>
     Public Sub AddEditAndDeleteAnEconomicTemplate()
-        Dim Template As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Empty Feedlot.jalnenex_gc")
-        Dim DBFile As String = Path.Combine(Path.GetTempPath(), "EconomicsTest " & Guid.NewGuid().ToString("N") & ".jalnenex_gc")
-        File.Copy(Template, DBFile)
-        Try
-            ' The log folder of the installed program may not exist here.
-            VerboseLogging = False
-            ' The same call Load_Farm makes to open a feedlot file.
-            OpenSQLConnectionWithPW(DBFile, SQLDBPassword)
+        Using DB As New TestFeedlot()
             Assert.Equal(System.Data.ConnectionState.Open, SQLConn.State)
 
             ' Add a copy of a template, as the Copy button does. DBAddEconomics fills in EconID.
@@ -34,16 +27,7 @@ Public Class EconomicsTests
 
             DBDeleteEconomics(Stored.EconName, Stored.EconDate, Stored.EconID)
             Assert.DoesNotContain(FillEconomics(0L, "", CStr(DefaultDate), DBGetWhichRows.AllRows), Function(x) x.EconID = Econ.EconID)
-        Finally
-            SQLConn.Close()
-            SQLConnStr = ""
-            GC.Collect()
-            GC.WaitForPendingFinalizers()
-            Try
-                File.Delete(DBFile)
-            Catch ex As Exception
-            End Try
-        End Try
+        End Using
     End Sub
 
     ''' <summary>
@@ -58,10 +42,10 @@ Public Class EconomicsTests
             DBAddEconomics("Fall Prices", #9/1/2024#, New clsEconomics("Fall Prices", #9/1/2024#))
             currentFarm = DB.DBFile
             Try
-                RecipesTests.OnScreen(Of frmEconomics)(
+                OnScreen(Of frmEconomics)(
                     Sub(Settings) Settings.CurrentEconomicsID = CInt(Spring.EconID),
                     Sub(Screen)
-                        Dim Prompts = RecipesTests.Answering(Sub() Screen.TSBRenameEconomics.PerformClick(), "Fall Prices", "Spring Prices")
+                        Dim Prompts = Answering(Sub() Screen.TSBRenameEconomics.PerformClick(), "Fall Prices|OK", "Spring Prices|OK")
                         Assert.Equal(2, Prompts.Count)
                         Assert.Equal({"Fall Prices", "Spring Prices"}, FillEconomics(0L, "", CStr(DefaultDate), DBGetWhichRows.AllRows).Select(Function(x) x.EconName).OrderBy(Function(n) n))
                     End Sub)

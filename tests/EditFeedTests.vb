@@ -6,9 +6,9 @@ Public Class EditFeedTests
 
     <Fact>
     Public Sub AnOutOfRangeValueIsRefusedAndOKWritesTheEdit()
-        Dim Saved = SaveSettings(), OldFeed As clsFeed = CurFeed
+        Dim OldFeed As clsFeed = CurFeed
         Try
-            Using DB As New TestFeedlot()
+            Using Kept As New KeptSettings(), DB As New TestFeedlot()
                 FormMain = New frmMain()
                 CurFeed = New clsFeed("Test Corn", "TESTER", "00001", GetProMill_ID())
                 CurFeed.CP = 9 : CurFeed.NDF = 10
@@ -32,7 +32,6 @@ Public Class EditFeedTests
             End Using
         Finally
             CurFeed = OldFeed
-            RestoreGlobals(Saved)
         End Try
     End Sub
 

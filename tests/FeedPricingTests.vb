@@ -52,77 +52,36 @@ Public Class FeedPricingTests
 
     <Fact>
     Public Sub RemovingAFeedDropsTheAnalysisAndAReloadAfterANewOneShowsNoOldFigures()
-        Dim Saved = SaveSettings()
-        Try
-            Using DB As New TestFeedlot(), Screen As frmFeedPricing = OpenScreenOnFiveFeeds()
-                Dim Predicted As Integer = Screen.fpsvFeeds.Columns.Cast(Of FarPoint.Win.Spread.Column)().First(Function(c) CStr(c.Tag) = "PredictedValue").Index
-                Screen.btnAnalyzeFeeds.PerformClick()
-                Assert.Equal("5", Screen.txtObservations.Text)
+        Using Kept As New KeptSettings(), DB As New TestFeedlot(), Screen As frmFeedPricing = OpenScreenOnFiveFeeds()
+            Dim Predicted As Integer = Screen.fpsvFeeds.Columns.Cast(Of FarPoint.Win.Spread.Column)().First(Function(c) CStr(c.Tag) = "PredictedValue").Index
+            Screen.btnAnalyzeFeeds.PerformClick()
+            Assert.Equal("5", Screen.txtObservations.Text)
 
-                ' X on the second row: the fit of five feeds is not shown for the four left.
-                RunPrivate(Screen, "HandleRemoveFeed", 1)
-                Assert.Equal(4, Screen.fpsvFeeds.RowCount)
-                Assert.Equal("", Screen.txtRSquared.Text)
-                Assert.All(Enumerable.Range(0, 4), Sub(r) Assert.Null(Screen.fpsvFeeds.Cells(r, Predicted).Value))
+            ' X on the second row: the fit of five feeds is not shown for the four left.
+            RunPrivate(Screen, "HandleRemoveFeed", 1)
+            Assert.Equal(4, Screen.fpsvFeeds.RowCount)
+            Assert.Equal("", Screen.txtRSquared.Text)
+            Assert.All(Enumerable.Range(0, 4), Sub(r) Assert.Null(Screen.fpsvFeeds.Cells(r, Predicted).Value))
 
-                ' Analyze the four, then a feed edited elsewhere makes the screen reload all five.
-                Screen.btnAnalyzeFeeds.PerformClick()
-                Assert.Equal("4", Screen.txtObservations.Text)
-                Screen.RefreshWht = RefreshWhat.ReLoad
-                RunPrivate(Screen, "frmFeedPricing_Enter", Screen, EventArgs.Empty)
-                Assert.Equal(5, Screen.fpsvFeeds.RowCount)
-                Assert.Equal("", Screen.txtObservations.Text)
-                Assert.All(Enumerable.Range(0, 5), Sub(r) Assert.Null(Screen.fpsvFeeds.Cells(r, Predicted).Value))
-            End Using
-        Finally
-            RestoreGlobals(Saved)
-        End Try
+            ' Analyze the four, then a feed edited elsewhere makes the screen reload all five.
+            Screen.btnAnalyzeFeeds.PerformClick()
+            Assert.Equal("4", Screen.txtObservations.Text)
+            Screen.RefreshWht = RefreshWhat.ReLoad
+            RunPrivate(Screen, "frmFeedPricing_Enter", Screen, EventArgs.Empty)
+            Assert.Equal(5, Screen.fpsvFeeds.RowCount)
+            Assert.Equal("", Screen.txtObservations.Text)
+            Assert.All(Enumerable.Range(0, 5), Sub(r) Assert.Null(Screen.fpsvFeeds.Cells(r, Predicted).Value))
+        End Using
     End Sub
 
     <Fact>
     Public Sub NotesWithAnApostropheAreStoredAsTyped()
-        Dim Saved = SaveSettings()
-        Try
-            Using DB As New TestFeedlot(), Screen As frmFeedPricing = OpenScreenOnFiveFeeds()
-                Screen.txtNotes.Text = "O'Neil's corn"
-                Screen.txtNotes.Modified = True
-                RunPrivate(Screen, "txtNotes_Leave", Screen.txtNotes, EventArgs.Empty)
-                Assert.Contains(FillFeeds(0, "", "", "", "", 0, "", "GetAllFeeds", DBSortOrder.NameAscending), Function(f) f.Notes = "O'Neil's corn")
-            End Using
-        Finally
-            RestoreGlobals(Saved)
-        End Try
+        Using Kept As New KeptSettings(), DB As New TestFeedlot(), Screen As frmFeedPricing = OpenScreenOnFiveFeeds()
+            Screen.txtNotes.Text = "O'Neil's corn"
+            Screen.txtNotes.Modified = True
+            RunPrivate(Screen, "txtNotes_Leave", Screen.txtNotes, EventArgs.Empty)
+            Assert.Contains(FillFeeds(0, "", "", "", "", 0, "", "GetAllFeeds", DBSortOrder.NameAscending), Function(f) f.Notes = "O'Neil's corn")
+        End Using
     End Sub
 
 End Class
-
-''' <summary>
-''' What the screen tests share: a screen's private handler run as its event runs it, and the
-''' program's settings (which screens save) and main form put back afterwards.
-''' </summary>
-Friend Module ScreenTestCalls
-
-    Friend ReadOnly Property ProgramSettings As Global.JALNENEX.Feedlot.My.MySettings
-        Get
-            Return Global.JALNENEX.Feedlot.My.Settings
-        End Get
-    End Property
-
-    Friend Function RunPrivate(Screen As Object, Name As String, ParamArray Args() As Object) As Object
-        Return Screen.GetType().GetMethod(Name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Screen, Args)
-    End Function
-
-    Friend Function SaveSettings() As Dictionary(Of String, Object)
-        Return ProgramSettings.Properties.Cast(Of Configuration.SettingsProperty)().ToDictionary(Function(p) p.Name, Function(p) ProgramSettings(p.Name))
-    End Function
-
-    Friend Sub RestoreGlobals(Saved As Dictionary(Of String, Object))
-        FormMain?.Dispose()
-        FormMain = Nothing
-        For Each Setting In Saved
-            If Not Equals(ProgramSettings(Setting.Key), Setting.Value) Then ProgramSettings(Setting.Key) = Setting.Value
-        Next
-        ProgramSettings.Save()
-    End Sub
-
-End Module

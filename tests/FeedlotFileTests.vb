@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ''' <summary>
 ''' Feedlot files through the program's own routines, on files the test makes in a temp folder: a
 ''' new feedlot made, filled, closed and opened again, saved under a new name, a cancelled Open,
@@ -11,9 +9,7 @@ Public Class FeedlotFileTests
     Public Sub CreateAddAndReopenAFeedlot()
         Using New TestDataFolder()
             ' File › Create Feedlot, with the name typed into its prompt.
-            Using New DialogAnswers("North Pens|OK")
-                Create_Farm()
-            End Using
+            Answering(AddressOf Create_Farm, "North Pens|OK")
             Dim DBFile As String = currentFarm
             Assert.Equal("North Pens", CurFeedlot.FeedlotName)
             ' The name that Day Steps' export and the other readers of the open feedlot take.
@@ -41,15 +37,11 @@ Public Class FeedlotFileTests
     <Fact>
     Public Sub SaveFeedlotAsWithTheNewName()
         Using Folder As New TestDataFolder()
-            Using New DialogAnswers("East Pens|OK")
-                Create_Farm()
-            End Using
+            Answering(AddressOf Create_Farm, "East Pens|OK")
             Dim OldFile As String = currentFarm
 
             ' File › Save Feedlot As: a new file name, and Yes to making it the feedlot's name.
-            Using New DialogAnswers(Folder.FolderPath & "/West Pens|Save", "Yes")
-                Save_Farm_As()
-            End Using
+            Answering(AddressOf Save_Farm_As, Folder.FolderPath & "/West Pens|Save", "Yes")
             Assert.Equal("West Pens", GetCleanFarmName(currentFarm))
             Assert.Equal("West Pens", FillFeedlots("", True).Single().FeedlotName)
             ' The file saved from keeps its name.
@@ -66,19 +58,13 @@ Public Class FeedlotFileTests
     <Fact>
     Public Sub ACancelledOpenLeavesTheFeedlotAsItWas()
         Using New TestDataFolder()
-            Using New DialogAnswers("Cancel")
-                Load_Farm("")
-            End Using
+            Answering(Sub() Load_Farm(""), "Cancel")
             Assert.False(FormMain.FeedlotToolStripMenuItem.Enabled)
             Assert.False(FormMain.RecipesToolStripMenuItem1.Enabled)
 
-            Using New DialogAnswers("South Pens|OK")
-                Create_Farm()
-            End Using
+            Answering(AddressOf Create_Farm, "South Pens|OK")
             Dim OpenFile As String = currentFarm
-            Using New DialogAnswers("Cancel")
-                Load_Farm("")
-            End Using
+            Answering(Sub() Load_Farm(""), "Cancel")
             Assert.Equal(OpenFile, currentFarm)
             Assert.True(FormMain.FeedlotToolStripMenuItem.Enabled)
         End Using
@@ -86,34 +72,21 @@ Public Class FeedlotFileTests
 
     <Fact>
     Public Sub RemoveAndAddTheDatabasePassword()
-        Dim DBFile As String = Path.Combine(Path.GetTempPath(), "PasswordTest " & Guid.NewGuid().ToString("N") & ".jalnenex_gc")
-        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Empty Feedlot.jalnenex_gc"), DBFile)
-        Try
-            VerboseLogging = False
-            ' Opening the plain template copy adds the program's password.
-            OpenSQLConnectionWithPW(DBFile, SQLDBPassword)
-            Assert.False(OpensWithoutPassword(DBFile))
+        Using DB As New TestFeedlot()
+            ' TestFeedlot's opening of the plain template copy adds the program's password.
+            Assert.False(OpensWithoutPassword(DB.DBFile))
 
             ' Tools › Remove Database Password, with the file open as in the program.
-            Assert.Equal(DBPWRemoveResult.RemovalCompleted, DBPasswordRemove(DBFile, SQLDBPassword))
+            Assert.Equal(DBPWRemoveResult.RemovalCompleted, DBPasswordRemove(DB.DBFile, SQLDBPassword))
             SQLConn.Close()
-            Assert.True(OpensWithoutPassword(DBFile))
-            Assert.Equal(DBPWStatus.NotProtected, DBPasswordStatus(DBFile, SQLDBPassword))
+            Assert.True(OpensWithoutPassword(DB.DBFile))
+            Assert.Equal(DBPWStatus.NotProtected, DBPasswordStatus(DB.DBFile, SQLDBPassword))
 
             ' Tools › Add Database Password.
-            Assert.Equal(DBPWAddResult.AdditionCompleted, DBPasswordAdd(DBFile, SQLDBPassword))
-            Assert.False(OpensWithoutPassword(DBFile))
-            Assert.Equal(DBPWStatus.IsProtected, DBPasswordStatus(DBFile, SQLDBPassword))
-        Finally
-            SQLConn.Close()
-            SQLConnStr = ""
-            GC.Collect()
-            GC.WaitForPendingFinalizers()
-            Try
-                File.Delete(DBFile)
-            Catch ex As Exception
-            End Try
-        End Try
+            Assert.Equal(DBPWAddResult.AdditionCompleted, DBPasswordAdd(DB.DBFile, SQLDBPassword))
+            Assert.False(OpensWithoutPassword(DB.DBFile))
+            Assert.Equal(DBPWStatus.IsProtected, DBPasswordStatus(DB.DBFile, SQLDBPassword))
+        End Using
     End Sub
 
     ''' <summary>Whether a plain connection with no password can read the Feedlot table.</summary>
@@ -135,23 +108,20 @@ End Class
 
 ''' <summary>
 ''' A data folder in the temp folder as the start-up step lays it out (Set_Feedlot_Folder_Structure),
-''' a new main window and no feedlot open; Dispose puts the program's settings and the open
-''' feedlot's globals back and deletes the folder.
+''' a new main window and no feedlot open; Dispose closes the feedlot, clears its globals, puts
+''' back the program's settings and main window (KeptSettings) and deletes the folder.
 ''' </summary>
 Friend Class TestDataFolder
     Implements IDisposable
 
-    ' The program's settings, not the test assembly's own My.
-    Private ReadOnly Settings As Global.JALNENEX.Feedlot.My.MySettings = Global.JALNENEX.Feedlot.My.Settings
-    Private ReadOnly OldFolder As String = Settings.JALNENEX_Feedlot_FolderPath
-    Private ReadOnly OldTemplate As String = Settings.EmptyDBPathAndName
+    Private ReadOnly Kept As New KeptSettings()
     Public ReadOnly FolderPath As String = Path.Combine(Path.GetTempPath(), "FeedlotFileTest " & Guid.NewGuid().ToString("N"))
 
     Public Sub New()
         VerboseLogging = False
         If RM Is Nothing Then RM = New clsResMgr("AMTSdotCattle", Path.GetTempPath())
         FormMain = New frmMain()
-        Settings.JALNENEX_Feedlot_FolderPath = FolderPath
+        ProgramSettings.JALNENEX_Feedlot_FolderPath = FolderPath
         Set_Feedlot_Folder_Structure()
     End Sub
 
@@ -160,60 +130,13 @@ Friend Class TestDataFolder
         SQLConnStr = ""
         currentFarm = ""
         curFarmName = ""
-        FormMain.Dispose()
-        FormMain = Nothing
-        Settings.JALNENEX_Feedlot_FolderPath = OldFolder
-        Settings.EmptyDBPathAndName = OldTemplate
-        Settings.Save()
+        Kept.Dispose()
         GC.Collect()
         GC.WaitForPendingFinalizers()
         Try
             Directory.Delete(FolderPath, True)
         Catch ex As Exception
         End Try
-    End Sub
-
-End Class
-
-''' <summary>
-''' Answers the dialogs a routine shows, one answer each, in turn, as a user would: "text|Button"
-''' types the text into the dialog's text or file-name box and presses Button, "Button" only
-''' presses it. A dialog past the answers is cancelled, so no test waits on it.
-''' </summary>
-Friend Class DialogAnswers
-    Implements IDisposable
-
-    Private ReadOnly Answers As Queue(Of String)
-    Private WithEvents Poll As New Timer With {.Interval = 100, .Enabled = True}
-
-    Public Sub New(ParamArray Answers() As String)
-        Me.Answers = New Queue(Of String)(Answers)
-    End Sub
-
-    Private Sub Poll_Tick(sender As Object, e As EventArgs) Handles Poll.Tick
-        Dim Dialog As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Modal AndAlso f.Visible)
-        If Dialog Is Nothing Then Return
-        If Answers.Count = 0 Then
-            Dialog.DialogResult = DialogResult.Cancel
-            Return
-        End If
-        Dim Answer() As String = Answers.Dequeue().Split("|"c)
-        Dim Boxes As List(Of Control) = AllControls(Dialog)
-        If Answer.Length > 1 Then Boxes.First(Function(c) TypeOf c Is TextBox OrElse (TypeOf c Is ComboBox AndAlso DirectCast(c, ComboBox).DropDownStyle = ComboBoxStyle.DropDown)).Text = Answer(0)
-        Boxes.OfType(Of Button).First(Function(b) b.Text = Answer.Last()).PerformClick()
-    End Sub
-
-    Private Function AllControls(Parent As Control) As List(Of Control)
-        Dim All As New List(Of Control)
-        For Each Child As Control In Parent.Controls
-            All.Add(Child)
-            All.AddRange(AllControls(Child))
-        Next
-        Return All
-    End Function
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Poll.Dispose()
     End Sub
 
 End Class

@@ -6,12 +6,7 @@ Public Class FeedsTests
 
     <Fact>
     Public Sub AddEditRenameAndDeleteAFeed()
-        Dim Template As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Empty Feedlot.jalnenex_gc")
-        Dim DBFile As String = Path.Combine(Path.GetTempPath(), "FeedsTest " & Guid.NewGuid().ToString("N") & ".jalnenex_gc")
-        File.Copy(Template, DBFile)
-        Try
-            ' The same call Load_Farm makes to open a feedlot file.
-            OpenSQLConnectionWithPW(DBFile, SQLDBPassword)
+        Using DB As New TestFeedlot()
             Assert.Equal(System.Data.ConnectionState.Open, SQLConn.State)
 
             ' Add: DBAddFeed fills in the new FeedID.
@@ -35,24 +30,12 @@ Public Class FeedsTests
             DBDeleteFeedFromRecipeFeeds(Fd.FeedID)
             DBDeleteFeed(Fd.FeedID)
             Assert.DoesNotContain(FillFeeds(0, "", "", "", "", 0, "", "GetAllFeeds", DBSortOrder.NameAscending), Function(f) f.FeedID = Fd.FeedID)
-        Finally
-            SQLConn.Close()
-            SQLConnStr = ""
-            GC.Collect()
-            GC.WaitForPendingFinalizers()
-            Try
-                File.Delete(DBFile)
-            Catch ex As Exception
-            End Try
-        End Try
+        End Using
     End Sub
 
     <Fact>
     Public Sub AFeedARecipeUsesIsFoundBeforeItIsDeleted()
-        Dim DBFile As String = Path.Combine(Path.GetTempPath(), "FeedsTest " & Guid.NewGuid().ToString("N") & ".jalnenex_gc")
-        File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Empty Feedlot.jalnenex_gc"), DBFile)
-        Try
-            OpenSQLConnectionWithPW(DBFile, SQLDBPassword)
+        Using DB As New TestFeedlot()
             Dim Corn As New clsFeed("Test Corn", "TESTER", "00001", GetProMill_ID())
             Dim Hay As New clsFeed("Test Hay", "TESTER", "00002", GetProMill_ID())
             DBAddFeed(Corn)
@@ -69,23 +52,14 @@ Public Class FeedsTests
             ' hay is in no recipe.
             Assert.Equal({"Finisher"}, DBGetRecipesContainingFeed("RecipeName", Corn.FeedID))
             Assert.Empty(DBGetRecipesContainingFeed("RecipeName", Hay.FeedID))
-        Finally
-            SQLConn.Close()
-            SQLConnStr = ""
-            GC.Collect()
-            GC.WaitForPendingFinalizers()
-            Try
-                File.Delete(DBFile)
-            Catch ex As Exception
-            End Try
-        End Try
+        End Using
     End Sub
 
     <Fact>
     Public Sub TheTypeFilterShowsWhatTheFileHoldsAfterRecipesReloadsTheSharedFeeds()
-        Dim Saved = SaveSettings(), OldFeedlot As clsFarm = CurFeedlot
+        Dim OldFeedlot As clsFarm = CurFeedlot
         Try
-            Using DB As New TestFeedlot()
+            Using Kept As New KeptSettings(), DB As New TestFeedlot()
                 FormMain = New frmMain()
                 CurFeedlot = New clsFarm("North Pens", Today)
                 SetupCellTypes()
@@ -107,7 +81,6 @@ Public Class FeedsTests
             End Using
         Finally
             CurFeedlot = OldFeedlot
-            RestoreGlobals(Saved)
         End Try
     End Sub
 

@@ -1,4 +1,3 @@
-Imports System.Configuration
 Imports System.Windows.Forms
 
 ''' <summary>
@@ -32,7 +31,7 @@ Public Class PeriodsTests
             Dim CG As clsCattleGroup = Open(F, Screen)
             Dim Before As clsPeriods = CG.Periods.Last
 
-            Answering(AddressOf Screen.TSBCreatePeriod.PerformClick, "P3")
+            Answering(AddressOf Screen.TSBCreatePeriod.PerformClick, "P3|OK")
 
             Dim Created As clsPeriods = CG.Periods.Last
             Assert.Equal("P3", Created.PeriodName)
@@ -69,7 +68,7 @@ Public Class PeriodsTests
 
             SelectCell("P2")
             Screen.TSSBCopyPeriod.PerformButtonClick()
-            Answering(AddressOf Screen.TSBPastePeriod.PerformClick, "P2 copy")
+            Answering(AddressOf Screen.TSBPastePeriod.PerformClick, "P2 copy|OK")
             Assert.Equal({"P1", "P2", "P2 copy"}, CG.Periods.Select(Function(p) p.PeriodName))
             Assert.Equal(Shown(), Stored())
 
@@ -123,141 +122,3 @@ Public Class PeriodsTests
     End Sub
 
 End Class
-
-''' <summary>
-''' A temp feedlot (TestFeedlot) for the screens' tests, in Projection mode as installed: a recipe,
-''' two economic templates and two cattle groups of two periods each on the cheaper one, loaded
-''' as Load_Farm loads the file; an environmental template and the main window the screens report
-''' to. Dispose closes the screens and puts back the settings, templates and main window it found.
-''' </summary>
-Friend Class ScreenFeedlot
-    Implements IDisposable
-
-    Public ReadOnly DB As New TestFeedlot()
-    Public Cheap As New clsEconomics("Cheap", #1/1/2024#)
-    Public Dear As New clsEconomics("Dear", #2/1/2024#) With {
-        .PurchasePrice = 3.1, .YardageFee = 0.55, .InterestOnAnimals = 7, .InterestOnFeed = 6.5, .TruckingInFee = 4,
-        .ProcessingInFee = 9, .NumImplants = 2, .ImplantCost = 3.5, .BetaAgonistUsed = True, .SalePercentChoice = 70,
-        .SaleSelectPrice = 2.4, .SaleChoicePrice = 2.6, .TruckingOutFee = 5, .SalesFee = 11}
-    ''' <summary>Spring arrived last, so the screens list it first.</summary>
-    Public Autumn, Spring As clsCattleGroup
-    Private ReadOnly Settings = Global.JALNENEX.Feedlot.My.Settings
-    Private ReadOnly SavedSettings As New Dictionary(Of String, Object)
-    Private ReadOnly SavedEnv As List(Of clsMonthly_ENV_Template) = Env_Templates
-    Private ReadOnly SavedMain As frmMain = FormMain
-
-    Public Sub New()
-        For Each P As SettingsProperty In Settings.Properties
-            SavedSettings(P.Name) = Settings(P.Name)
-        Next
-        Settings.ProgramMode = "Projection"
-        Quietly(Sub()
-                    DBAddFeedlot("Test Feedlot")
-                    Dim Corn As New clsFeed("Test Corn", "TESTER", "00001", GetProMill_ID()) With {
-                        .DM = 88, .WorkingPrice = 250, .Inputted_NEm = 2, .NEm = 2, .Inputted_NEg = 1.3, .NEg = 1.3}
-                    DBAddFeed(Corn)
-                    Dim Ration As New clsRecipe("Finisher", New ArrayList From {Corn}, New List(Of Single) From {8})
-                    Ration.RecipeFeedID.Add(0)
-                    DBAddRecipe(Ration.Name, Ration.DateFormulated, Ration)
-                    DBAddEconomics(Cheap.EconName, Cheap.EconDate, Cheap)
-                    DBAddEconomics(Dear.EconName, Dear.EconDate, Dear)
-                    Autumn = AddGroup("Autumn", #10/2/2023#)
-                    Spring = AddGroup("Spring", #3/4/2024#)
-                    DBLoadEntireFeedlot(DB.DBFile)
-                End Sub)
-        Dim Env As New clsMonthly_ENV_Template("Test Env")
-        For Month As Integer = 0 To 11
-            Env.Edit_Value("Temp", Month, Month - 5.0F)
-        Next
-        Env_Templates = New List(Of clsMonthly_ENV_Template) From {Env}
-        FormMain = New frmMain()
-    End Sub
-
-    ''' <summary>
-    ''' A group as Create Group makes it, with a second period made as Create Period makes it.
-    ''' </summary>
-    Private Function AddGroup(Name As String, Arrival As Date) As clsCattleGroup
-        Dim CG As New clsCattleGroup(Name, Arrival)
-        CG.SetCattleGroupDefaultValues()
-        CG.Economics = Cheap
-        With CG.Periods(0)
-            .PeriodName = "P1"
-            .PeriodRecipeName = "Finisher"
-            .PeriodStartDate = Arrival
-            .PeriodStartNumAnimals = CG.NumAnimalsPurchased
-            .PeriodInWeight = CG.PurchaseInWeight
-            .PeriodDays = 60
-            .PeriodInputtedADG = 1.5
-            .PeriodDeathLossPerc = 1
-        End With
-        CG.Periods.Add(New clsPeriods(CG.Periods(0), "P2") With {.PeriodInputtedADG = 1.2})
-        DBAddCattleGroup(CG.GroupName, CG.GroupArrivalDate, CG)
-        Return CG
-    End Function
-
-    ''' <summary>
-    ''' Shows the screen as the main menu opens it, and lets it finish loading.
-    ''' </summary>
-    Public Sub Show(Screen As Form)
-        Quietly(Sub()
-                    Screen.Show()
-                    Application.DoEvents()
-                End Sub)
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        For Each Screen As Form In Application.OpenForms.Cast(Of Form).ToList()
-            Screen.Close()
-        Next
-        FormMain.Dispose()
-        FormMain = SavedMain
-        Env_Templates = SavedEnv
-        For Each Saved In SavedSettings
-            Settings(Saved.Key) = Saved.Value
-        Next
-        Settings.Save()
-        DB.Dispose()
-    End Sub
-
-End Class
-
-Friend Module Dialogs
-
-    ''' <summary>
-    ''' Runs Action while answering, in turn, each message box or input box it shows: an input box
-    ''' gets the reply typed and OK; a message box gets the button named by the reply. Returns the
-    ''' text each box showed.
-    ''' </summary>
-    Public Function Answering(Action As Action, ParamArray Replies() As String) As List(Of String)
-        Dim Shown As New List(Of String)
-        Dim Answerer As New Timer With {.Interval = 100}
-        AddHandler Answerer.Tick,
-            Sub()
-                For Each Box As Form In Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal).ToList()
-                    Dim Reply As String = If(Shown.Count < Replies.Length, Replies(Shown.Count), "Cancel")
-                    ' A message box paints its text, kept in a field of its own.
-                    Dim Text = Box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                    Shown.Add(Box.Text & vbLf & If(Text?.GetValue(Box), String.Join(vbLf, Box.Controls.OfType(Of Label).Select(Function(l) l.Text))))
-                    Dim Input As TextBox = Box.Controls.OfType(Of TextBox).FirstOrDefault()
-                    If Input IsNot Nothing Then Input.Text = Reply : Reply = "OK"
-                    Dim Buttons = Box.Controls.OfType(Of Button)()
-                    Call If(Buttons.FirstOrDefault(Function(b) b.Text.Replace("&", "") = Reply), Buttons.First()).PerformClick()
-                Next
-            End Sub
-        Answerer.Start()
-        Try
-            Action()
-        Finally
-            Answerer.Dispose()
-        End Try
-        Return Shown
-    End Function
-
-    ''' <summary>
-    ''' Runs Action; a message box it shows (an error report) fails the test instead of waiting.
-    ''' </summary>
-    Public Sub Quietly(Action As Action)
-        Assert.Equal("", String.Join(vbLf, Answering(Action)))
-    End Sub
-
-End Module

@@ -1,5 +1,3 @@
-Imports System.Windows.Forms
-
 ''' <summary>
 ''' Tools › Settings: the data folder, the User ID and the currency symbol in cells, through the
 ''' program's own routines and the screen's handlers.
@@ -52,32 +50,30 @@ Public Class SettingsTests
     ''' </summary>
     <Fact>
     Public Sub SetUserIDKeepsTheIDInForceAndTogglesTheStaffMenu()
-        Dim OldID As String = Settings.UserID
         Dim OldGlobal As String = UserID
-        Dim OldMain As frmMain = FormMain
         Try
-            Settings.UserID = "JSMITH"
-            ' As after a start: the program sets the global only when the ID is changed.
-            UserID = Nothing
-            FormMain = New frmMain()
-            Using Screen As New frmSettingsAndPrefs()
-                Screen.Show()
-                Answering("1SMITH", AddressOf Screen.btnSetUserID.PerformClick)
-                Assert.Equal("JSMITH", Screen.txtUserID.Text)
+            Using Kept As New KeptSettings()
+                Settings.UserID = "JSMITH"
+                ' As after a start: the program sets the global only when the ID is changed.
+                UserID = Nothing
+                FormMain = New frmMain()
+                Using Screen As New frmSettingsAndPrefs()
+                    Screen.Show()
+                    ' The ID asked for, then the refusal.
+                    Answering(AddressOf Screen.btnSetUserID.PerformClick, "1SMITH|OK", "OK")
+                    Assert.Equal("JSMITH", Screen.txtUserID.Text)
 
-                Answering("FARMER1", AddressOf Screen.btnSetUserID.PerformClick)
-                Assert.Equal("FARMER1", Settings.UserID)
-                Assert.False(FormMain.FeedPricingToolStripMenuItem.Available)
+                    ' The ID asked for, the change confirmed, then the report.
+                    Answering(AddressOf Screen.btnSetUserID.PerformClick, "FARMER1|OK", "OK", "OK")
+                    Assert.Equal("FARMER1", Settings.UserID)
+                    Assert.False(FormMain.FeedPricingToolStripMenuItem.Available)
 
-                Answering("JSMITH", AddressOf Screen.btnSetUserID.PerformClick)
-                Assert.True(FormMain.FeedPricingToolStripMenuItem.Available)
-                Assert.True(FormMain.ImportRecipeToolStripMenuItem.Available)
+                    Answering(AddressOf Screen.btnSetUserID.PerformClick, "JSMITH|OK", "OK", "OK")
+                    Assert.True(FormMain.FeedPricingToolStripMenuItem.Available)
+                    Assert.True(FormMain.ImportRecipeToolStripMenuItem.Available)
+                End Using
             End Using
         Finally
-            FormMain?.Dispose()
-            FormMain = OldMain
-            Settings.UserID = OldID
-            Settings.Save()
             UserID = OldGlobal
         End Try
     End Sub
@@ -122,25 +118,6 @@ Public Class SettingsTests
         SetMinMaxDefValues()
         SetupCellTypes()
         AppDomain.CurrentDomain.SetData("Symbol shown", YardageFeeCT.ShowCurrencySymbol)
-    End Sub
-
-    ''' <summary>
-    ''' Runs Action while answering each modal dialog the program shows: an input box gets Text,
-    ''' and every dialog is closed with OK.
-    ''' </summary>
-    Private Shared Sub Answering(Text As String, Action As Action)
-        Using Tick As New Timer With {.Interval = 50}
-            AddHandler Tick.Tick, Sub()
-                                      For Each Dialog As Form In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.Modal).ToList()
-                                          For Each Box As TextBox In Dialog.Controls.OfType(Of TextBox)()
-                                              Box.Text = Text
-                                          Next
-                                          Dialog.DialogResult = DialogResult.OK
-                                      Next
-                                  End Sub
-            Tick.Start()
-            Action()
-        End Using
     End Sub
 
 End Class

@@ -7,15 +7,7 @@ Public Class SimulationTests
 
     <Fact>
     Public Sub EditingAPeriodsRecipePercentageIsStored()
-        Dim Template As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Empty Feedlot.jalnenex_gc")
-        Dim DBFile As String = Path.Combine(Path.GetTempPath(), "SimulationTest " & Guid.NewGuid().ToString("N") & ".jalnenex_gc")
-        File.Copy(Template, DBFile)
-        Try
-            ' The log folder of the installed program may not exist here.
-            VerboseLogging = False
-            ' The same call Load_Farm makes to open a feedlot file, after Load_Farm's close.
-            SQLConn.Close()
-            OpenSQLConnectionWithPW(DBFile, SQLDBPassword)
+        Using DB As New TestFeedlot()
             Assert.Equal(System.Data.ConnectionState.Open, SQLConn.State)
 
             ' Two feeds and a 60/40 DM recipe. The recipe rows are written directly; the period's
@@ -45,16 +37,7 @@ Public Class SimulationTests
             Assert.Equal(Period.PeriodRecipe.perAsFed(Silage.ID), Stored.perAsFed(Silage.ID), 3)
             ' 50 / 0.35 of silage against 60 / 0.88 of corn: about 67.7 % of the as-fed weight.
             Assert.Equal(67.7, Stored.perAsFed(Silage.ID), 1)
-        Finally
-            SQLConn.Close()
-            SQLConnStr = ""
-            GC.Collect()
-            GC.WaitForPendingFinalizers()
-            Try
-                File.Delete(DBFile)
-            Catch ex As Exception
-            End Try
-        End Try
+        End Using
     End Sub
 
     ''' <summary>
