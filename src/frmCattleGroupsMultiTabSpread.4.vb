@@ -157,10 +157,10 @@ Partial Public Class frmCattleGroupsMultiTabSpread
             ' The user either entered nothing or clicked 'Cancel', so don't change anything.
             Exit Sub
         End If
-        ' The start date must be read under the old name before RenamePeriod runs. DBEditPeriod is
-        ' given the old name and that start date to find the stored row.
+        ' The period is read under the old name before RenamePeriod runs; its own PeriodID keys the
+        ' stored row, so another group's period of the same name and start date is left alone.
         OldPeriodStartDate = CurrentCG.GetPeriod(OldPeriodName).PeriodStartDate
-        DBEditPeriod(OldPeriodName, OldPeriodStartDate, "PeriodName", NewPeriodName, -1)
+        DBEditPeriod(OldPeriodName, OldPeriodStartDate, "PeriodName", NewPeriodName, CurrentCG.GetPeriod(OldPeriodName).PeriodID)
         CurrentCG.RenamePeriod(OldPeriodName, NewPeriodName)
         ReDrawForm()
     End Sub
@@ -186,7 +186,7 @@ Partial Public Class frmCattleGroupsMultiTabSpread
                 Exit Sub
             End If
             OldPeriodStartDate = CurrentCG.GetPeriod(OldPeriodName).PeriodStartDate
-            DBEditPeriod(OldPeriodName, OldPeriodStartDate, "PeriodName", NewPeriodName, -1)
+            DBEditPeriod(OldPeriodName, OldPeriodStartDate, "PeriodName", NewPeriodName, CurrentCG.GetPeriod(OldPeriodName).PeriodID)
             CurrentCG.RenamePeriod(OldPeriodName, NewPeriodName)
             Call ReDrawForm()
         Else

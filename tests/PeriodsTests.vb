@@ -97,6 +97,57 @@ Public Class PeriodsTests
     End Sub
 
     ''' <summary>
+    ''' An arrival-date edit, then a head-count edit, on the group's column as a new user makes them:
+    ''' both carry into the periods and are in the file when it is opened again.
+    ''' </summary>
+    <Fact>
+    Public Sub GroupEditsCarryIntoThePeriodsAndTheFile()
+        Using F As New ScreenFeedlot(), Screen As New frmCattleGroupsMultiTabSpread()
+            Dim CG As clsCattleGroup = Open(F, Screen)
+            Dim Sheet As FarPoint.Win.Spread.SheetView = Screen.fpsvCattleGroups
+            Dim RowOf = Function(Tag As String) Sheet.Rows.First(Function(r) CStr(r.Tag) = Tag).Index
+            Dim Col As Integer = Enumerable.Range(0, Sheet.ColumnCount).First(Function(c) Sheet.Cells(RowOf("GroupName"), c).Text = CG.GroupName)
+            Dim Edit = Sub(Tag As String, Value As Object)
+                           Sheet.Cells(RowOf(Tag), Col).Value = Value
+                           Quietly(Sub() Screen.CattleGroupsDataChanged(RowOf(Tag), Col))
+                       End Sub
+
+            Edit("GroupArrivalDate", #2/1/2024#)
+            Edit("NumAnimalsPurchased", 125)
+
+            DBLoadEntireFeedlot(F.DB.DBFile)
+            Dim Stored As clsCattleGroup = CattleGroups.Single(Function(g) g.GroupID = CG.GroupID)
+            Assert.Equal(#2/1/2024#, Stored.GroupArrivalDate)
+            Assert.Equal(125L, Stored.NumAnimalsPurchased)
+            Assert.Equal(#2/1/2024#, Stored.Periods(0).PeriodStartDate)
+            Assert.Equal(Stored.Periods(0).PeriodEndDate.AddDays(1), Stored.Periods(1).PeriodStartDate)
+            Assert.Equal(125L, Stored.Periods(0).PeriodStartNumAnimals)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Rename Period from the button's list, with another group made the same day, so that its
+    ''' first period has the same name and start date: only the renamed period changes in the file.
+    ''' </summary>
+    <Fact>
+    Public Sub RenamingAPeriodLeavesTheOtherGroupsPeriodAlone()
+        Using F As New ScreenFeedlot(), Screen As New frmCattleGroupsMultiTabSpread()
+            Quietly(Sub()
+                        F.AddGroup("Twin", F.Spring.GroupArrivalDate)
+                        DBLoadEntireFeedlot(F.DB.DBFile)
+                    End Sub)
+            Dim CG As clsCattleGroup = Open(F, Screen)
+            Dim Other As clsCattleGroup = CattleGroups.Single(Function(g) g.GroupArrivalDate = CG.GroupArrivalDate AndAlso g.GroupID <> CG.GroupID)
+
+            Screen.TSSBRenamePeriod.ShowDropDown()
+            Answering(AddressOf Screen.TSSBRenamePeriod.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = "P1").PerformClick, "Receiving|OK")
+
+            Assert.Equal("Receiving", StoredPeriods(CG)(0).PeriodName)
+            Assert.Equal("P1", StoredPeriods(Other)(0).PeriodName)
+        End Using
+    End Sub
+
+    ''' <summary>
     ''' Choosing another economic template asks first: No leaves the group and the selector on the
     ''' group's template; Yes gives the group the template's prices and fees, in the file too.
     ''' </summary>

@@ -56,7 +56,6 @@ Public Class SimulationTests
             Dim Sheet As FarPoint.Win.Spread.SheetView = Groups.fpsvCattleGroups
             Dim RowOf = Function(Tag As String) Sheet.Rows.First(Function(r) CStr(r.Tag) = Tag).Index
             Dim AutumnCol As Integer = Enumerable.Range(0, Sheet.ColumnCount).First(Function(c) Sheet.Cells(RowOf("GroupName"), c).Text = "Autumn")
-            Groups.CheckBoxCascadeUpdatePeriods.Checked = True
             Sheet.Cells(RowOf("GroupArrivalDate"), AutumnCol).Value = #1/6/2025#
             Quietly(Sub() Groups.CattleGroupsDataChanged(RowOf("GroupArrivalDate"), AutumnCol))
             F.Show(Simulation)

@@ -109,7 +109,7 @@ Friend Class ScreenFeedlot
     ''' <summary>
     ''' A group as Create Group makes it, with a second period made as Create Period makes it.
     ''' </summary>
-    Private Function AddGroup(Name As String, Arrival As Date) As clsCattleGroup
+    Friend Function AddGroup(Name As String, Arrival As Date) As clsCattleGroup
         Dim CG As New clsCattleGroup(Name, Arrival)
         CG.SetCattleGroupDefaultValues()
         CG.Economics = Cheap
