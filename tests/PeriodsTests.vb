@@ -104,16 +104,9 @@ Public Class PeriodsTests
     Public Sub GroupEditsCarryIntoThePeriodsAndTheFile()
         Using F As New ScreenFeedlot(), Screen As New frmCattleGroupsMultiTabSpread()
             Dim CG As clsCattleGroup = Open(F, Screen)
-            Dim Sheet As FarPoint.Win.Spread.SheetView = Screen.fpsvCattleGroups
-            Dim RowOf = Function(Tag As String) Sheet.Rows.First(Function(r) CStr(r.Tag) = Tag).Index
-            Dim Col As Integer = Enumerable.Range(0, Sheet.ColumnCount).First(Function(c) Sheet.Cells(RowOf("GroupName"), c).Text = CG.GroupName)
-            Dim Edit = Sub(Tag As String, Value As Object)
-                           Sheet.Cells(RowOf(Tag), Col).Value = Value
-                           Quietly(Sub() Screen.CattleGroupsDataChanged(RowOf(Tag), Col))
-                       End Sub
 
-            Edit("GroupArrivalDate", #2/1/2024#)
-            Edit("NumAnimalsPurchased", 125)
+            EditGroupCell(Screen, CG.GroupName, "GroupArrivalDate", #2/1/2024#)
+            EditGroupCell(Screen, CG.GroupName, "NumAnimalsPurchased", 125)
 
             DBLoadEntireFeedlot(F.DB.DBFile)
             Dim Stored As clsCattleGroup = CattleGroups.Single(Function(g) g.GroupID = CG.GroupID)

@@ -53,11 +53,7 @@ Public Class SimulationTests
             FormDaySteps = Steps
             F.Show(Groups)
             F.Show(Steps)
-            Dim Sheet As FarPoint.Win.Spread.SheetView = Groups.fpsvCattleGroups
-            Dim RowOf = Function(Tag As String) Sheet.Rows.First(Function(r) CStr(r.Tag) = Tag).Index
-            Dim AutumnCol As Integer = Enumerable.Range(0, Sheet.ColumnCount).First(Function(c) Sheet.Cells(RowOf("GroupName"), c).Text = "Autumn")
-            Sheet.Cells(RowOf("GroupArrivalDate"), AutumnCol).Value = #1/6/2025#
-            Quietly(Sub() Groups.CattleGroupsDataChanged(RowOf("GroupArrivalDate"), AutumnCol))
+            EditGroupCell(Groups, "Autumn", "GroupArrivalDate", #1/6/2025#)
             F.Show(Simulation)
             Quietly(Sub() Simulation.comboCattleGroup.SelectedValue = F.Spring.GroupID)
             Assert.Equal(1, Simulation.comboCattleGroup.SelectedIndex)

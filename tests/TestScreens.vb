@@ -2,8 +2,8 @@ Imports System.Configuration
 Imports System.Windows.Forms
 
 ''' <summary>
-''' What the screen tests share: the program's settings, a screen shown on the open feedlot, and
-''' a screen's private handler run as its event runs it.
+''' What the screen tests share: the program's settings, a screen shown on the open feedlot,
+''' a screen's private handler run as its event runs it, and a group's cell edited on Cattle Groups.
 ''' </summary>
 Friend Module TestScreens
 
@@ -37,6 +37,18 @@ Friend Module TestScreens
                 Answering(Sub() Screen?.Close())
             End Try
         End Using
+    End Sub
+
+    ''' <summary>
+    ''' Enters Value in the Cattle Groups sheet's row tagged Tag, in the column of the group named
+    ''' GroupName, and runs the screen's change handler as the sheet's edit runs it.
+    ''' </summary>
+    Friend Sub EditGroupCell(Screen As frmCattleGroupsMultiTabSpread, GroupName As String, Tag As String, Value As Object)
+        Dim Sheet As FarPoint.Win.Spread.SheetView = Screen.fpsvCattleGroups
+        Dim RowOf = Function(RowTag As String) Sheet.Rows.First(Function(r) CStr(r.Tag) = RowTag).Index
+        Dim Col As Integer = Enumerable.Range(0, Sheet.ColumnCount).First(Function(c) Sheet.Cells(RowOf("GroupName"), c).Text = GroupName)
+        Sheet.Cells(RowOf(Tag), Col).Value = Value
+        Quietly(Sub() Screen.CattleGroupsDataChanged(RowOf(Tag), Col))
     End Sub
 
 End Module
