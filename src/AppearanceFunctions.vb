@@ -103,9 +103,9 @@ Module AppearanceFunctions
                 Sprd.Sheets(SheetNum).RowHeader.Columns(0).Width = Sprd.Sheets(SheetNum).RowHeader.Columns(0).GetPreferredWidth()
             End If
             If Sprd.Sheets(SheetNum).Columns.Count > 2 Then
-                Sprd.Sheets(SheetNum).Columns(0).Width -= 4
+                Sprd.Sheets(SheetNum).RowHeader.Columns(0).Width -= 4
             Else
-                Sprd.Sheets(SheetNum).Columns(0).Width -= 4
+                Sprd.Sheets(SheetNum).RowHeader.Columns(0).Width -= 4
             End If
         End If
     End Sub
@@ -147,7 +147,7 @@ Module AppearanceFunctions
                 Next
             End If
         End If
-        If NumSpreadCols > 1 Then
+        If NumSpreadCols >= 1 Then
             For i = 0 To NumSpreadCols - 1
                 If (Sprd.Sheets(SheetName).Columns(i).Visible = True And Not i = AdjustColn) Then
                     NumRemainingPix -= CInt(Sprd.Sheets(SheetName).Columns(i).Width)
@@ -187,7 +187,7 @@ Module AppearanceFunctions
                 'not enough room, set it to autofit
                 Sprd.Sheets(SheetName).RowHeader.Columns(0).Width = Sprd.Sheets(SheetName).RowHeader.Columns(0).GetPreferredWidth()
             End If
-            Sprd.Sheets(SheetName).Columns(0).Width -= 4
+            Sprd.Sheets(SheetName).RowHeader.Columns(0).Width -= 4
         End If
     End Sub
     'this sub attempts to optimally fill the spread with column widths
@@ -259,10 +259,10 @@ Module AppearanceFunctions
                 Exit For
             End If
         Next
-        If PixToFill > 0 Then
+        If PixToFill > 0 AndAlso NumColsModded > 0 Then
             ' Floor keeps the shares within PixToFill. For example, 250 pixels over 3 columns
             ' gives 83 each, and 1 pixel is left for the correction pass. If NumColsModded is 0,
-            ' the division gives infinity and the conversion to Integer throws OverflowException.
+            ' nothing is resized.
             ColWidthToAdd = Math.Floor(PixToFill / CDbl(NumColsModded))
             'assign the pixelsleft/number of columns pixels to every column modified
             '   then, do any width to the rowheaders
@@ -302,6 +302,7 @@ Module AppearanceFunctions
             ' row header column plus a visible scroll bar, then correct the difference against
             ' Sprd.Width a pixel at a time.
             Dim TotalSpreadWidth As Integer = 0
+            Dim ColsToAdjust As Integer = 0
             With Sprd.Sheets(SheetNum)
                 If .RowHeader.Visible Then
                     For RowHeaderCol As Integer = 0 To .RowHeader.Columns.Count - 1
@@ -310,10 +311,11 @@ Module AppearanceFunctions
                 End If
                 For ColIdx As Integer = 0 To .Columns.Count - 1
                     If .Columns(ColIdx).Visible Then TotalSpreadWidth += .Columns(ColIdx).Width + 2 * SystemInformation.BorderSize.Width
+                    If .Columns(ColIdx).Visible AndAlso (IsNothing(ColsToIgnore) OrElse Not ColsToIgnore.Contains(ColIdx)) Then ColsToAdjust += 1
                 Next
                 If Sprd.VerticalScrollBar.Visible Then TotalSpreadWidth += Sprd.VerticalScrollBar.Width
 
-                If TotalSpreadWidth > Sprd.Width Then
+                If ColsToAdjust > 0 AndAlso TotalSpreadWidth > Sprd.Width Then
                     'equalize columns
                     Dim PixelsOff As Integer = TotalSpreadWidth - Sprd.Width
                     Dim CurCol As Integer
@@ -338,7 +340,7 @@ Module AppearanceFunctions
                         CurCol += 1
                         If CurCol > .Columns.Count - 1 Then CurCol = 0
                     Loop
-                ElseIf Sprd.Width > TotalSpreadWidth Then
+                ElseIf ColsToAdjust > 0 AndAlso Sprd.Width > TotalSpreadWidth Then
                     Dim PixelsOff As Integer = Sprd.Width - TotalSpreadWidth
                     Dim CurCol As Integer = 0
                     ' Same rule as the shrink loop: pixels go one at a time in turn to visible
@@ -408,10 +410,9 @@ Module AppearanceFunctions
             End If
         Next
         If PixToFill > 0 Then
-            ' CInt rounds to nearest, with halves to even, so the shares can total more than
-            ' PixToFill. For example, 11 pixels over 4 gives 3. Three columns take 9, and the
-            ' guard below skips the fourth. A NumColsModded of 0 throws OverflowException.
-            ColWidthToAdd = CInt(PixToFill / CDbl(NumColsModded))
+            ' Floor keeps the shares within PixToFill. For example, 11 pixels over 4 gives 2
+            ' each. A NumColsModded of 0 throws OverflowException.
+            ColWidthToAdd = Math.Floor(PixToFill / CDbl(NumColsModded))
             'assign the pixelsleft/number of columns pixels to every column modified
             '   then, do any width to the rowheaders
 
@@ -473,17 +474,17 @@ Module AppearanceFunctions
         Next
         If Sprd.ActiveSheet.Rows.Count > 0 Then
             ' Every row is assumed to be as tall as row 0, less the borders. Row 0 must be taller
-            ' than twice the 3D border height, or the division fails. CInt rounds, so 10.6 rows
-            ' reports 11.
+            ' than twice the 3D border height, or the division fails. Partial rows are dropped,
+            ' so 10.6 rows reports 10.
             RowHeight = CInt(Sprd.ActiveSheet.Rows(0).Height - (2 * System.Windows.Forms.SystemInformation.Border3DSize.Height))
-            NumRowsToFit = CInt(RowsToAdd / CDbl(RowHeight))
+            NumRowsToFit = CInt(Math.Floor(RowsToAdd / CDbl(RowHeight)))
         Else
             ' An empty sheet assumes 25 pixel rows. The count is set to 1 and back to 0, so the
             ' sheet is still empty on return.
             RowHeight = 25
             Sprd.ActiveSheet.Rows.Count = 1
             Sprd.ActiveSheet.Rows.Count = 0
-            NumRowsToFit = CInt(RowsToAdd / CDbl(RowHeight))
+            NumRowsToFit = CInt(Math.Floor(RowsToAdd / CDbl(RowHeight)))
         End If
     End Function
     Function GetVerticalScrollWidth(sprd As FpSpread) As Integer
@@ -533,8 +534,8 @@ Module AppearanceFunctions
             Height += Sprd.Sheets(0).Rows(i).Height
         Next i
         Height += (2 * System.Windows.Forms.SystemInformation.Border3DSize.Height)
-        ' When CheckHScroll is True, the embedded bar's height is added here and
-        ' HorizontalScrollBarHeight is added again below.
+        ' When CheckHScroll is True, the embedded bar's height is added here; otherwise
+        ' HorizontalScrollBarHeight is added below.
         If CheckHScroll = True Then
             Dim o As Object
             For Each o In Sprd.Controls
@@ -547,8 +548,7 @@ Module AppearanceFunctions
                     Exit For
                 End If
             Next
-        End If
-        If Sprd.HorizontalScrollBarHeight > 0 Then
+        ElseIf Sprd.HorizontalScrollBarHeight > 0 Then
             Height += Sprd.HorizontalScrollBarHeight
         End If
         Return Math.Min(Height, MaxHeight)
