@@ -1021,7 +1021,7 @@ Public Class clsCattleGroup
             Return _CalcTtlGainPerGrpDanny
         End Get
         Set(ByVal value As Single)
-            _CalcTtlIntakePerHdPerDayDM = value
+            _CalcTtlGainPerGrpDanny = value
         End Set
     End Property
     'TOTAL INTAKE PER HEAD PER DAY DM
@@ -1343,9 +1343,8 @@ Public Class clsCattleGroup
     Private _CalcNetIncomePerHeadSold As Single
     Public ReadOnly Property CalcNetIncomePerHeadSold() As Single
         Get
-            ' Divides by the last period's end head count. That count differs from
-            ' CalcNumAnimalsSold whenever NumAnimalsSold holds another positive number.
-            _CalcNetIncomePerHeadSold = If(CalcLastPeriodEndNumAnimals > 0, CalcNetIncome / CalcLastPeriodEndNumAnimals, 0)
+            ' Divides by CalcNumAnimalsSold, the same head count the sales income is figured on.
+            _CalcNetIncomePerHeadSold = If(CalcNumAnimalsSold > 0, CalcNetIncome / CalcNumAnimalsSold, 0)
             Return _CalcNetIncomePerHeadSold
         End Get
     End Property

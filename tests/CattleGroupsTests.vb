@@ -114,6 +114,8 @@ Public Class CattleGroupsTests
         CG.PurchaseInShrink = 4 : CG.SaleOutShrink = 2
         CG.PurchasePrice = 350 : CG.SaleChoicePrice = 300 : CG.SalePercentChoice = 100
         CG.YardageFee = 0.5 : CG.InterestOnAnimals = 8 : CG.InterestOnFeed = 6 : CG.SalesFee = 10
+        ' Fewer head sold than the 98 left at the end: per head sold means per one of these 90.
+        CG.NumAnimalsSold = 90
         CalculateAcctOrProj(CG)
         CG.PerformSummaryCalcs()
 
@@ -125,6 +127,7 @@ Public Class CattleGroupsTests
         PP.SalePriceMedian = 300 : PP.SalePriceInc = 10
         PP.RunProjections()
 
+        Assert.Equal(CG.CalcNetIncome / 90, CG.CalcNetIncomePerHeadSold, 0.01)
         Assert.Equal(CG.CalcNetIncomePerHeadSold, PP.Profits(2, 2, 2), 0.05)
         Assert.Equal(CG.CalcBreakevenAvgSalesPrice, PP.BrkEvenSalePrice(2, 2), 0.01)
         Assert.Equal(CG.CalcBreakevenPurchPrice, PP.BrkEvenPurchPrice(2, 2), 0.01)
