@@ -976,7 +976,7 @@ Public Class clsFeed
 						_tdCP = _CP * Math.Exp(-1.2 * (ADIP_DM / _CP))
 					End If
 				Else
-					_tdCP = 0
+					_tdCP = _CP
 				End If
 			End If
 			Return _tdCP

@@ -33,6 +33,16 @@ Public Class FeedsTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' A feed with no heat-damaged protein (ADIP 0) counts all its CP as truly digestible, as the
+    ''' ADIP discounts give at 0, and its energy follows from that.
+    ''' </summary>
+    <Fact>
+    Public Sub AFeedWithoutADIPCountsAllItsProteinAsDigestible()
+        Dim Fd As New clsFeed("Test Corn", "TESTER", "00001", "TESTMILL") With {.CP = 15, .ADIP = 0}
+        Assert.Equal(15.0F, Fd.tdCP, 3)
+    End Sub
+
     <Fact>
     Public Sub AFeedARecipeUsesIsFoundBeforeItIsDeleted()
         Using DB As New TestFeedlot()
