@@ -22,8 +22,8 @@ Public Class clsGroupFeeds
             Dim P As Single
 
             ' If there are no periods, every list stays empty and every level stays 0. An empty
-            ' list passes this check, but First then throws.
-            If IsNothing(GrpFD) Then
+            ' list exits here too.
+            If IsNothing(GrpFD) OrElse GrpFD.Count = 0 Then
                 Exit Sub
             End If
 
