@@ -197,15 +197,16 @@ Public Class clsMonthly_ENV_Template
     Public Sub Edit_Value(ByVal Variable As String, ByVal Month As Integer, ByVal newValue As Object)
         Dim Prev_Month As Integer
 
-        Prev_Month = Month - 1
-        ' January's previous month wraps to December (index 11).
-        If Prev_Month < 0 Then Prev_Month = 11
+        ' Prev_Month is the month whose Prev_ entry holds this month's value. December's
+        ' following month wraps to January (index 0).
+        Prev_Month = Month + 1
+        If Prev_Month > 11 Then Prev_Month = 0
 
         Select Case Variable
             Case "Temp"
-                ' Setting a month's current value also writes it into the previous month's Prev_
-                ' entry. For example, setting Temp for March (2) also sets Prev_Temp for February
-                ' (1). The Prev_ cases below write only their own month.
+                ' Setting a month's current value also writes it into the following month's Prev_
+                ' entry. For example, setting Temp for March (2) also sets Prev_Temp for April
+                ' (3). The Prev_ cases below write only their own month.
                 Me.Temp(Month) = newValue
                 Me.Prev_Temp(Prev_Month) = newValue
 

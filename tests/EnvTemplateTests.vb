@@ -21,7 +21,7 @@ Public Class EnvTemplateTests
             Save_Monthly_Environmental_Template(MET)
             Dim Loaded As clsMonthly_ENV_Template = Load_Monthly_Environmental_Template(FileOf("Test Env"))
             Assert.Equal(-5.5F, Loaded.Temp(2))
-            Assert.Equal(-5.5F, Loaded.Prev_Temp(1))
+            Assert.Equal(-5.5F, Loaded.Prev_Temp(3))
             Assert.Equal("Mud on Body", Loaded.CoatCond(0))
             Assert.True(Loaded.StormExposure(11))
             Env_Templates.Add(Loaded)
