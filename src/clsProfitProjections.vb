@@ -309,7 +309,7 @@ Public Class clsProfitProjections
             Else
                 ' A Nothing value is replaced by a feed named from the "Empty Feed" resource, so
                 ' after any assignment _KeyIngred is not Nothing. It is still Nothing until the
-                ' property is first set, and RunProfitProjections reads _KeyIngred.ID.
+                ' property is first set; RunProfitProjections then leaves every period's prices alone.
                 _KeyIngred = New clsFeed(RM.GetString("Empty Feed"))
             End If
         End Set
@@ -496,7 +496,7 @@ Public Class clsProfitProjections
             For Each PDPeriod As clsPeriods In _CattleGroup.Periods
                 ' Only periods whose recipe contains the key ingredient get the trial price. Other
                 ' periods keep their own prices.
-                If Not IsNothing(PDPeriod.PeriodRecipe(_KeyIngred.ID)) Then
+                If Not IsNothing(_KeyIngred) AndAlso Not IsNothing(PDPeriod.PeriodRecipe(_KeyIngred.ID)) Then
                     PDPeriod.PeriodRecipe(_KeyIngred.ID).WorkingPrice = KeyIngredPrices(k)
                 End If
             Next PDPeriod
