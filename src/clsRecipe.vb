@@ -718,7 +718,7 @@ End Property
         _Notes = ""
     End Sub
     ''' <summary>
-    ''' Each feed is copied through the clsFeed copy constructor and the per-feed lists are copied
+    ''' Each feed is copied through its clsFeed or clsComposite copy constructor and the per-feed lists are copied
     ''' value by value, so edits to the new recipe's lists do not reach the old recipe. Both dates
     ''' are reset to now. Formulator and Notes are copied. The name is newName, which is empty when
     ''' omitted.
@@ -731,11 +731,15 @@ End Property
 
         If ER.Feeds.Count > 0 Then
             For X As Integer = 0 To ER.Feeds.Count - 1
-                _Feeds.Add(New clsFeed(DirectCast(ER(X), clsFeed)))
+                If TypeOf (ER(X)) Is clsComposite Then
+                    _Feeds.Add(New clsComposite(DirectCast(ER(X), clsComposite)))
+                Else
+                    _Feeds.Add(New clsFeed(DirectCast(ER(X), clsFeed)))
+                End If
                 _perDM.Add(ER.perDM(X))
-                _perAsFed.Add(ER.perAsFed(X))
-                _RecipeFeedID.Add(ER.RecipeFeedID(X))
-                _PrevL1NEmDiscConc.Add(ER.PrevL1NEmDiscConc(X))
+                If X < ER.perAsFed.Count Then _perAsFed.Add(ER.perAsFed(X))
+                If X < ER.RecipeFeedID.Count Then _RecipeFeedID.Add(ER.RecipeFeedID(X))
+                If X < ER.PrevL1NEmDiscConc.Count Then _PrevL1NEmDiscConc.Add(ER.PrevL1NEmDiscConc(X))
             Next
         End If
 
@@ -1067,6 +1071,7 @@ End Property
         ' or more. perDMs is read at the same position as Fds. Items of neither type are skipped.
         ' Shares are not rescaled, so perDMTotal can move away from 100.
         Dim Fd_Index As Integer = -1
+        Dim Inserted As Integer = 0
         If Fds.Count > 0 Then
             If Index < 0 Then
                 For X As Integer = 0 To Fds.Count - 1
@@ -1095,16 +1100,18 @@ End Property
                             Fd_Index = GetFeedIndex(DirectCast(Fds.Item(X), clsFeed).ID)
                             _perDM.Item(Fd_Index) += perDMs(X)
                         Else
-                            _Feeds.Insert(Index + X, Fds.Item(X))
-                            _perDM.Insert(Index + X, perDMs(X))
+                            _Feeds.Insert(Index + Inserted, Fds.Item(X))
+                            _perDM.Insert(Index + Inserted, perDMs(X))
+                            Inserted += 1
                         End If
                     ElseIf TypeOf (Fds.Item(X)) Is clsComposite Then
                         If ContainsFeed(DirectCast(Fds.Item(X), clsComposite).ID) Then
                             Fd_Index = GetFeedIndex(DirectCast(Fds.Item(X), clsComposite).ID)
                             _perDM.Item(Fd_Index) += perDMs(X)
                         Else
-                            _Feeds.Insert(Index + X, Fds.Item(X))
-                            _perDM.Insert(Index + X, perDMs(X))
+                            _Feeds.Insert(Index + Inserted, Fds.Item(X))
+                            _perDM.Insert(Index + Inserted, perDMs(X))
+                            Inserted += 1
                         End If
                     End If
                 Next
@@ -1311,10 +1318,14 @@ End Property
                 ElseIf TypeOf (Feeds(X)) Is clsComposite Then
                     dmRatio = DirectCast(Feeds(X), clsComposite).DM / 100.0F
                 End If
-                TotDMFed += Get_DMamt(X, TotDMFed) / dmRatio
+                TotDMFed += Get_DMamt(X, 100.0F) / dmRatio
             Next
         End If
-        Return TotalAsFed
+        If TotDMFed > 0.0F Then
+            Return TotalAsFed / TotDMFed * 100.0F
+        Else
+            Return 0.0F
+        End If
     End Function
     ''' <summary>
     ''' Returns Nothing, not an empty list, when there are no shares, so callers have to check for
@@ -2008,12 +2019,12 @@ End Property
 
             Next 'F
         End If
-        If DMratio <= 0.0F Then
-            _DM = CSng(DMNOTDEFINEDVALUE)
-        Else
-            _DM = DMper / DMratio * 100.0F
-        End If
         If AvgWhichNutrients = WhichNutrients.StaticLibraryValues Or AvgWhichNutrients = WhichNutrients.AllValues Then
+            If DMratio <= 0.0F Then
+                _DM = CSng(DMNOTDEFINEDVALUE)
+            Else
+                _DM = DMper / DMratio * 100.0F
+            End If
             _CP = CP
             _EE = EE
             _NEm = NEm
