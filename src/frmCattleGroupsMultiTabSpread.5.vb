@@ -152,7 +152,7 @@ Partial Public Class frmCattleGroupsMultiTabSpread
                                                 MessageBoxIcon.Exclamation, _
                                                 MessageBoxDefaultButton.Button1)
                         Case DialogResult.OK
-                            fpsvCattleGroups.Cells(ChangedRow, ChangedCol).Value = DisplayWeight(CurrentCG.SaleOutWeight)
+                            fpsvCattleGroups.Cells(ChangedRow, ChangedCol).Value = DisplayWeight(CattleGroup.SaleOutWeight)
                             Exit Sub
                     End Select
                 End If
@@ -338,6 +338,7 @@ Partial Public Class frmCattleGroupsMultiTabSpread
                 ' Set the property value 
                 EnteredValue = fpsvCattleGroups.Cells(ChangedRow, ChangedCol).Value
                 ConvertedValue = ConvertValue(PropertyName, 2, EnteredValue)
+                If IsNothing(ConvertedValue) Then Exit Sub
 
                 Dim returnvalue As Object = CallByName(CattleGroup, PropertyName, CallType.Set, ConvertedValue)
 
