@@ -80,7 +80,7 @@ Partial Public Class frmCattleGroupsMultiTabSpread
                 Dim RList As List(Of clsRecipe) = FillRecipes(0, CStr(ValueinSystemUnits), "GetOneRecipe", DBSortOrder.NameAscending)
                 If RList.Count > 0 Then
                     Dim Recipe As clsRecipe = RList.First
-                    CurrentCG.Periods(ChangedCol - 1).PeriodRecipe = Recipe
+                    CurrentCG.Periods(ChangedCol - PeriodColsStart).PeriodRecipe = Recipe
 
                     ' Projections are recalculated only in Projection mode with cascading checked.
                     ' DBUpdateCattleGroup then saves every period of the group, not just the
@@ -259,6 +259,9 @@ Partial Public Class frmCattleGroupsMultiTabSpread
         NewValue = fpsvCattleGroups.Cells(ChangedRow, ChangedCol).Value
 
         ValueinSystemUnits = ConvertValue(myField, 2, NewValue)
+
+        'Return immediatly if conversion returned nothing
+        If IsNothing(ValueinSystemUnits) Then Exit Sub
 
         'update the period object's property
         TempVar = CallByName(CurrentCG, myField, CallType.Set, ValueinSystemUnits)
