@@ -18,7 +18,7 @@ Partial Public Class frmCattleGroupsMultiTabSpread
 
         Dim iRowCount As Integer
         'set the row and column count to use in the sheet.
-        iRowCount = 36 + CurrentCG.GroupFeedTotals.ProFeedID.Count
+        If Not IsNothing(CurrentCG) Then iRowCount = 36 + CurrentCG.GroupFeedTotals.ProFeedID.Count
         Dim iColCount As Integer
         ' Projection Summary needs Periods.Count + 3 columns (labels, one per period, Total Or
         ' Final, Average) and Feed Analysis needs Periods.Count + 2, so 15 columns hold at most 12
