@@ -470,7 +470,7 @@ Partial Public Class frmCattleGroupsMultiTabSpread
     End Sub
 
     Private Sub ExpandEconomics_ButtonClicked()
-        ' The last economics row is the projection switches heading, which stays shown.
+        ' Math.Min keeps this toggle off the projection switches rows should the two bands meet.
         EconomicsExpanded = ToggleSection(EconomicsExpanded, btnExpandEconomicsCT, EconomicsRowsShrunkEnd, Math.Min(EconomicsRowsExpandedEnd, ProjectionSwitchesRowsStart - 1))
         My.Settings.frmCattleGroupsEconomicsExpanded = EconomicsExpanded
     End Sub

@@ -95,17 +95,17 @@ Partial Public Class frmCattleGroupsMultiTabSpread
     Dim EconomicsChanged As Boolean = False
 
     ''' <summary>
-    ''' This band starts on row 31, the same row the expanded economics band ends on, so the
-    ''' switches span 31 to 35.
+    ''' This band starts on row 32, the row after the expanded economics band ends, so the
+    ''' switches span 32 to 36.
     ''' </summary>
-    Dim ProjectionSwitchesRowsStart As Integer = EconomicsRowsExpandedEnd
+    Dim ProjectionSwitchesRowsStart As Integer = EconomicsRowsExpandedEnd + 1
     Dim ProjectionSwitchesRowsShrunkEnd As Integer = ProjectionSwitchesRowsStart
     Dim ProjectionSwitchesRowsExpandedEnd As Integer = ProjectionSwitchesRowsStart + 4
     Dim ProjectionSwitchesExpanded As Boolean
 
     ''' <summary>
-    ''' The + 2 offsets leave one row between bands. The result is periods 37 to 54, period
-    ''' environments 56 to 61, group totals 63 to 97 and desired weight 99 to 105.
+    ''' The + 2 offsets leave one row between bands. The result is periods 38 to 55, period
+    ''' environments 57 to 62, group totals 64 to 98 and desired weight 100 to 106.
     ''' </summary>
     Dim PeriodRowsStart As Integer = ProjectionSwitchesRowsExpandedEnd + 2
     Dim PeriodRowsShrunkEnd As Integer = PeriodRowsStart + 1
@@ -165,7 +165,7 @@ Partial Public Class frmCattleGroupsMultiTabSpread
 
     Dim MaxColCount As Integer = 20
     ''' <summary>
-    ''' 107 rows give indexes 0 to 106, which covers the desired weight band ending at row 105. If
+    ''' 107 rows give indexes 0 to 106, which covers the desired weight band ending at row 106. If
     ''' any band above grows, this count has to grow with it.
     ''' </summary>
     Dim MaxRowCount As Integer = 107
