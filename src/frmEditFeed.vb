@@ -2070,7 +2070,7 @@ Public Class frmEditFeed
 
 
         Catch ex As Exception
-
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
 
     End Sub
