@@ -17,7 +17,12 @@ Partial Public Class frmFeedPricing
         ' type is in SelectedFeedTypes.
         GetSavedSelections()
 
-        LoadFeeds()
+        If Not LoadFeeds() Then
+            FormMain.TSSLabelMain.BackColor = OldBackColor
+            FormMain.TSSLabelMain.Text = ""
+            Me.BeginInvoke(New MethodInvoker(AddressOf Me.Close))
+            Exit Sub
+        End If
         InitializeComboBoxValues()
         InitializeCheckedListBoxValues()
         ReDrawForm()
@@ -89,7 +94,7 @@ Partial Public Class frmFeedPricing
         SelectedFeedTypes = My.Settings.frmFeedPricingSelectedFeedTypes.Cast(Of String).ToArray.ToList
     End Sub
 
-    Private Sub LoadFeeds()
+    Private Function LoadFeeds() As Boolean
         Dim FeedIndex As Integer
         Try
             Feeds = modMain.FillFeeds(0, "", "", "", "", 0, "", "GetAllFeeds", DBSortOrder.NameAscending)        ' This is global because it is used to print the subreports.
@@ -158,15 +163,16 @@ Partial Public Class frmFeedPricing
                 Next
             End If
         Catch Ex As Exception
-            ' The error is only reported and not rethrown, so the Load handler carries on with
-            ' whatever state the globals were left in.
+            ' The error is reported and False returned, so the Load handler closes the screen
+            ' instead of carrying on with whatever state the globals were left in.
             Dim ErrMsg As String
             ErrMsg = RM.GetString("An Error occurred In the Feed Pricing screen While loading the Feeds.  The screen cannot be opened without valid Feeds.  Please ensure that you have at least one valid Feed, Then Try again.") & vbCrLf & vbCrLf &
                      RM.GetString("The exception was:") & vbCrLf & vbCrLf & Ex.Message
             MsgBox(ErrMsg, MsgBoxStyle.OkOnly, RM.GetString("Exception Loading Feeds"))
+            Return False
         End Try
-
-    End Sub
+        Return True
+    End Function
 
     Public Sub SetupFpSpread()
         With fpsFeeds
