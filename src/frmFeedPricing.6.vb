@@ -560,8 +560,9 @@ Partial Public Class frmFeedPricing
 		If txtNotes.Modified = True Then
 			Dim ColumnName As String = "Notes"
 
+			Dim CurrentFeedIndex As Integer = CurrentFeeds.FindIndex(Function(f) f.FeedID = CurrentFeed.FeedID)
 			CurrentFeed.Notes = txtNotes.Text
-			CurrentFeeds.Item(CurrentRow).Notes = txtNotes.Text
+			CurrentFeeds.Item(CurrentFeedIndex).Notes = txtNotes.Text
 			' The text goes to DBEditFeed as typed; DBEditFeed doubles the quotes itself.
 			Dim DBTextBoxValue As Object = txtNotes.Text
 
@@ -570,7 +571,7 @@ Partial Public Class frmFeedPricing
 			'All changes to the Feed get this
 			Dim DateLastUpdated As Date = Now
 			CurrentFeed.LastUpdateDate = DateLastUpdated
-			CurrentFeeds.Item(CurrentRow).LastUpdateDate = DateLastUpdated
+			CurrentFeeds.Item(CurrentFeedIndex).LastUpdateDate = DateLastUpdated
 
 			fpsvFeeds.Cells(CurrentRow, LastUpdateColNum).Value = DateLastUpdated
 			' Clearing Modified means a later Leave with no new typing writes nothing.
