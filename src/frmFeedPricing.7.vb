@@ -390,6 +390,8 @@ Partial Public Class frmFeedPricing
         Dim NutrientName As String
         Dim Nut As Object
 
+        If IsNothing(clbNutrientsSelector.SelectedItem) Then Exit Sub
+
         NutrientName = clbNutrientsSelector.SelectedItem.ToString
 
         ' NONE unchecks every item, itself included.
@@ -449,6 +451,8 @@ Partial Public Class frmFeedPricing
         Dim FT As String
         Dim SignificantNutrients As List(Of String)
         Dim fnd As Boolean
+
+        If IsNothing(clbFeedsSelector.SelectedItem) Then Exit Sub
 
         FeedTypeName = clbFeedsSelector.SelectedItem.ToString
 
