@@ -62,12 +62,14 @@ Public Class frmFeedsAddToRecipe
          End If
       Next
 
-      ' If AddFeeds throws, the cattle-group alert is skipped and the dialog still closes without
-      ' any message.
+      ' If AddFeeds throws, the error is shown and the cattle-group form is still alerted before
+      ' the dialog closes.
       Try
          Call FormRecipe.AddFeeds(FeedsAdded)
          Call AlertRelatedFormsOfChange(RefreshWhat.ReLoad)
       Catch ex As Exception
+         Call AlertRelatedFormsOfChange(RefreshWhat.ReLoad)
+         MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
       End Try
 
       Call Me.Close()
