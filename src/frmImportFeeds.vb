@@ -12,7 +12,7 @@ Public Class frmImportFeeds
     Private selCol As Integer
     Private rtMouseBtn As Boolean = False
     ''' <summary>
-    ''' List order is the row order of fpSelectedFeeds. The remove button depends on that, so any
+    ''' List order is the row order of fpSelectedFeeds when it is rebuilt, so any
     ''' change to this list has to be followed by Set_Up_Selected_Feeds.
     ''' </summary>
     Dim selFeeds As List(Of FeedInfo)
@@ -200,8 +200,8 @@ Public Class frmImportFeeds
 
     Private Sub clbFeedLocations_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles clbFeedLocations.SelectedIndexChanged
         If SettingUp = True Then Exit Sub
-        ' The saved library choice is taken from item 0 of the list.
-        My.Settings.Import_Feeds_JALNENEX_Library_Selected = clbFeedLocations.GetItemChecked(0)
+        ' The saved library choice is taken from the "JALNENEX Feeds" item, wherever it stands in the list.
+        My.Settings.Import_Feeds_JALNENEX_Library_Selected = clbFeedLocations.CheckedItems.Contains("JALNENEX Feeds")
         My.Settings.Save()
         Set_Up_Available_Feeds()
     End Sub
@@ -511,6 +511,8 @@ Public Class frmImportFeeds
                     ' to the next one. The message and the removal from the check list wait until
                     ' all feedbanks have been read.
                     List_CorruptedFBs.Add(sTmp)
+                    cmd.Dispose()
+                    If CN IsNot Nothing Then CN.Close()
                     Continue For
                 End Try
                 Do While rsRead.Read() = True
@@ -828,7 +830,7 @@ Public Class frmImportFeeds
     End Sub
 
     ''' <summary>
-    ''' Rebuilds the whole selected sheet from selFeeds, so row i always holds selFeeds(i). It also
+    ''' Rebuilds the whole selected sheet from selFeeds, so right after it row i holds selFeeds(i). It also
     ''' refreshes the selected count label.
     ''' </summary>
     Public Sub Set_Up_Selected_Feeds()
@@ -1001,6 +1003,7 @@ Public Class frmImportFeeds
         selCol = e.Column
 
         If rtMouseBtn = False Then
+            If cLocation = "" Then Exit Sub
             If selCol <> 0 Then
                 ViewFeedInfo(cName, cSource, cSourceID, cMill_ID, cLocation)
             Else
@@ -1037,10 +1040,16 @@ Public Class frmImportFeeds
         Dim cMill_ID As String = fpSelectedFeeds.ActiveSheet.Cells(e.Row, 5).Value
         Dim cLocation As String = fpSelectedFeeds.ActiveSheet.Cells(e.Row, 2).Value
 
-        ' The row index is used directly as the list index. This is correct only because
-        ' Set_Up_Selected_Feeds writes selFeeds to rows 0 to Count - 1 in list order, and only
-        ' because the sheet is rebuilt after every change to the list.
-        selFeeds.RemoveAt(e.Row)
+        ' The list item is found by the values read from the row, since the sheet can be sorted
+        ' and its row order may then differ from the list order.
+        For k As Integer = 0 To selFeeds.Count - 1
+            If selFeeds.Item(k).Name = cName AndAlso selFeeds.Item(k).Source = cSource AndAlso _
+                selFeeds.Item(k).SourceID = cSourceID AndAlso selFeeds.Item(k).Mill_ID = cMill_ID AndAlso _
+                selFeeds.Item(k).FeedLocation = cLocation Then
+                selFeeds.RemoveAt(k)
+                Exit For
+            End If
+        Next
         Set_Up_Selected_Feeds()
 
         'Enabled the Selected checkbox for the Remove Feed once it's been added.
@@ -1049,6 +1058,7 @@ Public Class frmImportFeeds
         Dim i As Integer = 0
         Dim tName As String, tSource As String, tSourceID As String, tMill_ID As String, tLocation As String
         Dim tag As String = ""
+        Dim FoundRow As Boolean = False
         With fpAvailableFeeds.Sheets(0)
             ' The scan stops at the first matching row or at the tagged last data row. Only the
             ' first match gets its Select button back, and filler rows are never read.
@@ -1064,6 +1074,7 @@ Public Class frmImportFeeds
                     .Cells(i, 0).Value = False
                     .Cells(i, 0).Locked = False
                     .Cells(i, 0).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Center
+                    FoundRow = True
                     tag = "Last Row"
                 Else
                     tag = CStr(.Rows(i).Tag)
@@ -1072,9 +1083,8 @@ Public Class frmImportFeeds
             End While
         End With
 
-        ' The count always goes up by one here, whether or not a matching row was found in the
-        ' current list.
-        AvailFeedsCount += 1
+        ' The count goes up by one only when a matching row was found in the current list.
+        If FoundRow Then AvailFeedsCount += 1
         lblAvailableFeeds.Text = RM.GetString("Available Feeds") & " (" & AvailFeedsCount & ")"
         lblSelectedFeeds.Text = RM.GetString("Selected Feeds") & " (" & selFeeds.Count & ")"
 
@@ -1094,6 +1104,7 @@ Public Class frmImportFeeds
         selRow = e.Row
         selCol = e.Column
         If rtMouseBtn = False Then
+            If cLocation = "" Then Exit Sub
             If selCol <> 0 Then
                 ViewFeedInfo(cName, cSource, cSourceID, cMill_ID, cLocation)
             End If
