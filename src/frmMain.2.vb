@@ -57,14 +57,13 @@ Partial Public Class frmMain
                         vl = args(1)
                     End If
                     ' The first argument is the logging flag and the second is the feedlot path.
-                    ' With only one argument, args(2) throws, and the Catch turns verbose logging
-                    ' on and clears the path, whatever args(1) held.
-                    If Not IsNothing(args(2)) Then
+                    ' With only one argument, the path is left empty and args(1) is kept.
+                    If args.Length > 2 AndAlso Not IsNothing(args(2)) Then
                         [of] = args(2)
                     End If
                 Catch ex As Exception
-                    ' This branch is reached whenever fewer than two arguments follow the program
-                    ' path, so a run with one argument always logs verbosely.
+                    ' This branch is reached only if reading the arguments fails, and then logging
+                    ' is turned on verbosely.
                     vl = "TRUE"
                     [of] = ""
                 End Try
