@@ -33,8 +33,8 @@ Partial Public Class frmMain
         End If
 
         '''--- Set the Model to NRC or CNCPS.
-        If My.Settings.MenuModelText = "NRC" Then
-            ' Any MenuModelText other than "NRC" selects CNCPS.
+        If My.Settings.MenuNRCChecked Then
+            ' MenuNRCChecked is saved with the model choice whatever the language; False selects CNCPS.
             NRCToolStripMenuItem.PerformClick()
         Else
             CNCPSToolStripMenuItem.PerformClick()
@@ -74,7 +74,7 @@ Partial Public Class frmMain
                 ' The limit is 85 percent of an even share, rounded when stored as Integer. A
                 ' 1000-pixel strip with 8 visible items gives 0.85 * 1000 / 8 = 106.25, stored as
                 ' 106. Wider items keep AutoSize and their widths are summed.
-                If item.Width > tssLargestTSSWidth Then
+                If item.Visible AndAlso item.Width > tssLargestTSSWidth Then
                     item.AutoSize = True
                     CountTSSOverLargestTSSWidth += 1
                     TotalWidthTSSOverLargestTSSWidth += item.Width
@@ -132,12 +132,14 @@ Partial Public Class frmMain
         '''--- Re-enter data for forms needing to recalculate with a new model.
         Try
             ' ModelChanging is True only while open screens are redrawn and is reset on both
-            ' success and failure. An exception from the redraw is swallowed without a message.
+            ' success and failure. An exception from the redraw is reported in a message.
             ModelChanging = True
             RedrawOpenForms()
             ModelChanging = False
         Catch ex As Exception
             ModelChanging = False
+            msg = RM.GetString("Please contact JALNENEX and provide the following information:") & vbCrLf & vbCrLf & RM.GetString("Message") & ":  " & ex.Message & vbCrLf & RM.GetString("Stack Trace") & ":  " & ex.StackTrace
+            MsgBox(msg, MsgBoxStyle.Information + MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
@@ -167,6 +169,8 @@ Partial Public Class frmMain
             ModelChanging = False
         Catch ex As Exception
             ModelChanging = False
+            msg = RM.GetString("Please contact JALNENEX and provide the following information:") & vbCrLf & vbCrLf & RM.GetString("Message") & ":  " & ex.Message & vbCrLf & RM.GetString("Stack Trace") & ":  " & ex.StackTrace
+            MsgBox(msg, MsgBoxStyle.Information + MsgBoxStyle.OkOnly)
         End Try
 
     End Sub
