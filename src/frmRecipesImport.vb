@@ -8,11 +8,13 @@ Public Class frmRecipesImport
     End Sub
 
     ''' <summary>
-    ''' Runs on load and on Select Farm; each run replaces the file name, the text box and the
-    ''' recipe list.
+    ''' Runs on load and on Select Farm; each run that picks a file replaces the file name, the
+    ''' text box and the recipe list.
     ''' </summary>
     Private Sub SelectFarmFileAndSetupForm()
-        ProFarmFileName = SelectFarmFile()
+        Dim SelectedFileName As String = SelectFarmFile()
+        If SelectedFileName = "" Then Exit Sub
+        ProFarmFileName = SelectedFileName
         CleanFarmFileName = GetCleanFarmName(ProFarmFileName)
         txtFarm.Text = CleanFarmFileName
         ' A file that cannot be opened (or no OleDb at all) leaves the list empty with a message.
