@@ -364,7 +364,6 @@ Partial Public Class frmRecipesbyGroup
             ' previous period.
             If CurrentCG.Periods.Count <= 0 Then
                 np = New clsPeriods(NewPeriodName, Today)
-                CurrentCG.Periods.Add(np)
                 np.PeriodID = -1
                 np.GroupID = CurrentCG.GroupID
                 np.GroupName = CurrentCG.GroupName
@@ -394,9 +393,9 @@ Partial Public Class frmRecipesbyGroup
                 np.PeriodInWeight = LastPeriod.PeriodOutWeight
                 np.PeriodStartNumAnimals = LastPeriod.PeriodEndNumAnimals
             End If
-            ' The period is only saved and added when at least one environmental template exists.
-            ' With none, the name prompt completes but nothing is created.
-            If Env_Templates.Count > 0 And cboEnvironment.SelectedIndex <= Env_Templates.Count Then
+            ' The period is only saved and added when at least one environmental template exists
+            ' and one is selected. Otherwise, the name prompt completes but nothing is created.
+            If Env_Templates.Count > 0 And cboEnvironment.SelectedIndex >= 0 And cboEnvironment.SelectedIndex < Env_Templates.Count Then
                 CurEnv_Template = Env_Templates.Item(cboEnvironment.SelectedIndex)
                 'Set np Period up with Monthly Environmental information:
                 Dim middleDay As Date = DateAdd(DateInterval.Day, (np.PeriodDays / 2), np.PeriodStartDate)
