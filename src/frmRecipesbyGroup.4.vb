@@ -250,7 +250,7 @@ Partial Public Class frmRecipesbyGroup
         If IsNothing(convertedvalue) Then Exit Sub
 
         'Now convert the periods to the new state 
-        Dim SetValue = CallByName(CurrentCG.Periods(ChangedCol - 1), ChangedDetail, CallType.Set, convertedvalue)
+        Dim SetValue = CallByName(CurrentCG.Periods(ChangedCol - PeriodColsStart), ChangedDetail, CallType.Set, convertedvalue)
 
         'No change the database
         DBEditPeriod(ChangedPeriodName, ChangedPeriodStartDate, ChangedDetail, convertedvalue, ChangedPeriodID)
