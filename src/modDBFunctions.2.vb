@@ -86,20 +86,21 @@ Partial Module modDBFunctions
         Try
             CmtAddPeriodSQL.ExecuteNonQuery()
         Catch ex As Exception
-            ' The command is disposed here and again at the end of the method, and both paths
-            ' reach that final Dispose.
+            ' The command is disposed here because a failed insert returns before the final
+            ' Dispose.
             CmtAddPeriodSQL.Dispose()
             MessageBox.Show(RM.GetString("An error occurred when trying to add a Period to the database.") & vbCrLf & vbCrLf &
                             RM.GetString("The exception was:") & vbCrLf & vbCrLf & ex.Message & vbCrLf & vbCrLf &
                             RM.GetString("Please try again."), RM.GetString("Error Adding Period to Database"),
                             MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+            Return
         End Try
 
         ' Reads the PeriodID of the new row back into the Period object.
         If Not IsNothing(Period) Then
             ' The new row is found again by group name, arrival date and period name, so the ID is
-            ' -1 when no row matches. A failed insert above does not end the method, so this
-            ' lookup still runs.
+            ' -1 when no row matches. A failed insert above ends the method, so this lookup runs
+            ' only after a successful insert.
             PeriodID = DBGetPeriodID(PeriodName, CattleGroup, Period)
             Period.PeriodID = PeriodID
         End If
@@ -117,12 +118,15 @@ Partial Module modDBFunctions
 
         OpenSQLConnectionWithPW("", "")
         Try
-            ' When Period is given, its PeriodName is used and the PeriodName argument is ignored.
+            ' When Period is given, its PeriodName and PeriodStartDate are used and the PeriodName
+            ' argument is ignored.
             ' date() reduces the stored arrival date to YYYY-MM-DD, so a stored time of day still
             ' matches. This requires SQLDateStr to produce that same form.
-            Query = "SELECT PeriodID FROM Periods WHERE (GroupName='" & SQLStr(CattleGroup.GroupName) & "' AND date(GroupArrivalDate)='" & SQLDateStr(CattleGroup.GroupArrivalDate) & "' AND PeriodName='" & SQLStr(If(IsNothing(Period), PeriodName, Period.PeriodName)) & "');"
+            Query = "SELECT PeriodID FROM Periods WHERE (GroupName='" & SQLStr(CattleGroup.GroupName) & "' AND date(GroupArrivalDate)='" & SQLDateStr(CattleGroup.GroupArrivalDate) & "' AND PeriodName='" & SQLStr(If(IsNothing(Period), PeriodName, Period.PeriodName)) & "'" & If(IsNothing(Period), "", " AND date(PeriodStartDate)='" & SQLDateStr(Period.PeriodStartDate) & "'") & ");"
             da = New SQLiteDataAdapter(Query, SQLConn)
-            da.Fill(dtTemp)
+            Using da
+                da.Fill(dtTemp)
+            End Using
             ' No matching row makes Rows(0) throw. The catch then shows a message and the result
             ' stays -1. With duplicate rows, the first one returned wins.
             PeriodID = dtTemp.Rows(0)("PeriodID")
@@ -181,7 +185,9 @@ Partial Module modDBFunctions
         Try
             Query = "SELECT FeedlotID FROM Feedlot WHERE ( FeedlotName='" & SQLStr(FeedlotName) & "' AND date(CreationDate)='" & SQLDateStr(CreationDate) & "' );"
             da = New SQLiteDataAdapter(Query, SQLConn)
-            da.Fill(dtTemp)
+            Using da
+                da.Fill(dtTemp)
+            End Using
             FeedlotID = dtTemp.Rows(0)("FeedlotID")
         Catch ex As Exception
             MessageBox.Show(RM.GetString("An error occurred when trying to retrieve a FeedlotID from the database.") & vbCrLf & vbCrLf &
@@ -207,8 +213,9 @@ Partial Module modDBFunctions
         Try
             OpenSQLConnectionWithPW("", "")
             Query = "SELECT * FROM Periods WHERE PeriodRecipeName='" & SQLStr(RecipeName) & "';"
-            Dim da As New SQLiteDataAdapter(Query, SQLConn)
-            da.Fill(dtTemp)
+            Using da As New SQLiteDataAdapter(Query, SQLConn)
+                da.Fill(dtTemp)
+            End Using
 
             If dtTemp.Rows.Count < 1 Then Return lstData
 
