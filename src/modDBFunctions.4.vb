@@ -54,9 +54,9 @@ Partial Module modDBFunctions
         End Try
 
         If Not IsNothing(CattleGroup) Then
-            ' The lookup uses the object's name and arrival date, while the row was inserted with
-            ' the object's name but the GroupArrivalDate parameter. If the two dates differ, the
-            ' lookup finds no row and returns -1.
+            ' The row was inserted with the object's name and the GroupArrivalDate parameter, so
+            ' the object takes that arrival date before the lookup and the periods match the row.
+            CattleGroup.GroupArrivalDate = GroupArrivalDate
             Dim curGroupID = DBGetGroupID(CattleGroup.GroupName, CattleGroup.GroupArrivalDate)
             ' The ID is assigned without a check, so a failed lookup stores -1 here and the
             ' periods below are written with that -1.
@@ -94,8 +94,9 @@ Partial Module modDBFunctions
             ' date() reduces the stored value to its calendar day, so any time part is ignored.
             ' This relies on SQLDateStr producing the same day form.
             curSQLStr = "SELECT GroupID FROM CattleGroups WHERE (GroupName='" & SQLStr(GroupName) & "' AND date(GroupArrivalDate)='" & SQLDateStr(GroupArrivalDate) & "');"
-            Dim DA As New SQLiteDataAdapter(curSQLStr, SQLConn)
-            DA.Fill(DS)
+            Using DA As New SQLiteDataAdapter(curSQLStr, SQLConn)
+                DA.Fill(DS)
+            End Using
 
             ' Rows(0) throws when nothing matches. The catch then shows the message and the
             ' function returns -1. When several groups share a name and arrival day, the first row
@@ -127,15 +128,18 @@ Partial Module modDBFunctions
                     curSQLStr = "DELETE FROM Periods WHERE ((Periods.GroupID)=" & GroupID & ");"
                     Dim cmd = New SQLiteCommand(curSQLStr, SQLConn)
                     cmd.ExecuteNonQuery()
+                    cmd.Dispose()
 
                     curSQLStr = "DELETE FROM CattleGroups WHERE ((CattleGroups.GroupID)=" & GroupID & ");"
                     cmd = New SQLiteCommand(curSQLStr, SQLConn)
                     cmd.ExecuteNonQuery()
+                    cmd.Dispose()
                 Else  'only delete the CattleGroup
                     ' Periods are left in place and still carry the deleted GroupID.
                     curSQLStr = "DELETE FROM CattleGroups WHERE ((CattleGroups.GroupID)=" & GroupID & ");"
                     Dim cmd = New SQLiteCommand(curSQLStr, SQLConn)
                     cmd.ExecuteNonQuery()
+                    cmd.Dispose()
                 End If
             Else  'this is for older versions of the database that didn't have a GroupID (shouldn't be used with newer databases)
                 If DeletePeriodsAlso Then
@@ -144,14 +148,17 @@ Partial Module modDBFunctions
                     curSQLStr = "DELETE FROM Periods WHERE (((Periods.GroupName)='" & SQLStr(GroupName) & "') AND (date(Periods.GroupArrivalDate)='" & SQLDateStr(GroupArrivalDate) & "'));"
                     Dim cmd = New SQLiteCommand(curSQLStr, SQLConn)
                     cmd.ExecuteNonQuery()
+                    cmd.Dispose()
 
                     curSQLStr = "DELETE FROM CattleGroups WHERE (((CattleGroups.GroupName)='" & SQLStr(GroupName) & "') AND (date(CattleGroups.GroupArrivalDate)='" & SQLDateStr(GroupArrivalDate) & "'));"
                     cmd = New SQLiteCommand(curSQLStr, SQLConn)
                     cmd.ExecuteNonQuery()
+                    cmd.Dispose()
                 Else     'only delete the CattleGroup
                     curSQLStr = "DELETE FROM CattleGroups WHERE (((CattleGroups.GroupName)='" & SQLStr(GroupName) & "') AND (date(CattleGroups.GroupArrivalDate)='" & SQLDateStr(GroupArrivalDate) & "'));"
                     Dim cmd = New SQLiteCommand(curSQLStr, SQLConn)
                     cmd.ExecuteNonQuery()
+                    cmd.Dispose()
                 End If
             End If
         Catch ex As Exception
@@ -202,14 +209,14 @@ Partial Module modDBFunctions
                             "The exception was:" & vbCrLf & vbCrLf & ex.Message & vbCrLf & vbCrLf &
                             "Please try again.",
                             "Error Adding Economics to Database", MessageBoxButtons.OK, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button1)
+            Return
         End Try
 
         cmd.Dispose()
         cmd = Nothing
 
         If Not IsNothing(Econ) Then
-            ' This lookup runs even when the insert above failed, because the catch does not leave
-            ' the sub.
+            ' This lookup runs only after a successful insert, because the catch leaves the sub.
             Dim curEconID = DBGetEconID(EconName, EconDate, Econ)
             ' The ID is only replaced when the lookup finds a row, so a failed lookup keeps the
             ' object's previous EconID.
