@@ -290,7 +290,7 @@ Module modDBFunctions
                 Next iRow
             End If
         Catch ex As SQLiteException
-            ReDim RecNameAry(1)
+            ReDim RecNameAry(0)
             RecNameAry(0) = ""
             Return RecNameAry
         End Try
