@@ -11,7 +11,7 @@ Partial Module modDBFunctions
         'Delete the specified Recipe and all recipe data from the SQL Lite database.
 
         Dim sql As String
-        Dim sqlCommand As SQLiteCommand
+        Dim sqlCommand As SQLiteCommand = Nothing
 
         OpenSQLConnectionWithPW("", "")
 
@@ -27,35 +27,42 @@ Partial Module modDBFunctions
                     sql = "DELETE FROM RecipeFeeds WHERE ((RecipeFeeds.RecipeID)=" & RecipeID & ");"
                     sqlCommand = New SQLiteCommand(sql, SQLConn)
                     sqlCommand.ExecuteNonQuery()
+                    sqlCommand.Dispose()
                     sql = "DELETE FROM Recipes WHERE ((Recipes.RecipeID)=" & RecipeID & ");"
                     sqlCommand = New SQLiteCommand(sql, SQLConn)
                     sqlCommand.ExecuteNonQuery()
+                    sqlCommand.Dispose()
                 Else
                     sql = "DELETE FROM Recipes WHERE ((Recipes.RecipeID)=" & RecipeID & ");"
                     sqlCommand = New SQLiteCommand(sql, SQLConn)
                     sqlCommand.ExecuteNonQuery()
+                    sqlCommand.Dispose()
                 End If
             Else
                 'Use RecipeName and DateFormulated
                 If DeleteRecipeFeedsAlso = True Then
-                    sql = "DELETE FROM RecipeFeeds WHERE (((RecipeFeeds.RecipeName)='" & SQLStr(RecipeName) & "'));"
+                    sql = "DELETE FROM RecipeFeeds WHERE (((RecipeFeeds.RecipeName)='" & SQLStr(RecipeName) & "') AND (RecipeFeeds.RecipeID IS NULL OR RecipeFeeds.RecipeID <= 0 OR RecipeFeeds.RecipeID IN (SELECT Recipes.RecipeID FROM Recipes WHERE (((Recipes.RecipeName)='" & SQLStr(RecipeName) & "') AND (date(Recipes.DateFormulated)='" & SQLDateStr(DateFormulated) & "')))));"
                     sqlCommand = New SQLiteCommand(sql, SQLConn)
                     sqlCommand.ExecuteNonQuery()
+                    sqlCommand.Dispose()
                     ' SQLite's date() drops the time part, so any DateFormulated on the same day
                     ' matches. For example, 2:30 PM and 9:00 AM on one day both match.
                     sql = "DELETE FROM Recipes WHERE (((Recipes.RecipeName)='" & SQLStr(RecipeName) & "') AND (date(Recipes.DateFormulated)='" & SQLDateStr(DateFormulated) & "'));"
 
                     sqlCommand = New SQLiteCommand(sql, SQLConn)
                     sqlCommand.ExecuteNonQuery()
+                    sqlCommand.Dispose()
                 Else
                     sql = "DELETE FROM Recipes WHERE (((Recipes.RecipeName)='" & SQLStr(RecipeName) & "') AND (date(Recipes.DateFormulated)='" & SQLDateStr(DateFormulated) & "'));"
 
                     sqlCommand = New SQLiteCommand(sql, SQLConn)
                     sqlCommand.ExecuteNonQuery()
+                    sqlCommand.Dispose()
                 End If
             End If
 
         Catch ex As Exception
+            If sqlCommand IsNot Nothing Then sqlCommand.Dispose()
             Dim i As Integer = MessageBox.Show(RM.GetString("An error occurred when trying to delete a Recipe from the database.") & vbCrLf & vbCrLf &
                                 RM.GetString("The Recipe Name is") & " '" & RecipeName & "'" & vbCrLf &
                                 RM.GetString("The Recipe Formulation Date is") & " '" & DateFormulated & "'" & vbCrLf & vbCrLf &
@@ -157,7 +164,7 @@ Partial Module modDBFunctions
         Dim w As String = " WHERE RecipeFeedID=" & RecipeFeedID & ";"
         ' The invariant culture always writes "." as the decimal mark. For example, 12.5 stays
         ' "12.5" and not "12,5", which SQL would read as two values.
-        sql = "UPDATE RecipeFeeds SET perDM=" & perDM.ToString(Globalization.CultureInfo.InvariantCulture) & w
+        sql = "UPDATE RecipeFeeds SET perDM=" & perDM.ToString(Globalization.CultureInfo.InvariantCulture) & LastUpdateDateStr & w
 
         transaction = SQLConn.BeginTransaction()
 
