@@ -163,10 +163,10 @@ Partial Module modDBFunctions
         OpenSQLConnectionWithPW("", "")
 
         With Feed  'Build command string.
-            ' The FeedId argument only chooses which WHERE clause is built; the row matched is
-            ' always the one with Feed.FeedID.
+            ' A positive FeedId argument selects the row with that ID; otherwise the row is
+            ' matched by name, source, source ID and mill ID.
             If FeedId > 0 Then
-                whereClause = " WHERE ((FeedID=" & CStr(.FeedID) & "));"
+                whereClause = " WHERE ((FeedID=" & CStr(FeedId) & "));"
             Else  'Don't expect this to be used since the FeedID should be defined at this point when updating feed.
                 ' Every row whose name, source, source ID and mill ID all match is updated. If
                 ' none match, nothing is written and no error is shown.
