@@ -417,7 +417,7 @@ Partial Module modDBFunctions
         Command = New SQLiteCommand(PRAGMACMD, SQLConn)
 
         Try
-            Command = New SQLiteCommand("PRAGMA foreign_keys = 1;", SQLConn)
+            Command.CommandText = PRAGMACMD
             Res = Command.ExecuteNonQuery()
         Catch ex As Exception
             Command.Dispose()
