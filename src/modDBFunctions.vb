@@ -47,12 +47,15 @@ Partial Module modDBFunctions
             End If
         Else
             Try
+                Conn.Close()
                 Conn.ConnectionString = DB_Provider & "Data Source=" & DBPath
                 Conn.Open()
                 ' ConnStr is saved only after Open succeeds, so a failed open keeps the previous
                 ' string.
                 ConnStr = DB_Provider & "Data Source=" & DBPath
             Catch ex As Exception
+                MsgBox("Error opening connection to '" & DB_Provider & "Data Source=" & DBPath _
+                & "'." & vbCrLf & vbCrLf & ex.ToString)
             End Try
         End If
 
@@ -81,6 +84,7 @@ Partial Module modDBFunctions
             End If
         Else
             Try
+                SQLConn.Close()
                 SQLConn.ConnectionString = "Data Source=" & DBPath & ";"
                 SQLConn.Open()
                 ' SQLConnStr changes only after a successful open; on failure the exception is
@@ -144,6 +148,7 @@ Partial Module modDBFunctions
                 SQLConnStr = "Data Source=" & DBPath & ";Password=" & PassWord & ";"
                 If VerboseLogging Then Write_To_Log_Message("In OpenSQLConnectionWith PW - Before Trying to Create a new different SQLConn with Password")
                 If VerboseLogging Then Write_To_Log_Message("SQLConnStr = " & HidePassword(SQLConnStr))
+                SQLConn.Close()
                 SQLConn.ConnectionString = SQLConnStr
                 If VerboseLogging Then Write_To_Log_Message("In OpenSQLConnectionWith PW - Before Trying to Open SQLConn with Password")
                 SQLConn.Open()
@@ -159,6 +164,7 @@ Partial Module modDBFunctions
                     ' After the password is added, the saved string carries it, so later
                     ' parameterless calls reopen with the password.
                     SQLConnStr = "Data Source=" & DBPath & ";Password=" & PassWord & ";"
+                    SQLConn.Close()
                     SQLConn.ConnectionString = SQLConnStr
                     SQLConn.Open()
                 End If
@@ -217,11 +223,12 @@ Partial Module modDBFunctions
             myCmd.ExecuteNonQuery()
         Catch ex As Exception
             myCmd.Dispose()
-            ' The error is shown but not rethrown, so the ID lookup below still runs after a
-            ' failed insert.
+            ' The error is shown and the sub ends, so the ID lookup below runs only after a
+            ' successful insert.
             Dim result As Integer = MessageBox.Show(RM.GetString("An error occurred when trying to add a Feedlot to the database.") & vbCrLf & vbCrLf & RM.GetString("The exception was:") &
                                                     vbCrLf & vbCrLf & ex.Message & vbCrLf & vbCrLf & RM.GetString("Please try again."), RM.GetString("Error Adding Feedlot to Database"),
         MessageBoxButtons.OK, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button1)
+            Return
         End Try
 
         If Not IsNothing(Feedlot) Then
