@@ -165,11 +165,6 @@ Module modDBPasswordFunctions
         Catch ex As Exception
             ' Any exception returns RemovalNotCompleted.
             If DisplayUserMessages Then
-                Rslt = MessageBox.Show(RM.GetString("An error occurred when trying to remove a password from the database.") & vbNewLine & vbNewLine &
-                                       RM.GetString("The exception was:") & vbNewLine & vbNewLine &
-                                       ex.Message,
-                                       RM.GetString("Error Removing Password From Database"),
-                                       MessageBoxButtons.OK, MessageBoxIcon.Information)
                 Msg = RM.GetString("An exception occurred while trying to remove the password:") & vbNewLine & vbNewLine &
                       Password & vbNewLine & vbNewLine &
                       RM.GetString("From the database:") & vbNewLine & vbNewLine &
@@ -268,7 +263,7 @@ Module modDBPasswordFunctions
         'FilePath is protected by the password passed in Password.
 
         Dim DB As New SQLiteConnection
-        Dim MyCmd As SQLiteCommand
+        Dim MyCmd As SQLiteCommand = Nothing
         Dim RowsRead As Object
 
         ' Open alone is not relied on. The CREATE and DROP force the connection to read and write
@@ -292,6 +287,7 @@ Module modDBPasswordFunctions
         Catch ex As Exception
             ' Every failure returns False, so callers cannot tell a wrong password from a locked,
             ' missing or read-only file.
+            If MyCmd IsNot Nothing Then MyCmd.Dispose()
             DB.Dispose()
             'if we got an exception it is either not opening with the
             'user's password, or it is not password protected.
@@ -307,7 +303,7 @@ Module modDBPasswordFunctions
         'FilePath opens with a blank password.
 
         Dim DB As New SQLiteConnection
-        Dim MyCmd As SQLiteCommand
+        Dim MyCmd As SQLiteCommand = Nothing
         Dim RowsRead As Object
 
         Try
@@ -327,6 +323,7 @@ Module modDBPasswordFunctions
             'if we got here it is opening with no password
             DBOpensWithOutPassword = True
         Catch ex As Exception
+            If MyCmd IsNot Nothing Then MyCmd.Dispose()
             DB.Dispose()
             'if we got an exception it is either already password protected
             '(not opening without a password), or it has other issues.
