@@ -29,7 +29,8 @@ Partial Module modMain
     End Function
     ''' <summary>
     ''' Expects a "name -- date" label. Returns False with an empty name and a default date when
-    ''' "--" is missing, and also returns False when either side trims to nothing.
+    ''' "--" is missing, and also returns False when either side trims to nothing or the date part
+    ''' is not a date.
     ''' </summary>
     Public Function ParseNameandDate(ByVal NameandDate As String, ByRef ParsedName As String, _
                                      ByRef ParsedDate As Date) As Boolean
@@ -40,10 +41,12 @@ Partial Module modMain
             Return False
         Else
             ParsedName = Trim(Mid$(NameandDate, 1, sepPos - 2))
-            ParsedDate = Trim(Mid$(NameandDate, sepPos + 3, 256))
-            If Len(ParsedName) <= 0 Or Len(ParsedDate) <= 0 Then
+            Dim sDate As String = Trim(Mid$(NameandDate, sepPos + 3, 256))
+            If Len(ParsedName) <= 0 Or Len(sDate) <= 0 OrElse Not IsDate(sDate) Then
+                ParsedDate = Nothing
                 Return False
             End If
+            ParsedDate = CDate(sDate)
         End If
         Return True
     End Function
