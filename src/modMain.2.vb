@@ -121,7 +121,7 @@ Partial Module modMain
 
             End With
 
-        Catch ex As OleDbException
+        Catch ex As SQLiteException
             ' Resource keys are the English text itself. The arrival date is joined in the current
             ' culture's date format.
             MessageBox.Show(RM.GetString("An error occurred when retrieving a Cattle Group from the database.") & vbNewLine & vbNewLine & _
