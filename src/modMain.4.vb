@@ -127,7 +127,7 @@ Partial Module modMain
 
             Next
 
-        Catch ex As OleDb.OleDbException
+        Catch ex As SQLiteException
 
             MessageBox.Show(RM.GetString("An error occurred when retrieving a Feedlot from the database.") & vbNewLine & vbNewLine _
                             & RM.GetString("The Feedlot Name is") + " '" & FeedlotName & "'" & vbNewLine & vbNewLine _
