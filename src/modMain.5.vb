@@ -209,7 +209,7 @@ Partial Module modMain
                         End With
                     Next row
                 End If
-            Catch ex As OleDb.OleDbException
+            Catch ex As SQLite.SQLiteException
                 MessageBox.Show(RM.GetString("An error occurred when retrieving a Feed from the database.") & _
                        vbCrLf & vbCrLf & _
                        RM.GetString("The exception was:") & _
@@ -360,7 +360,7 @@ Partial Module modMain
 
                     Next row
                 End If
-            Catch ex As OleDb.OleDbException
+            Catch ex As SQLite.SQLiteException
                 MessageBox.Show(RM.GetString("An error occurred when retrieving a Recipe from the database.") & _
                        vbCrLf & vbCrLf & _
                        RM.GetString("The exception was:") & _
@@ -438,7 +438,7 @@ Partial Module modMain
                     perDMs.Add(perDMvalue)
                 Next row
 
-            Catch ex As OleDb.OleDbException
+            Catch ex As SQLite.SQLiteException
                 MessageBox.Show(RM.GetString("An error occurred when retrieving a Recipe amount from the database.") & _
                        vbCrLf & vbCrLf & _
                        RM.GetString("The exception was:") & _
