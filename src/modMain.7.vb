@@ -157,7 +157,7 @@ Partial Module modMain
 
             Next i
 
-        Catch Excpt As OleDbException
+        Catch Excpt As SQLiteException
             Dim R As Integer
             R = MessageBox.Show(RM.GetString("An error occurred when retrieving an Environmental Template from the database.") & vbCrLf & vbCrLf &
             RM.GetString("The exception was:") & vbCrLf & vbCrLf & Excpt.Message & vbCrLf & vbCrLf &
