@@ -357,7 +357,7 @@ Module modMisc
     Public Sub RestoreSampleEnvTemplates()
 
         'Don't copy over these files if they already exist
-        If My.Computer.FileSystem.GetFiles(Monthly_Templates_Folder_Path, FileIO.SearchOption.SearchTopLevelOnly, "*.jalnenex_env_template").Count > 0 Then
+        If IO.Directory.Exists(Monthly_Templates_Folder_Path) AndAlso My.Computer.FileSystem.GetFiles(Monthly_Templates_Folder_Path, FileIO.SearchOption.SearchTopLevelOnly, "*.jalnenex_env_template").Count > 0 Then
             Exit Sub
         End If
 
