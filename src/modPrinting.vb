@@ -21,12 +21,12 @@ Module modPrinting
                 ' A single selected cell is just the active cell, so the whole sheet prints
                 ' instead of that one cell.
                 If selection.ColumnCount > 1 Or selection.RowCount > 1 Then
-                    pi.ColStart = selection.Column
+                    pi.ColStart = If(selection.Column = -1, 0, selection.Column)
                     ' End indexes are inclusive: a range starting at column 2 that spans 3 columns
                     ' ends at column 4.
-                    pi.ColEnd = selection.Column + (selection.ColumnCount - 1)
-                    pi.RowStart = selection.Row
-                    pi.RowEnd = selection.Row + (selection.RowCount - 1)
+                    pi.ColEnd = If(selection.ColumnCount = -1, objsheet.ColumnCount - 1, selection.Column + (selection.ColumnCount - 1))
+                    pi.RowStart = If(selection.Row = -1, 0, selection.Row)
+                    pi.RowEnd = If(selection.RowCount = -1, objsheet.RowCount - 1, selection.Row + (selection.RowCount - 1))
                 Else
                     pi.ColStart = 0 'Default the starting column
                     pi.ColEnd = objsheet.ColumnCount - 1
@@ -68,9 +68,11 @@ Module modPrinting
                     pi.UseSmartPrint = True
                 Case PrintOrientation.Portrait
                     pi.Orientation = PrintOrientation.Portrait
+                    pi.UseSmartPrint = True
                     pi.SmartPrintPagesWide = 1
                 Case PrintOrientation.Landscape
                     pi.Orientation = PrintOrientation.Landscape
+                    pi.UseSmartPrint = True
                     pi.SmartPrintPagesWide = 1
             End Select
 
