@@ -243,6 +243,7 @@ Module mod_Actions
         If Names.Count = 0 Then Return result
 
         Dim Feeds_Overwritten As New List(Of String)
+        Dim Overwritten_Indices As New List(Of Integer)
         Dim Recipes_With_Overwritten_Feeds As New List(Of String)
 
         Dim Num_Recipes_With_Overwritten_Feeds As Integer = 0
@@ -255,6 +256,7 @@ Module mod_Actions
                 For i As Integer = 0 To Names.Count - 1
                     If Feed_On_Farm(Feeds, Names(i), Sources(i), SourceIDs(i), Mill_IDs(i)) Then
                         Feeds_Overwritten.Add(Names(i))
+                        Overwritten_Indices.Add(i)
                         ' This list is replaced on each pass, and only the running count carries
                         ' across feeds.
                         Recipes_With_Overwritten_Feeds = DBGetRecipesContainingFeed("FeedName", Names(i), Sources(i), SourceIDs(i), Mill_IDs(i))
@@ -324,14 +326,11 @@ Module mod_Actions
                 ' containing the feed's name. Returned IDs start with the name, so they pass.
                 If strResult = "OK" Or strResult.Contains(Names(i)) Then
                     numFeedsTransferredOK += 1
-                    ' Overwrites are matched by name only, and a name listed twice in
-                    ' Feeds_Overwritten is counted twice.
-                    For Each ovfd As String In Feeds_Overwritten
-                        If ovfd = Names(i) Then
-                            newFeedsOK += 1
-                        End If
-
-                    Next
+                    ' Overwrites are matched by the index of the feed found on the farm, so each
+                    ' feed is counted at most once.
+                    If Overwritten_Indices.Contains(i) Then
+                        newFeedsOK += 1
+                    End If
 
                 End If
             Next
