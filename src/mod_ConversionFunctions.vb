@@ -206,7 +206,7 @@ Module mod_ConversionFunctions
         If My.Settings.Metric = True Then
             Return OrgVal
         Else
-            Return 0.394F * OrgVal
+            Return CMtoIN * OrgVal
         End If
     End Function
     ''' <summary>
