@@ -10,8 +10,8 @@ Module mod_EncryptionFunctions
 
 
    Public Function FilenameIsOK(ByVal fileNameAndPath As String) As Boolean
-      Dim fileName As String = String.Empty
-      Dim pathPart As String = fileNameAndPath
+      Dim fileName As String = fileNameAndPath
+      Dim pathPart As String = String.Empty
       Dim separatorChar As Char = Path.DirectorySeparatorChar
 
       'get the file name and path
