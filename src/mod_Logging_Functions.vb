@@ -23,8 +23,8 @@ Module mod_Logging_Functions
             fw.Close()
             F.Close()
 
-            Dim FStr As New FileStream(errLogFile, FileMode.Append, FileAccess.Write)
-            Dim fwStr As New StreamWriter(FStr)
+            Using FStr As New FileStream(errLogFile, FileMode.Append, FileAccess.Write)
+            Using fwStr As New StreamWriter(FStr)
 
             If Not IsNothing(except.Message) Then
                 fwStr.Write("Message:  " & except.Message & vbCrLf)
@@ -43,6 +43,8 @@ Module mod_Logging_Functions
 
             fwStr.Close()
             FStr.Close()
+            End Using
+            End Using
         Catch exx As Exception
 
         End Try
@@ -60,8 +62,8 @@ Module mod_Logging_Functions
         fw.Close()
         F.Close()
 
-        Dim FStr As New FileStream(errLogFile, FileMode.Append, FileAccess.Write)
-        Dim fwStr As New StreamWriter(FStr)
+        Using FStr As New FileStream(errLogFile, FileMode.Append, FileAccess.Write)
+        Using fwStr As New StreamWriter(FStr)
 
         fwStr.Write("Message:  " & msg & vbCrLf)
 
@@ -70,6 +72,8 @@ Module mod_Logging_Functions
 
         fwStr.Close()
         FStr.Close()
+        End Using
+        End Using
 
     End Sub
 
