@@ -17,22 +17,24 @@ Module mod_Monthly_Template_Functions
         Dim _File As String
         _File = Monthly_Templates_Folder_Path & "\" & MET.Name & ".jalnenex_env_template"
 
-        Dim fs As New IO.FileStream(_File, IO.FileMode.Create, IO.FileAccess.Write, IO.FileShare.None)
-        Dim formatter As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
-        formatter.Serialize(fs, MET)
-        fs.Close()
+        Using fs As New IO.FileStream(_File, IO.FileMode.Create, IO.FileAccess.Write, IO.FileShare.None)
+            Dim formatter As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
+            formatter.Serialize(fs, MET)
+            fs.Close()
+        End Using
     End Sub
 
 
     Public Function Load_Monthly_Environmental_Template(ByVal MET_PathName As String) As clsMonthly_ENV_Template
         If IO.File.Exists(MET_PathName) Then
             Try
-                Dim fs As IO.FileStream = IO.File.OpenRead(MET_PathName)
-                Dim MET_temp As clsMonthly_ENV_Template
-                Dim deserializer As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
-                MET_temp = CType(deserializer.Deserialize(fs), clsMonthly_ENV_Template)
-                fs.Close()
-                Return MET_temp
+                Using fs As IO.FileStream = IO.File.OpenRead(MET_PathName)
+                    Dim MET_temp As clsMonthly_ENV_Template
+                    Dim deserializer As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
+                    MET_temp = CType(deserializer.Deserialize(fs), clsMonthly_ENV_Template)
+                    fs.Close()
+                    Return MET_temp
+                End Using
             Catch ex As Exception When Log_Message(ex)
             Catch ex As Exception
                 Return Nothing
