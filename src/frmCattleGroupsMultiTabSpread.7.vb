@@ -367,10 +367,10 @@ Partial Public Class frmCattleGroupsMultiTabSpread
 
         If Not IsNothing(mySelection) Then
             If mySelection.ColumnCount > 1 Or mySelection.RowCount > 1 Then
-                myPrintInfo.ColStart = mySelection.Column
-                myPrintInfo.ColEnd = mySelection.Column + (mySelection.ColumnCount - 1)
-                myPrintInfo.RowStart = mySelection.Row
-                myPrintInfo.RowEnd = mySelection.Row + (mySelection.RowCount - 1)
+                myPrintInfo.ColStart = If(mySelection.Column = -1, 0, mySelection.Column)
+                myPrintInfo.ColEnd = If(mySelection.ColumnCount = -1, Sheet.ColumnCount - 1, mySelection.Column + (mySelection.ColumnCount - 1))
+                myPrintInfo.RowStart = If(mySelection.Row = -1, 0, mySelection.Row)
+                myPrintInfo.RowEnd = If(mySelection.RowCount = -1, Sheet.RowCount - 1, mySelection.Row + (mySelection.RowCount - 1))
             Else
                 myPrintInfo.ColStart = 0
                 myPrintInfo.ColEnd = Sheet.ColumnCount - 1

@@ -227,10 +227,10 @@ DoChange:
         sel = Sheet.GetSelection(0)
         If Not IsNothing(sel) Then
             If sel.ColumnCount > 1 Or sel.RowCount > 1 Then
-                PrintOpts.ColStart = sel.Column
-                PrintOpts.ColEnd = sel.Column + sel.ColumnCount - 1
-                PrintOpts.RowStart = sel.Row
-                PrintOpts.RowEnd = sel.Row + sel.RowCount - 1
+                PrintOpts.ColStart = If(sel.Column = -1, 0, sel.Column)
+                PrintOpts.ColEnd = If(sel.ColumnCount = -1, Sheet.ColumnCount - 1, sel.Column + sel.ColumnCount - 1)
+                PrintOpts.RowStart = If(sel.Row = -1, 0, sel.Row)
+                PrintOpts.RowEnd = If(sel.RowCount = -1, Sheet.RowCount - 1, sel.Row + sel.RowCount - 1)
             Else
                 PrintOpts.ColStart = 0
                 PrintOpts.ColEnd = Sheet.ColumnCount - 1
