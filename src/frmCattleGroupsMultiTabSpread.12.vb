@@ -541,7 +541,7 @@ Partial Public Class frmCattleGroupsMultiTabSpread
                 .CalcTtlCost, .CalcTtlSalePrice, .CalcNetIncome}
             Prices = { .CalcBreakevenPurchPrice, .CalcBreakevenAvgSalesPrice, .CalcFeedCostOfGain, .CalcTtlCostOfGain}
         End With
-        Dim HeadSold As Long = CurrentCG.CalcLastPeriodEndNumAnimals
+        Dim HeadSold As Long = CurrentCG.CalcNumAnimalsSold
         Dim Sheet As SheetView = fpsvProfitSummary
         ResetReportSheet(Sheet, Labels.Length + Prices.Length + 6, 3, RM.GetString("Profit Summary"))
         Dim Row As Integer = 2
