@@ -76,7 +76,7 @@ Partial Public Class frmCattleGroupsMultiTabSpread
                 NewPeriod.PeriodInWeight = PreviousPeriod.PeriodOutWeight
                 NewPeriod.PeriodStartNumAnimals = PreviousPeriod.PeriodEndNumAnimals
             End If
-            If Env_Templates.Count > 0 And cboEnvironment.SelectedIndex <= Env_Templates.Count Then
+            If Env_Templates.Count > 0 And cboEnvironment.SelectedIndex >= 0 And cboEnvironment.SelectedIndex < Env_Templates.Count Then
                 CurEnv_Template = Env_Templates.Item(cboEnvironment.SelectedIndex)
 
                 ' The monthly environment template is applied for the middle of the period. For
@@ -394,6 +394,7 @@ Partial Public Class frmCattleGroupsMultiTabSpread
         Else
             Dim NewValue As Object = fpsvProfitProjection.Cells(ChangedRow, ChangedCol).Value
             ConvertedValue = ConvertValue(TaggedText, 2, NewValue)
+            If IsNothing(ConvertedValue) Then Exit Sub
             ' The cell Tag names a property of ProfitProjections, which is set through late
             ' binding. A Tag that does not match a writable property makes CallByName throw, so
             ' Tags and property names must be kept in step.
