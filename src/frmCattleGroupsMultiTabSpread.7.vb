@@ -443,7 +443,7 @@ Partial Public Class frmCattleGroupsMultiTabSpread
         If FirstPosOfDelimiter <= 0 Then
             ' String not found
             GroupName = ""
-            GroupArrivalDate = CDate("")
+            GroupArrivalDate = Nothing
             Return False
         End If
 
@@ -453,7 +453,8 @@ Partial Public Class frmCattleGroupsMultiTabSpread
         ' spaces around the separator.
         GroupName = Trim(Mid(NameAndArrivalDate, 1, FirstPosOfDelimiter - 2))
         ' CDate parses with the current culture, so the date part has to be in the same
-        ' culture-formatted form the labels are built with.
+        ' culture-formatted form the labels are built with; any other date part returns False.
+        If Not IsDate(Trim(Mid(NameAndArrivalDate, FirstPosOfDelimiter + 3, 256))) Then Return False
         GroupArrivalDate = CDate(Trim(Mid(NameAndArrivalDate, FirstPosOfDelimiter + 3, 256)))
 
         If Len(GroupName) <= 0 Or Len(GroupArrivalDate) <= 0 Then
