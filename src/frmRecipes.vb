@@ -585,6 +585,7 @@ Public Class frmRecipes
             ReDrawForm()
             fpsRecipes.Focus()
         Catch ex As Exception
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation)
         End Try
     End Sub
     Private Sub InitializeExpandOrContractRows()
