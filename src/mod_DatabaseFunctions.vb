@@ -50,6 +50,7 @@ Module mod_DatabaseFunctions
       Try
          objReader = objCmd.ExecuteReader()
       Catch ex As Exception
+         FeedLibConn.Close()
          Throw New ApplicationException(RM.GetString("Retrieve Feed Error") & ":  " & ex.Message)
       End Try
       If objReader.HasRows Then
@@ -105,6 +106,7 @@ Module mod_DatabaseFunctions
          Try
             objReader = objCmd.ExecuteReader()
          Catch ex As Exception
+            FeedLibConn.Close()
             Throw New ApplicationException(RM.GetString("Retrieve Feed Error") & ":  " & ex.Message)
          End Try
          If objReader.HasRows Then
@@ -147,6 +149,7 @@ Module mod_DatabaseFunctions
          Try
             objReader = objCmd.ExecuteReader()
          Catch ex As Exception
+            FeedLibConn.Close()
             Throw New ApplicationException(RM.GetString("Retrieve Feed Error") & ":  " & ex.Message)
          End Try
          If objReader.HasRows Then
@@ -165,6 +168,7 @@ Module mod_DatabaseFunctions
          Try
             objReader = objCmd.ExecuteReader()
          Catch ex As Exception
+            FeedLibConn.Close()
             Throw New ApplicationException(RM.GetString("Retrieve Feed Error") & ":  " & ex.Message)
          End Try
          If objReader.HasRows Then
