@@ -470,7 +470,7 @@ Partial Public Class frmCattleGroupsMultiTabSpread
     End Sub
 
     Private Sub ExpandEconomics_ButtonClicked()
-        ' The last economics row is the projection switches heading, which stays shown.
+        ' Math.Min keeps this toggle off the projection switches rows should the two bands meet.
         EconomicsExpanded = ToggleSection(EconomicsExpanded, btnExpandEconomicsCT, EconomicsRowsShrunkEnd, Math.Min(EconomicsRowsExpandedEnd, ProjectionSwitchesRowsStart - 1))
         My.Settings.frmCattleGroupsEconomicsExpanded = EconomicsExpanded
     End Sub
@@ -541,7 +541,7 @@ Partial Public Class frmCattleGroupsMultiTabSpread
                 .CalcTtlCost, .CalcTtlSalePrice, .CalcNetIncome}
             Prices = { .CalcBreakevenPurchPrice, .CalcBreakevenAvgSalesPrice, .CalcFeedCostOfGain, .CalcTtlCostOfGain}
         End With
-        Dim HeadSold As Long = CurrentCG.CalcLastPeriodEndNumAnimals
+        Dim HeadSold As Long = CurrentCG.CalcNumAnimalsSold
         Dim Sheet As SheetView = fpsvProfitSummary
         ResetReportSheet(Sheet, Labels.Length + Prices.Length + 6, 3, RM.GetString("Profit Summary"))
         Dim Row As Integer = 2

@@ -367,10 +367,10 @@ Partial Public Class frmCattleGroupsMultiTabSpread
 
         If Not IsNothing(mySelection) Then
             If mySelection.ColumnCount > 1 Or mySelection.RowCount > 1 Then
-                myPrintInfo.ColStart = mySelection.Column
-                myPrintInfo.ColEnd = mySelection.Column + (mySelection.ColumnCount - 1)
-                myPrintInfo.RowStart = mySelection.Row
-                myPrintInfo.RowEnd = mySelection.Row + (mySelection.RowCount - 1)
+                myPrintInfo.ColStart = If(mySelection.Column = -1, 0, mySelection.Column)
+                myPrintInfo.ColEnd = If(mySelection.ColumnCount = -1, Sheet.ColumnCount - 1, mySelection.Column + (mySelection.ColumnCount - 1))
+                myPrintInfo.RowStart = If(mySelection.Row = -1, 0, mySelection.Row)
+                myPrintInfo.RowEnd = If(mySelection.RowCount = -1, Sheet.RowCount - 1, mySelection.Row + (mySelection.RowCount - 1))
             Else
                 myPrintInfo.ColStart = 0
                 myPrintInfo.ColEnd = Sheet.ColumnCount - 1
@@ -443,7 +443,7 @@ Partial Public Class frmCattleGroupsMultiTabSpread
         If FirstPosOfDelimiter <= 0 Then
             ' String not found
             GroupName = ""
-            GroupArrivalDate = CDate("")
+            GroupArrivalDate = Nothing
             Return False
         End If
 
@@ -453,7 +453,8 @@ Partial Public Class frmCattleGroupsMultiTabSpread
         ' spaces around the separator.
         GroupName = Trim(Mid(NameAndArrivalDate, 1, FirstPosOfDelimiter - 2))
         ' CDate parses with the current culture, so the date part has to be in the same
-        ' culture-formatted form the labels are built with.
+        ' culture-formatted form the labels are built with; any other date part returns False.
+        If Not IsDate(Trim(Mid(NameAndArrivalDate, FirstPosOfDelimiter + 3, 256))) Then Return False
         GroupArrivalDate = CDate(Trim(Mid(NameAndArrivalDate, FirstPosOfDelimiter + 3, 256)))
 
         If Len(GroupName) <= 0 Or Len(GroupArrivalDate) <= 0 Then
