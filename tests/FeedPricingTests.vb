@@ -18,7 +18,7 @@ Public Class FeedPricingTests
         Next
         Dim Selected As Boolean() = {True, True, True, False, True, True, True}
 
-        ' Built as btnAnalyzeFeeds_Click builds it (frmFeedPricing.7.vb:330).
+        ' Built as btnAnalyzeFeeds_Click builds it (frmFeedPricing.FeedAnalysis.vb).
         Dim FP As New clsFeedPricing(Fds, "WorkingPrice_DM", New List(Of String) From {"CP", "NDF"}, Selected)
 
         Assert.False(FP.RegressionFailed)

@@ -47,7 +47,7 @@ CREATE TABLE RecipeFeeds (RecipeFeedID INTEGER PRIMARY KEY AUTOINCREMENT, Recipe
   RecipeName TEXT, FeedName TEXT, Source TEXT, SourceID TEXT, Mill_ID TEXT, perDM REAL,
   LastUpdateDate DATETIME);
 
--- The same columns as the FeedData layout that DBUpdateFeedDataTable (modDBFunctions.8.vb) creates.
+-- The same columns as the FeedData layout that DBUpdateFeedDataTable (modDBFunctions.DatabaseSetup.vb) creates.
 CREATE TABLE 'FeedData' ( 'FeedID' integer NOT NULL, 'FeedName' nvarchar(255) NOT NULL,
   'Source' nvarchar(255) NOT NULL, 'SourceID' nvarchar(255) NOT NULL, 'Mill_ID' nvarchar(255) NOT NULL,
   'JALNENEX_ID' nvarchar(255), 'FeedType' nvarchar(255), 'VaryDM' boolean NOT NULL DEFAULT 0,
