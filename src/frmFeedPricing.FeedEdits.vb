@@ -560,7 +560,7 @@ Partial Public Class frmFeedPricing
 		If txtNotes.Modified = True Then
 			Dim ColumnName As String = "Notes"
 
-			Dim CurrentFeedIndex As Integer = CurrentFeeds.FindIndex(Function(f) f.FeedID = CurrentFeed.FeedID)
+			Dim CurrentFeedIndex As Integer = GetFeedsIndex(CurrentFeeds, CurrentFeed.ID)
 			CurrentFeed.Notes = txtNotes.Text
 			CurrentFeeds.Item(CurrentFeedIndex).Notes = txtNotes.Text
 			' The text goes to DBEditFeed as typed; DBEditFeed doubles the quotes itself.
