@@ -512,7 +512,7 @@ Public Class frmImportFeeds
                     ' all feedbanks have been read.
                     List_CorruptedFBs.Add(sTmp)
                     cmd.Dispose()
-                    If CN IsNot Nothing Then CN.Close()
+                    CN.Close()
                     Continue For
                 End Try
                 Do While rsRead.Read() = True
