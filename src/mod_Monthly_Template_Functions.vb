@@ -31,6 +31,8 @@ Module mod_Monthly_Template_Functions
                 Using fs As IO.FileStream = IO.File.OpenRead(MET_PathName)
                     Dim MET_temp As clsMonthly_ENV_Template
                     Dim deserializer As New System.Runtime.Serialization.Formatters.Binary.BinaryFormatter
+                    ' A file that names any type but the template stops here and is not loaded.
+                    deserializer.Binder = New TemplateBinder()
                     MET_temp = CType(deserializer.Deserialize(fs), clsMonthly_ENV_Template)
                     fs.Close()
                     Return MET_temp
@@ -55,5 +57,16 @@ Module mod_Monthly_Template_Functions
         Return Nothing
 
     End Function
+
+    ''' <summary>
+    ''' Lets a template file name only the template class; its arrays and strings need no lookup.
+    ''' </summary>
+    Private Class TemplateBinder
+        Inherits System.Runtime.Serialization.SerializationBinder
+        Public Overrides Function BindToType(assemblyName As String, typeName As String) As Type
+            If typeName = GetType(clsMonthly_ENV_Template).FullName Then Return GetType(clsMonthly_ENV_Template)
+            Throw New System.Runtime.Serialization.SerializationException(typeName)
+        End Function
+    End Class
 
 End Module
