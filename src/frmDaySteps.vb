@@ -733,6 +733,7 @@ Public Class frmDaySteps
                 If lngIndex >= 0 Then
                     Me.Cursor = Cursors.WaitCursor
                     CurrentCG = CattleGroups(lngIndex)
+                    My.Settings.CurrentCattleGroupID = CurrentCG.GroupID
                     ' GenerateDaySteps resets MaxColCount for the new group. DrawForm sizes the
                     ' sheet from it, and SetupSelectors sets the step and date limits from it.
                     GenerateDaySteps()

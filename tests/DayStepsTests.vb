@@ -4,7 +4,8 @@
 Public Class DayStepsTests
 
     ''' <summary>
-    ''' After another group is chosen, Export Day Steps offers a file named after that group.
+    ''' After another group is chosen, Export Day Steps offers a file named after that group, and a
+    ''' reload keeps it.
     ''' </summary>
     <Fact>
     Public Sub TheExportIsNamedAfterTheGroupShown()
@@ -16,6 +17,11 @@ Public Class DayStepsTests
             Dim Asked As String = Answering(AddressOf Screen.btnExportDaySteps.PerformClick, "No").Single()
 
             Assert.Contains("\" & Other.GroupName & " - Day Steps (", Asked)
+
+            ' A reload that another screen asks for keeps the group shown.
+            Screen.RefreshWht = RefreshWhat.ReLoad
+            Quietly(Sub() RunPrivate(Screen, "frmDaySteps_Enter", Screen, EventArgs.Empty))
+            Assert.Equal(Other.GroupID, Screen.comboCattleGroup.SelectedValue)
         End Using
     End Sub
 
