@@ -102,7 +102,7 @@ Module mod_Misc_Functions
             If uInfo = "CANCEL" Then Return "" 'This should never happen... Since uInfo IS nothing if they just hit "Cancel" in the InputBox.
 
             'Check if input is valid...
-            uInfo = Path.GetFileNameWithoutExtension(uInfo)
+            If uInfo.IndexOfAny(Path.GetInvalidFileNameChars) = -1 Then uInfo = Path.GetFileNameWithoutExtension(uInfo)
             If uInfo.IndexOfAny(Path.GetInvalidFileNameChars) > -1 Then
                 ValIsValid = False
             Else
@@ -196,7 +196,7 @@ Module mod_Misc_Functions
 
         Num = CType(CType(Num, String), Single)
         Do Until IsFound = True
-            If Num Mod (1 / (Math.Pow(10, Power))) = 0 Then
+            If CDec(Num) Mod CDec(1 / (Math.Pow(10, Power))) = 0 Then
                 IsFound = True
             Else
                 Power += 1

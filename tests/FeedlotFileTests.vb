@@ -8,8 +8,8 @@ Public Class FeedlotFileTests
     <Fact>
     Public Sub CreateAddAndReopenAFeedlot()
         Using New TestDataFolder()
-            ' File › Create Feedlot, with the name typed into its prompt.
-            Answering(AddressOf Create_Farm, "North Pens|OK")
+            ' File › Create Feedlot, with the name typed into its prompt: a folder separator is refused.
+            Answering(AddressOf Create_Farm, "North/Pens|OK", "OK", "North Pens|OK")
             Dim DBFile As String = currentFarm
             Assert.Equal("North Pens", CurFeedlot.FeedlotName)
             ' The name that Day Steps' export and the other readers of the open feedlot take.

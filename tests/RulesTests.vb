@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Rules the screens apply to every value they show or take: the unit conversions between stored
-''' (metric, Mcal) and displayed units, and a recipe entered by as-fed share.
+''' (metric, Mcal) and displayed units with their number formats, and a recipe entered by as-fed share.
 ''' </summary>
 Public Class RulesTests
 
@@ -26,6 +26,8 @@ Public Class RulesTests
             Assert.Equal(100.0F, CSng(ConvertValue("PurchasePrice", ToDisplayUnits, 100.0F)))
             Assert.Equal(20.0F, DisplayTemp(20))
             Assert.Equal(2.0F, DisplayEnergy(2))
+            ' A number's format has one place for each decimal it needs.
+            Assert.Equal({"0.0", "0.00"}, {Get_Format_String(0.5), Get_Format_String(0.25)})
         Finally
             Settings.Metric = OldMetric
             Settings.EnergyUnits = OldEnergyUnits
