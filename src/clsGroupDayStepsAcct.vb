@@ -191,11 +191,11 @@ Public Class clsGroupDayStepsAcct
 
         ' Post necessary summary values
         GroupTotalDMFed = TotalDMFed(j)
-        ' j is at least 1 here because the closing row is always added. For example, one 10-day
-        ' period at 8 DMI gives TotalDMFed 80 at row 11, divided by 11.
-        GroupAvgDMFed = GroupTotalDMFed / j
+        ' The closing row j follows the j - 1 fed days. For example, one 10-day period at 8 DMI
+        ' gives TotalDMFed 80 at row 11, divided by 10.
+        GroupAvgDMFed = GroupTotalDMFed / (j - 1)
         GroupTotalGain = TotalGain(j)
-        GroupAvgGain = GroupTotalGain / j
+        GroupAvgGain = GroupTotalGain / (j - 1)
 
     End Sub
 

@@ -156,6 +156,7 @@ Public Class CattleGroupsTests
         Assert.Equal(CG.Periods(1).PeriodInWeight, Steps.BodyWeight(61), 0.01)
         Assert.Equal(CG.CalcLastPeriodOutWeight, Steps.BodyWeight(151), 0.01)
         Assert.Equal(8 * 60 + 10 * 90, Steps.TotalDMFed(151), 0.01)
+        Assert.Equal((8 * 60 + 10 * 90) / 150, Steps.GroupAvgDMFed, 0.01)
 
         ' A group of 450 days, the length the arrays are declared with.
         CG.Periods(1).PeriodDays = 390
