@@ -812,7 +812,9 @@ Public Class clsFeedPricing
                     Exit Sub
                 End If
                 BuildOtherValues()
-                Dim DegreesOfFreedom As Integer = DependentValues.Count - 1
+                ' The library divides the squared residuals by the observations less this: the fitted
+                ' parameters, intercept included. An exact fit, as many feeds as parameters, keeps one.
+                Dim DegreesOfFreedom As Integer = Math.Min(Parameters.Count, DependentValues.Count - 1)
                 ' Both arrays hold only the rows used in the fit, so their lengths always match
                 ' the check inside the helpers.
                 CoefOfDetermination = GetCoeffOfDetermination(PredictedDepValues, DependentValues)
@@ -950,7 +952,9 @@ Public Class clsFeedPricing
                     Exit Sub
                 End If
                 BuildOtherValues(SelectedFds)
-                Dim DegreesOfFreedom As Integer = DependentValues.Count - 1
+                ' The library divides the squared residuals by the observations less this: the fitted
+                ' parameters, intercept included. An exact fit, as many feeds as parameters, keeps one.
+                Dim DegreesOfFreedom As Integer = Math.Min(Parameters.Count, DependentValues.Count - 1)
                 CoefOfDetermination = GetCoeffOfDetermination(PredictedDepValues, DependentValues)
                 If RegressionFailed Then
                     Exit Sub

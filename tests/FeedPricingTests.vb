@@ -30,6 +30,8 @@ Public Class FeedPricingTests
         ' The fifth feed, after the one left out: predicted and actual as-fed prices.
         Assert.Equal(300.04830192368587, FP.PredictedDepValuesAF(4), 6)
         Assert.Equal(300.0, FP.SuppliedDepValuesAF(4), 4)
+        ' The standard error: the squared residuals over the 6 feeds less the 3 fitted parameters.
+        Assert.Equal(Math.Sqrt(FP.PredMinusSuppDepValuesDM.Sum(Function(d) d * d) / 3), FP.StandardError, 9)
     End Sub
 
     ''' <summary>
