@@ -153,8 +153,8 @@ Partial Public Class frmCattleGroupsMultiTabSpread
 
         GroupName = ""
         ClickedItemText = e.ClickedItem.Text
-        If ParseCattleGroupNameAndArrivalDate(ClickedItemText, GroupName, ArrivalDate) Then
-            CG = CattleGroups(GetGroupIndexInList(GroupName, CattleGroups))
+        If ParseCattleGroupNameAndArrivalDate(ClickedItemText, GroupName, ArrivalDate) AndAlso GetGroupIndexInList(GroupName, ArrivalDate, CattleGroups) >= 0 Then
+            CG = CattleGroups(GetGroupIndexInList(GroupName, ArrivalDate, CattleGroups))
 
 
             TempCG = CurrentCG
@@ -218,9 +218,9 @@ Partial Public Class frmCattleGroupsMultiTabSpread
         Dim DialogResult As Integer
 
         If ParseSuccessful Then
-            IndexInList = GetGroupIndexInList(GroupName, CattleGroups)
+            IndexInList = GetGroupIndexInList(GroupName, ArrivalDate, CattleGroups)
 
-            ' A negative index means no group in the list matched the parsed name.
+            ' A negative index means no group in the list matched the parsed name and date.
             If IndexInList >= 0 Then
                 HandleAutoAdjustPeriodsForDesiredWeight(CattleGroups(IndexInList))
             Else

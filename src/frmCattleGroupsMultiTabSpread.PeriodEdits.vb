@@ -533,9 +533,7 @@ Partial Public Class frmCattleGroupsMultiTabSpread
         Dim myArrivalDate As Date = #01/01/1900#
 
         If ParseCattleGroupNameAndArrivalDate(e.ClickedItem.Text, myGroupName, myArrivalDate) Then
-            ' Only the parsed name is used for the lookup. The parsed arrival date plays no part
-            ' in it.
-            CopiedCG = CattleGroups(GetGroupIndexInList(myGroupName, CattleGroups))
+            CopiedCG = CattleGroups(GetGroupIndexInList(myGroupName, myArrivalDate, CattleGroups))
             TSBPasteGroup.Enabled = True
         Else
             MessageBox.Show("The system could not locate the Group '" & e.ClickedItem.Text & "'." & vbCrLf & vbCrLf _

@@ -35,7 +35,7 @@ Partial Public Class frmCattleGroupsMultiTabSpread
 
         Dim GroupArrivalDate As Date = #1/1/1900#
         Dim ParseSuccess As Boolean = ParseCattleGroupNameAndArrivalDate(e.ClickedItem.Text, GroupName, GroupArrivalDate)
-        ListItemIndex = GetGroupIndexInList(GroupName, CattleGroups)
+        ListItemIndex = GetGroupIndexInList(GroupName, GroupArrivalDate, CattleGroups)
 
         Dim cgTemp As clsCattleGroup = CattleGroups(ListItemIndex)
         ' The delete call receives the cut group's ID.
