@@ -94,6 +94,7 @@ Module mod_ProgramOperations
         Else
             My.Settings.UserID = NewUserID
             My.Settings.Save()
+            UserID = NewUserID
             msg = RM.GetString("The User-ID has been set to") & ": '" & NewUserID & "'."
             MsgBox(msg, MsgBoxStyle.Information, RM.GetString("User-ID Set"))
         End If

@@ -53,12 +53,15 @@ Public Class SettingsTests
         Dim OldGlobal As String = UserID
         Try
             Using Kept As New KeptSettings()
-                Settings.UserID = "JSMITH"
-                ' As after a start: the program sets the global only when the ID is changed.
+                Settings.UserID = ""
+                ' As after a start: the program sets the global only when the ID is set or changed.
                 UserID = Nothing
                 FormMain = New frmMain()
                 Using Screen As New frmSettingsAndPrefs()
                     Screen.Show()
+                    ' The first ID asked for, then the report.
+                    Answering(AddressOf Screen.btnSetUserID.PerformClick, "JSMITH|OK", "OK")
+                    Assert.Equal("JSMITH", UserID)
                     ' The ID asked for, then the refusal.
                     Answering(AddressOf Screen.btnSetUserID.PerformClick, "1SMITH|OK", "OK")
                     Assert.Equal("JSMITH", Screen.txtUserID.Text)
