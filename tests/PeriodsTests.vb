@@ -1,7 +1,7 @@
 Imports System.Windows.Forms
 
 ''' <summary>
-''' The Cattle Groups screen's period buttons and its economic template selector, clicked on the
+''' The Cattle Groups screen's period buttons, Delete Group and its economic template selector, clicked on the
 ''' shown screen over a feedlot the test makes; a prompt is answered as a user would answer it.
 ''' </summary>
 Public Class PeriodsTests
@@ -137,6 +137,28 @@ Public Class PeriodsTests
 
             Assert.Equal("Receiving", StoredPeriods(CG)(0).PeriodName)
             Assert.Equal("P1", StoredPeriods(Other)(0).PeriodName)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Delete Group from the button's list, with two groups of one name that arrived on different
+    ''' days: the one chosen leaves the file, the other stays.
+    ''' </summary>
+    <Fact>
+    Public Sub DeletingAGroupFromTheListTakesTheOneOfThatArrivalDate()
+        Using F As New ScreenFeedlot(), Screen As New frmCattleGroupsMultiTabSpread()
+            Quietly(Sub()
+                        F.AddGroup("Autumn", #11/6/2023#)
+                        DBLoadEntireFeedlot(F.DB.DBFile)
+                    End Sub)
+            Open(F, Screen)
+            Dim Chosen As clsCattleGroup = CattleGroups.Last(Function(g) g.GroupName = "Autumn")
+
+            Screen.TSSBDeleteGroup.ShowDropDown()
+            Answering(AddressOf Screen.TSSBDeleteGroup.DropDownItems.Cast(Of ToolStripItem).First(Function(i) i.Text = "Autumn -- " & Chosen.GroupArrivalDate).PerformClick, "Yes")
+
+            Dim Kept As clsCattleGroup = FillCattleGroups(0, "", DefaultDate, True).Single(Function(g) g.GroupName = "Autumn")
+            Assert.NotEqual(Chosen.GroupArrivalDate, Kept.GroupArrivalDate)
         End Using
     End Sub
 
