@@ -753,8 +753,8 @@ Public Class frmRecipes
         Dim SelectedItem As String = e.ClickedItem.Text
 
         Dim FoundIt As Boolean = ParseNameandDate(SelectedItem, CurRecipeName, CurRecipeDate)
-        If FoundIt Then
-            Dim CurIndex As Integer = Recipes.FindIndex(Function(x) x.Name = CurRecipeName And x.DateFormulated = CurRecipeDate)
+        Dim CurIndex As Integer = Recipes.FindIndex(Function(x) x.Name = CurRecipeName And x.DateFormulated = CurRecipeDate)
+        If FoundIt And CurIndex >= 0 Then
             CopiedRecipe = Recipes(CurIndex)
             TSBPasteRecipe.Enabled = True
         Else
@@ -815,6 +815,7 @@ Public Class frmRecipes
                     CurrentRecipe = New clsRecipe("Empty Recipe", "")
                     Recipes.Add(CurrentRecipe)
                 End If
+                PreviousRecipe = CurrentRecipe
             End If
             Call PopulateRecipeCombo(ComboRecipe, CurrentRecipe.Name)
             ' Set before ReDrawForm, so EraseRecipeRows sizes the area it clears from
@@ -872,6 +873,7 @@ Public Class frmRecipes
                             CurrentRecipe = New clsRecipe("Empty Recipe", "")
                             Recipes.Add(CurrentRecipe)
                         End If
+                        PreviousRecipe = CurrentRecipe
                     End If
                 Case Is = PreviousRecipe.RecipeID
                     Recipes.Remove(RecipeToDelete)
@@ -951,7 +953,7 @@ Public Class frmRecipes
                 My.Settings.CurrentRecipeName = RecipeToRename.Name
                 My.Settings.Save()
             End If
-            Call PopulateRecipeCombo(ComboRecipe, RecipeToRename.Name)
+            Call PopulateRecipeCombo(ComboRecipe, CurrentRecipe.Name)
             fpsRecipes.Focus()
             Call SetRelatedFormsRefreshStatus()
         Catch ex As Exception
@@ -983,6 +985,7 @@ Public Class frmRecipes
                     CurrentRecipe = New clsRecipe("Empty Recipe", "")
                     Recipes.Add(CurrentRecipe)
                 End If
+                PreviousRecipe = CurrentRecipe
             End If
             Call PopulateRecipeCombo(ComboRecipe, CurrentRecipe.Name)
             RecipeChanging = True
@@ -1039,6 +1042,7 @@ Public Class frmRecipes
                             CurrentRecipe = New clsRecipe("Empty Recipe", "")
                             Recipes.Add(CurrentRecipe)
                         End If
+                        PreviousRecipe = CurrentRecipe
                     End If
                 Case Is = PreviousRecipe.RecipeID
                     Recipes.Remove(RecipeToCut)
@@ -1397,7 +1401,7 @@ Public Class frmRecipes
 #Region "Form Shown to User"
     ''' <summary>
     ''' Selectors refreshes the DefinedBy combo and redraws. ReLoad reloads Recipes from the database,
-    ''' which may change CurrentRecipe, then redraws.
+    ''' which may change CurrentRecipe, refills the recipe combo, then redraws.
     ''' </summary>
     Private Sub frmRecipes_Enter(sender As Object, e As EventArgs) Handles MyBase.Enter, MyBase.GotFocus, MyBase.Activated
         Select Case RefreshWht
@@ -1409,6 +1413,7 @@ Public Class frmRecipes
                 Call ReDrawForm()
             Case RefreshWhat.ReLoad     ' Reload the recipes then redraw the screen.
                 Call LoadRecipes()
+                Call PopulateRecipeCombo(ComboRecipe, CurrentRecipe.Name)
                 Call ReDrawForm()
         End Select
         RefreshWht = RefreshWhat.None

@@ -1,6 +1,7 @@
 ''' <summary>
 ''' The Recipes screen on a feedlot file the test makes: feeds added and a %DM edit, the refused
-''' deletion of a recipe a period uses, and the recipe selector after "stay on this recipe".
+''' deletion of a recipe a period uses, and the recipe selector after "stay on this recipe" and
+''' through delete, cut, copy, rename and reload.
 ''' </summary>
 Public Class RecipesTests
 
@@ -60,6 +61,49 @@ Public Class RecipesTests
                     ' Choosing Finisher, and Yes to complete Starter first.
                     Assert.Equal({"Incomplete Recipe"}, Answering(Sub() Screen.ComboRecipe.SelectedIndex = 0, "Yes").Select(Function(d) d.Split(vbLf)(0)))
                     Assert.Equal("Starter", Screen.ComboRecipe.SelectedItem)
+                End Sub)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub TheSelectorFollowsTheShownRecipeThroughDeleteCutCopyRenameAndReload()
+        Using DB As New TestFeedlot()
+            Dim Rations = {"A1", "A2", "A3", "A4", "A5", "A6", "Grower", "Starter "}.Select(Function(n) New clsRecipe(n, "TESTER")).ToList()
+            Rations.ForEach(Sub(r) DBAddRecipe(r.Name, r.DateFormulated, r))
+
+            OnScreen(Of frmRecipes)(
+                Sub(Settings) Settings.CurrentRecipeID = Rations(0).RecipeID,
+                Sub(Screen)
+                    ' Clicks the recipe Name in the button's "name -- date" dropdown.
+                    Dim Pick = Sub(Button As Windows.Forms.ToolStripSplitButton, Name As String)
+                                   Button.ShowDropDown()
+                                   Button.DropDownItems.Cast(Of Windows.Forms.ToolStripItem)().First(Function(i) i.Text.StartsWith(Name & " -- ")).PerformClick()
+                               End Sub
+                    ' Each delete or cut of the recipe shown falls back to the first one left, never to
+                    ' one already removed.
+                    Answering(Sub() Screen.TSSBDeleteRecipe.PerformButtonClick(), "Yes")
+                    Assert.Equal("A2", Screen.ComboRecipe.SelectedItem)
+                    Answering(Sub() Pick(Screen.TSSBDeleteRecipe, "A2"), "Yes")
+                    Assert.Equal("A3", Screen.ComboRecipe.SelectedItem)
+                    Quietly(Sub() Screen.TSSBCutRecipe.PerformButtonClick())
+                    Assert.Equal("A4", Screen.ComboRecipe.SelectedItem)
+                    Quietly(Sub() Pick(Screen.TSSBCutRecipe, "A4"))
+                    Assert.Equal("A5", Screen.ComboRecipe.SelectedItem)
+                    Answering(Sub() Screen.TSSBDeleteRecipe.PerformButtonClick(), "Yes")
+                    Assert.Equal("A6", Screen.ComboRecipe.SelectedItem)
+
+                    ' Reading the dropdown's text drops the trailing space of "Starter ": Copy says it is not found.
+                    Assert.Equal({"Recipe Not Found"}, Answering(Sub() Pick(Screen.TSSBCopyRecipe, "Starter "), "OK").Select(Function(d) d.Split(vbLf)(0)))
+                    ' Renaming a recipe not shown leaves the selector on the one shown.
+                    Answering(Sub() Pick(Screen.TSSBRenameRecipe, "Grower"), "Finisher|OK")
+                    Assert.Equal("A6", Screen.ComboRecipe.SelectedItem)
+
+                    ' A recipe imported elsewhere; choosing Finisher on coming back shows Finisher.
+                    DBAddRecipe("B", Now, New clsRecipe("B", "TESTER"))
+                    Screen.RefreshWht = RefreshWhat.ReLoad
+                    RunPrivate(Screen, "frmRecipes_Enter", Screen, EventArgs.Empty)
+                    Answering(Sub() Screen.ComboRecipe.SelectedItem = "Finisher", "No")
+                    Assert.Equal("Finisher", ProgramSettings.CurrentRecipeName)
                 End Sub)
         End Using
     End Sub
